@@ -1,0 +1,38 @@
+Imports Newtonsoft.Json
+Imports System.Windows.Forms
+Imports System.Windows.Forms.Design
+Imports System.Drawing.Drawing2D
+Imports System.ComponentModel
+Imports System.Drawing.Design
+''' <summary>
+''' Opens FormEditHavingFields modally to edit a string property.
+''' </summary>
+Public Class HavingFieldEditor
+    Inherits UITypeEditor
+    Private service As IWindowsFormsEditorService
+    Public Overrides Function EditValue(context As ITypeDescriptorContext, provider As IServiceProvider, value As Object) As Object
+        If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) AndAlso (Not provider Is Nothing) Then
+            service = CType(provider.GetService(GetType(System.Windows.Forms.Design.IWindowsFormsEditorService)), System.Windows.Forms.Design.IWindowsFormsEditorService)
+            If Not service Is Nothing Then
+                Dim form As New FormEditHavingFields
+                form.SelecteFields = CType(value, [String])
+                ' Only OK replaces the value; any other result keeps the original.
+                If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
+                    value = form.SelecteFields
+                End If
+            Else
+                ' Without an editor service this returns Nothing, not the incoming value.
+                Return Nothing
+            End If
+        End If
+        Return value
+    End Function
+
+    Public Overrides Function GetEditStyle(context As ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
+        If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) Then
+            ' Modal puts an ellipsis button in the grid; otherwise the base style applies.
+            Return UITypeEditorEditStyle.Modal
+        End If
+        Return MyBase.GetEditStyle(context)
+    End Function
+End Class

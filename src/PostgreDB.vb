@@ -1,0 +1,157 @@
+Imports Npgsql
+Imports System.Data.SqlClient
+Imports MySql.Data.MySqlClient
+''' <summary>
+''' PostgreSQL counterpart of MySqlDB. Field types and defaults are mapped to MySQL-style values so
+''' callers can treat both servers alike.
+''' </summary>
+Public Class PostgreDB
+    Implements iDB
+    Public ConnectionString As String
+    Private DBConnection As NpgsqlConnection
+    Private DBCommand As NpgsqlCommand
+    Sub New(Constr As String)
+        ConnectionString = Constr
+    End Sub
+    Public Sub Connect() Implements iDB.Connect
+        Try
+            DBConnection = New NpgsqlConnection(ConnectionString)
+            DBConnection.Open()
+        Catch ex As Exception
+            MsgBox("No Connection Established Please make Sure That your MySQL Server is Started" & vbCrLf & vbCrLf & "Error Message:" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Could Not Load Database")
+        End Try
+    End Sub
+    Public Function ShowDBViewQuery(Viewname As String)
+        Dim xc As New NpgsqlCommand("SHOW CREATE VIEW " & Viewname, DBConnection)
+        Return xc.ExecuteReader()
+    End Function
+    Public Function DropDatabseView(ViewName As String)
+        Dim c As New NpgsqlConnection(ConnectionString)
+        c.Open()
+        Dim cm As String = "Drop View " & ViewName
+        Dim x As New NpgsqlCommand(cm, c)
+        Dim z As Integer = x.ExecuteNonQuery
+        c.Close()
+        Return z
+    End Function
+
+    Public Sub Close() Implements iDB.Close
+        Try
+            DBConnection.Close()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Public Function ShowDatabases()
+        ' Template databases are left out of the list.
+        Dim sql As String = "SELECT datname FROM pg_database WHERE datistemplate = false"
+        Dim xc As New NpgsqlCommand(sql, DBConnection)
+        Return xc.ExecuteReader()
+    End Function
+    Public Function CreateDatabase(DBName As String)
+        Dim sql As String = "CREATE DATABASE " & DBName
+        Dim xc As New NpgsqlCommand(sql, DBConnection)
+        Return xc.ExecuteNonQuery()
+    End Function
+    Public Function AddColumn(TableName As String, Fieldname As String, FieldType As String) Implements iDB.AddColumn
+        Dim sql As String = "ALTER TABLE " & TableName & " ADD COLUMN " & Fieldname & " " & FieldType & ";"
+        Dim xc As New NpgsqlCommand(sql, DBConnection)
+        Return xc.ExecuteNonQuery()
+    End Function
+
+    Public Function ModifyColumn(TableName As String, Fieldname As String, FieldType As String) Implements iDB.ModifyColumn
+        Dim sql As String = "ALTER TABLE " & TableName & " ALTER COLUMN " & Fieldname & " TYPE " & FieldType & ";"
+        Dim xc As New NpgsqlCommand(sql, DBConnection)
+        Return xc.ExecuteNonQuery()
+    End Function
+
+    Public Function ShowDataBaseTables()
+        ' Only tables and views in the public schema are listed. table_type tells a table ('BASE
+        ' TABLE') from a view ('VIEW').
+        Dim sql As String = "SELECT table_name,table_type FROM information_schema.tables  WHERE (table_type = 'BASE TABLE' or table_type = 'VIEW') AND (table_schema = 'public')"
+        Dim xc As New NpgsqlCommand(sql, DBConnection)
+        Return xc.ExecuteReader()
+    End Function
+    Public Function ExplainTablesFields(Table As DBTable) As List(Of TableField) Implements iDB.ExplainTablesFields
+        Dim ResultField As New List(Of TableField)
+        Try
+            ' The table name is passed as a parameter. No schema is filtered, so a name found in
+            ' several schemas yields the columns of each.
+            Dim sql As String = "select column_name, data_type,column_default from INFORMATION_SCHEMA.COLUMNS where table_name = @tablename"
+            Dim gxc As New NpgsqlCommand(sql, DBConnection)
+            gxc.Parameters.AddWithValue("tablename", Table.Name)
+            Dim Data As NpgsqlDataReader = gxc.ExecuteReader()
+            If Data.HasRows Then
+                While Data.Read
+                    Dim key As String = ""
+
+                    Dim fieldName As String = ""
+                    Dim fieldtype As String = ""
+
+                    fieldName = Data.Item(0).ToString
+                    ' This comparison is case-sensitive, unlike the lower-cased check in MySqlDB,
+                    ' so a column named Password_Salt is kept.
+                    If fieldName <> "email_status" And fieldName <> "password_reset_key" And fieldName <> "password_salt" And fieldName <> "login_session_key" Then
+                        fieldtype = Data.Item(1).ToString
+                        Dim Extra As String = Data.Item(2).ToString
+                        Dim extra2 As String = ""
+                        ' A serial column has a default like nextval('users_id_seq'::regclass). It
+                        ' is reported the way MySQL reports it, as an auto_increment primary key,
+                        ' and the default text is cleared.
+                        If Extra.Contains("nextval") Then
+                            extra2 = "auto_increment"
+                            key = "PRI"
+                            Extra = ""
+                        End If
+                        If Extra.Contains("nextval") And Extra.Contains("seq") Then
+                            fieldtype = "INT"
+                        End If
+                        ' Only integer is renamed. Other types keep their information_schema
+                        ' names, for example character varying.
+                        If fieldtype.ToLower() = "integer" Then
+                            fieldtype = "INT"
+                        End If
+                        Dim field As New TableField(fieldName, fieldtype, Table, Extra, extra2, key)
+                        ResultField.Add(field)
+                    Else
+                        FormHome.LoginRegistrationConfig.PHPRadPseudoFields.Add(Table.Name & "--" & fieldName)
+
+                    End If
+
+                End While
+            End If
+
+        Catch ex As Exception
+            ' On error the message is shown and the fields read so far are still returned.
+            MsgBox(ex.Message)
+        End Try
+        Return ResultField
+    End Function
+
+    Public Function CreateDBViewQuery(Viewname As String, sql As String)
+        Dim Connection As New NpgsqlConnection(ConnectionString)
+        Connection.Open()
+        ' The old view is dropped first because PostgreSQL will not replace a view whose columns
+        ' are removed or changed. Both statements are sent as one command text.
+        Dim qr As String = "DROP VIEW IF EXISTS " & Viewname & ";CREATE VIEW " & Viewname & " AS " & sql
+        Dim xc As New NpgsqlCommand(qr, Connection)
+        Dim result As Integer = xc.ExecuteNonQuery()
+        Connection.Close()
+        Return result
+    End Function
+
+    Public Function ExecuteReader(ByVal CommandText As String)
+        Return Nothing
+
+    End Function
+
+    Public Function ExecuteNonReader(ByVal CommandText As String)
+        Dim dc As New NpgsqlConnection(ConnectionString)
+        dc.Open()
+        Dim xc As New NpgsqlCommand(CommandText, dc)
+        Dim val As Integer = xc.ExecuteNonQuery
+        dc.Close()
+        Return val
+    End Function
+End Class
