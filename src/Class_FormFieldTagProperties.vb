@@ -404,7 +404,7 @@ Public Class FormTagRadioProperties
     ''' </summary>
     <Description("Set Descriptive Message About The Field Data"), _
         Category("1. Control Properties"), _
-           TypeConverter(GetType(RadiobuttonDisplayStyleList))> _
+           TypeConverter(GetType(CheckboxDisplayStyleList))> _
     Public Property DisplayAs() As String = "Normal"
 
     <Description("Set Descriptive Message About The Field Data"), _

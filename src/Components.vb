@@ -9,7 +9,7 @@ Public Class SelectFieldComponent
         Datasource = ""
     End Sub
 
-    <TypeConverter(GetType(ActiveDesignPageFieldsList))>
+    <TypeConverter(GetType(CurrentDesignPageFieldsList))>
     <Category("01. Data Bind")>
     <Description("Bind the control to a database table field")>
     Public Property FieldName As String

@@ -5,7 +5,7 @@ Public Class DateFieldComponent
 
     Private _field As String = ""
     <Category("01. Data Bind")>
-    <TypeConverter(GetType(ActiveDesignPageFieldsList))> _
+    <TypeConverter(GetType(CurrentDesignPageFieldsList))> _
     <Description("Bind the control to a field")> _
     Public Property FieldName As String
         Set

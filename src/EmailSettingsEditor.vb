@@ -28,7 +28,7 @@ Public Class EmailSettingsEditor
         Return value
     End Function
 
-    Public Overrides Function GetEditStyle(context As ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
+    Public Overrides Function GetEditStyle(context As System.ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
         ' Modal shows an ellipsis button in the property grid.
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) Then
             Return UITypeEditorEditStyle.Modal

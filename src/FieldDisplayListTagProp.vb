@@ -15,6 +15,15 @@ Public Class FieldDisplayListTagProp
     Public PageType As String
     Public MeProp As ActionListField
 
+    Sub New(ByVal parent As ActionListField)
+        MeProp = parent
+        _listtag = FormHome.ViewTagList(0)
+        PlainTextProperties = New FieldDisplayListTagTextProp(Me)
+        ImageTagProperties = New FieldDisplayListTagImageProp(Me)
+        CustomTagProperties = New FieldDisplayListTagCustomProp(Me)
+        NoneTagProperties = New FieldDisplayNoneTagCustomProp(Me)
+    End Sub
+
     Private _plaintexttagproperties As FieldDisplayListTagTextProp
     <Description("Default Value"), _
         Category("02. Edit Page")> _

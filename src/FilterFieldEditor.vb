@@ -30,7 +30,7 @@ Public Class JoinTableEditor
         Return value
     End Function
 
-    Public Overrides Function GetEditStyle(context As ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
+    Public Overrides Function GetEditStyle(context As System.ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) Then
             Return UITypeEditorEditStyle.Modal
         End If
@@ -61,7 +61,7 @@ Public Class FilterFieldEditor
         Return value
     End Function
 
-    Public Overrides Function GetEditStyle(context As ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
+    Public Overrides Function GetEditStyle(context As System.ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) Then
             Return UITypeEditorEditStyle.Modal
         End If
@@ -92,7 +92,7 @@ Public Class SelectedFieldEditor
         Return value
     End Function
 
-    Public Overrides Function GetEditStyle(context As ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
+    Public Overrides Function GetEditStyle(context As System.ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
         ' Modal shows the ellipsis button; without an instance the base style is used.
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) Then
             Return UITypeEditorEditStyle.Modal

@@ -22,8 +22,8 @@ Public Class FormChartConfig
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim ds As New ChartDataset("")
+        FormConfigureChart.ActiveDataset = ds
         If FormConfigureChart.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            FormConfigureChart.ActiveDataset = ds
             ActiveChart.DataSet.Add(ds)
             UpdateBindings()
         End If
@@ -51,8 +51,8 @@ Public Class FormChartConfig
 
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         If DIndex >= 0 Then
+            FormConfigureChart.ActiveDataset = ActiveChart.DataSet(DIndex)
             If FormConfigureChart.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                FormConfigureChart.ActiveDataset = ActiveChart.DataSet(DIndex)
                 UpdateBindings()
             End If
         End If

@@ -12,7 +12,7 @@ Public Class FormCodeEditor
 
     Private Sub FormCodeEditor_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         If EditorPropertyDisplayName = "CustomViewCode" Then
-            Dim dash As DashboardComponents = FormDashboardSettings.ActiveComp
+            Dim dash As DashboardComponents = FormHome.ActiveComp
             Dim pagecomp As PageComponent = dash.Component
             ' The active component's table and page must exist in FormHome.ActiveTables; names
             ' match case-insensitively.

@@ -122,6 +122,7 @@ Public Class FormCreateActionView
 
     Private Sub ToolStripDropDownButton1_Click(sender As Object, e As EventArgs) Handles ToolStripDropDownButton1.Click
         FormAddActionPage.ShowDialog()
+        LoadActionPage()
     End Sub
 
     Private Sub DataGridViewViews_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewViews.CellContentClick

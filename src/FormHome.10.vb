@@ -118,7 +118,7 @@ Partial Public Class FormHome
             Dim usertable As DBTable
             ' Only the first user table is used. If none exists, usertable is Nothing and the next
             ' line throws outside any Try.
-            usertable = ActiveTables.FirstOrDefault(Function(p) p.IsUserTable)
+            usertable = ActiveTables.FirstOrDefault(Function(p) p.Name = LoginRegistrationConfig.LoginTable)
 
             Dim LoginPAge As ActionPage = usertable.ActionPages.FirstOrDefault(Function(p) p.Name.ToLower = "index")
             Dim RegisterPage As ActionPage = usertable.ActionPages.FirstOrDefault(Function(p) p.Name.ToLower = "register")

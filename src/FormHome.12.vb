@@ -1380,7 +1380,7 @@ nextactioncode:
 
 
                 groupbyfieldnames = groupbyfieldnames.Trim.Trim(",")
-                For Each join In page.ListPageProperty.Join
+                For Each join As JoinTableModel In page.ListPageProperty.Join
                     ' Joins missing a table or either field are skipped. An empty type defaults to
                     ' INNER JOIN and is saved back into the page settings. "LEFT JOIN" is passed
                     ' as "LEFT".
@@ -1976,7 +1976,7 @@ nextactioncode:
                 If fieldfunctionnames <> "" Then
                     functionCode = ReplacePseudoCode(functionCode, "recordformatstatement", fieldfunctionnames)
                 End If
-                For Each join In page.ViewPageProperty.Join
+                For Each join As JoinTableModel In page.ViewPageProperty.Join
                     If Not join.LeftField = "" And Not join.RightField = "" And Not join.Table = "" Then
                         If join.JoinType = "" Then
                             join.JoinType = "INNER JOIN"

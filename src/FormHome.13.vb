@@ -109,9 +109,9 @@ Partial Public Class FormHome
         End If
     End Sub
     Sub WriteProjectFile(ByVal fullpath As String, ByVal txt As String)
-        ' The match is an exact, case-sensitive string comparison on Path. Files not in the list
+        ' The match is an exact, case-sensitive string comparison on ProjectDir & Path. Files not in the list
         ' are always written. Listed files are written only when Publish is True.
-        Dim pf As ProjectFilePublish = SystemConfig.PublishProjectFilesList.Find(Function(sp As ProjectFilePublish) sp.Path = fullpath)
+        Dim pf As ProjectFilePublish = SystemConfig.PublishProjectFilesList.Find(Function(sp As ProjectFilePublish) ProjectDir & sp.Path = fullpath)
 
         If IsNothing(pf) Then
             Try

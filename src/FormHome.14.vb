@@ -287,10 +287,10 @@ Partial Public Class FormHome
             End If
 
             Dim vLocale As String = CodeViews("veevalidatelang")
-            ' DefaultLanguage must match the UILanguage of some CodeLang entry. Otherwise
+            ' DefaultLanguage must match the Name of some CodeLang entry. Otherwise
             ' FirstOrDefault returns Nothing, reading .ID throws, and the publish stops inside the
             ' worker.
-            Dim langid As String = Me.CodeLang.FirstOrDefault(Function(fu) fu.UILanguage = SystemConfig.DefaultLanguage).ID
+            Dim langid As String = Me.CodeLang.FirstOrDefault(Function(fu) fu.Name = SystemConfig.DefaultLanguage).ID
             vLocale = Me.ReplacePseudoCode(vLocale, "filename", langid, False, False)
 
             projcode.Code = ReplacePseudoCode(projcode.Code, "veevalidatelang", vLocale, False, False)
@@ -585,7 +585,7 @@ Partial Public Class FormHome
         FormMenuConfiguration.ShowDialog()
     End Sub
 
-    Private Sub TableDetailDataGridView_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs)
+    Private Sub TableDetailDataGridView_CellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewTablesDetail.CellValueChanged
         ' Only edits in the first column refresh the database tree.
         If e.ColumnIndex = 0 Then UpdateDatabaseTreeView()
     End Sub

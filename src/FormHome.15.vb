@@ -72,8 +72,8 @@ Partial Public Class FormHome
         End If
     End Sub
 
-    Private Sub ButtonCreateViewPage_Click_2(sender As System.Object, e As System.EventArgs)
-        FormCreateDataView.ShowDialog()
+    Private Sub ButtonCreateViewPage_Click_2(sender As System.Object, e As System.EventArgs) Handles ButtonCreateViewPage.Click
+        FormCreateActionView.ShowDialog()
 
 
     End Sub

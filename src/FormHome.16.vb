@@ -434,10 +434,10 @@ Partial Public Class FormHome
         End If
         ActiveDesignPageFieldValueList.Add("")
         If LoginRegistrationConfig.isConfigured Then
-            ' LoggedinTable must name an entry of ActiveTables, because First throws when nothing
+            ' LoginTable must name an entry of ActiveTables, because First throws when nothing
             ' matches.
             Dim af = (From t In ActiveTables
-                 Where t.Name = LoginRegistrationConfig.LoggedinTable).First()
+                 Where t.Name = LoginRegistrationConfig.LoginTable).First()
             If Not af Is Nothing Then
                 For Each atf In af.Fields
                     ActiveDesignPageFieldValueList.Add(":ActiveUser." & atf.FieldName)

@@ -228,7 +228,7 @@ AddSectionColumnComponentToMainPageAlreadyAdded:
         Dim Path() As String = Pagepath.Split("/")
         Dim tableName As String = Path.First()
         Dim PageName As String = Path.Last()
-        Dim RowPage As ActionPage = Me.ActiveTables.FirstOrDefault(Function(e) e.SingularTableName = tableName).ActionPages.FirstOrDefault(Function(e) e.Name = PageName) 'active link id
+        Dim RowPage As ActionPage = Me.ActiveTables.FirstOrDefault(Function(e) e.Name = tableName).ActionPages.FirstOrDefault(Function(e) e.Name = PageName) 'active link id
         Return RowPage
     End Function
     Public Function GetCurrentDesignPage() As ActionPage
@@ -243,7 +243,7 @@ AddSectionColumnComponentToMainPageAlreadyAdded:
         If Me.PageCombobox.Text.Contains("/") = False Then Return Nothing
         Dim Path() As String = Me.PageCombobox.Text.Split("/")
         Dim tableName As String = Path.First()
-        Return Me.ActiveTables.FirstOrDefault(Function(e) e.SingularTableName = tableName) 'active link id
+        Return Me.ActiveTables.FirstOrDefault(Function(e) e.Name = tableName) 'active link id
     End Function
 
 End Class

@@ -385,7 +385,7 @@ Partial Class FormHome
 
     End Sub
 
-    Private Sub TreeViewComponents_DoubleClick()
+    Private Sub TreeViewComponents_DoubleClick() Handles TreeViewComponents.DoubleClick
         Dim node As TreeNode = TreeViewComponents.SelectedNode
 
         If Not node Is Nothing Then
@@ -398,7 +398,9 @@ Partial Class FormHome
 
     End Sub
 
-    Private Sub PageCombobox_SelectedIndexChanged()
+    Private Sub PageCombobox_SelectedIndexChanged() Handles PageCombobox.SelectedIndexChanged
+        ' With no page chosen (the chosen item was removed) there is nothing to load.
+        If PageCombobox.SelectedIndex < 0 Then Exit Sub
 
         Try
             ' Names without "/" are dashboard pages, where "Index" uses its own section list.

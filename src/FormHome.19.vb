@@ -439,7 +439,7 @@ Partial Public Class FormHome
                 'get the defaut edit insert page created when table was created
                 Dim DefaultEditPage As ActionPage
 
-                DefaultEditPage = ActTable.ActionPages.FirstOrDefault(Of ActionPage)(Function(p) p.Name.ToLower = "new")
+                DefaultEditPage = ActTable.ActionPages.FirstOrDefault(Function(p) p.Name.ToLower = "new")
                 'get also insertheader, insert footer codes 
                 For Each field As ActionFormField In DefaultEditPage.FormFields
                     NewActionEditclonedPage.FormFields.Add(CType(field.Clone, ActionFormField))
@@ -515,7 +515,7 @@ Partial Public Class FormHome
                         Dim Firstpm As ProjectMenu
                         ' This is a case-insensitive substring match on the sanitized table name.
                         ' The first menu entry whose path contains it wins.
-                        Firstpm = ProjectMenuCollection.First.MenuList.FirstOrDefault(Of ProjectMenu)(Function(p) p.path.ToLower.Contains(SanitizeStringVariable(ActTable.Name).ToLower))
+                        Firstpm = ProjectMenuCollection.First.MenuList.FirstOrDefault(Function(p) p.path.ToLower.Contains(SanitizeStringVariable(ActTable.Name).ToLower))
                         If Firstpm IsNot Nothing Then
                             ' When a dropdown submenu is still empty, an Index entry with the
                             ' parent's label and icon is added first, so the table's own page
@@ -550,7 +550,7 @@ Partial Public Class FormHome
         For Each rl As Role In ProjectUsersRoles
             ' Permissions are matched on both the table name and the page name, so pages of the
             ' same name in other tables keep theirs.
-            rl.Permissions.RemoveAll(Function(p) p.TableName = ActTable.Name And p.PageName = ActActionPage.Name)
+            rl.Permissions.RemoveAll(Function(p) p.PageName = ActTable.Name And p.PageAction = ActActionPage.Name)
         Next
         UpdateActionPageDatSource()
     End Sub
@@ -573,7 +573,7 @@ Partial Public Class FormHome
         Formhelp.Activate()
     End Sub
 
-    Private Sub BrowseFilePathToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub BrowseFilePathToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles BrowseFilePathToolStripMenuItem.Click
         Try
             If IsProjectPublished = True Then
                 ' The page file is the lowercase page name plus .php, in the table's folder under
@@ -589,7 +589,7 @@ Partial Public Class FormHome
         End Try
     End Sub
 
-    Private Sub OpenWithToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub OpenWithToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenWithToolStripMenuItem.Click
         If IsProjectPublished = True Then
             Dim CurView As String = ProjectDir & ViewPagesDir & SanitizeStringVariable(ActTable.Name, "_") & "\" & ActActionPage.Name.ToLower & ".php"
             CurView = CurView.Replace("/", IO.Path.DirectorySeparatorChar)

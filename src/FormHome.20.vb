@@ -222,7 +222,7 @@ Partial Public Class FormHome
         End If
 
     End Sub
-    Private Sub BtnEditDashboard_Click(sender As Object, e As EventArgs)
+    Private Sub BtnEditDashboard_Click(sender As Object, e As EventArgs) Handles BtnEditDashboard.Click
         ' The lookup ignores case. With no match, the dialog gets Nothing.
         FormManageDashboards.ActivePage = DashboardPages.FirstOrDefault(Function(fd) fd.Name.ToLower = PageCombobox.Text.ToLower)
         FormManageDashboards.ShowDialog()

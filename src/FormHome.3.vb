@@ -23,11 +23,11 @@ Partial Public Class FormHome
             ' always evaluated. The Count test skips pages that have fewer fields than the active
             ' index.
             If (page.Type.ToLower = "list") And (page.ListFields.Count > ActActionFieldIndex) Then
-                ActActionListField = page.ListFields.FirstOrDefault(Function(x) x.FormField.Name = ActActionListField.FormField.Name)
+                ActActionListField = page.ListFields.FirstOrDefault(Function(x) x.FieldName = ActActionListField.FieldName)
             ElseIf (page.Type.ToLower = "view") And (page.ViewFields.Count > ActActionFieldIndex) Then
-                ActActionViewField = page.ViewFields.FirstOrDefault(Function(x) x.FormField.Name = ActActionListField.FormField.Name)
+                ActActionViewField = page.ViewFields.FirstOrDefault(Function(x) x.FieldName = ActActionListField.FieldName)
             ElseIf (((page.Type.ToLower = "add") Or (page.Type.ToLower = "edit")) And (page.FormFields.Count > ActActionFieldIndex)) Then
-                ActActionFormField = page.FormFields.FirstOrDefault(Function(x) x.Name = ActActionFormField.Name)
+                ActActionFormField = page.FormFields.FirstOrDefault(Function(x) x.FieldName = ActActionFormField.FieldName)
             End If
         Next
     End Sub
@@ -127,7 +127,7 @@ Partial Public Class FormHome
                 ' This runs before the field below is reassigned, so the lookups in the other
                 ' pages match on the field that was active before this call. Keep this order.
                 SetOtherFieldsActiveProperties()
-                ActActionListField = ActActionPage.ListFields.FirstOrDefault(Function(x) x.FormField.Name = ActActionFieldName)
+                ActActionListField = ActActionPage.ListFields.FirstOrDefault(Function(x) x.FieldName = ActActionFieldName)
                 If (ActActionListField.ListTagProperty.DisplayType.ToLower() = "plaintext") Then
                     PropertyGridListTagProperty.SelectedObject = ActActionListField.ListTagProperty.PlainTextProperties
                 ElseIf (ActActionListField.ListTagProperty.DisplayType.ToLower() = "image") Then

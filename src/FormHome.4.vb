@@ -203,7 +203,7 @@ Partial Public Class FormHome
                         Dim prtb As DBTable = (From dtb As DBTable In ActiveTables Where dtb.Name = rmName).FirstOrDefault
                         ActiveTables.Remove(prtb)
                         For Each mn As ProjectMenuObject In ProjectMenuCollection
-                            mn.MenuList.RemoveAll(Function(MnLst As ProjectMenu) MnLst.FieldName = rmName)
+                            mn.MenuList.RemoveAll(Function(MnLst As ProjectMenu) MnLst.DataTable = rmName)
                         Next
 
                     Next
@@ -361,10 +361,10 @@ Partial Public Class FormHome
                                 End If
                             Else
                                 'rename Field 
-                                Dim ExistNew As TableField = (From tfi As TableField In ActiveTb.Fields Where tfi.FieldName = tbFd.NewFieldName).FirstOrDefault
+                                Dim ExistNew As TableField = (From tfi As TableField In ActiveTb.Fields Where tfi.FieldName = tbFd.OldFieldName).FirstOrDefault
 
-                                ' A rename is queued only when the project already holds a field
-                                ' under the new name.
+                                ' A rename is queued only when the database still holds the field
+                                ' under its old name.
                                 If ExistNew IsNot Nothing Then
                                     'rename field 
                                     AllRenameFieldCommand += RenameDBTableFIeld(tbFd)
@@ -376,9 +376,9 @@ Partial Public Class FormHome
                     For Each AcTBfld As TableField In ActiveTb.Fields
 
                         Dim existsnow As Boolean = UnSyncTbl.Fields.Exists(Function(acFD As TableField) acFD.FieldName = AcTBfld.FieldName)
-                        ' A field whose name is the target of a rename is kept, so it is not
+                        ' A field whose name is the source of a rename is kept, so it is not
                         ' dropped and re-created.
-                        Dim renameexists As Boolean = FormManageDb.Renamefieldlist.Exists(Function(ln As TableField) ln.NewFieldName = AcTBfld.FieldName)
+                        Dim renameexists As Boolean = FormManageDb.Renamefieldlist.Exists(Function(ln As TableField) ln.OldFieldName = AcTBfld.FieldName)
 
                         If existsnow = False And renameexists = False Then
                             AllDropTableFieldCommand += DropDBTableFIeld(AcTBfld)

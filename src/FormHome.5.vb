@@ -33,31 +33,32 @@ Partial Public Class FormHome
                                 If fd.AutoIncrement Then
                                     ChnageQueryComand &= " SERIAL "
                                 Else
-                                    ' The type is written bare only when there is no size and it
-                                    ' is not int. Otherwise a parenthesised size is always added,
-                                    ' so "int" with size 11 gives "TYPE int(11)".
-                                    If fd.Size = "" And fd.FieldType.ToLower <> "int" Then
+                                    ' As in CreateDbTableFieldPostgre, int never gets a size, so
+                                    ' "int" with size 11 gives "TYPE int".
+                                    If fd.Size = "" Or fd.FieldType.ToLower = "int" Then
                                         ChnageQueryComand &= " TYPE " & fd.FieldType
                                     Else
                                         ChnageQueryComand &= " TYPE " & fd.FieldType & "(" & fd.Size & ")"
                                     End If
                                 End If
+                                ' PostgreSQL sets the default and nullability in ALTER COLUMN
+                                ' actions of their own, joined to the TYPE action by commas.
                                 If SyncField.DefaultValue <> fd.DefaultValue Then
                                     ' CURRENT_TIMESTAMP stays unquoted so it is evaluated as an
                                     ' expression. Any other default is written as a quoted string
                                     ' literal. This comparison is case-sensitive.
                                     If fd.DefaultValue = "CURRENT_TIMESTAMP" Then
-                                        ChnageQueryComand &= " DEFAULT " & fd.DefaultValue
+                                        ChnageQueryComand &= ", ALTER COLUMN `" & SyncField.FieldName & "` SET DEFAULT " & fd.DefaultValue
                                     Else
-                                        ChnageQueryComand &= " DEFAULT '" & fd.DefaultValue & "'"
+                                        ChnageQueryComand &= ", ALTER COLUMN `" & SyncField.FieldName & "` SET DEFAULT '" & fd.DefaultValue & "'"
                                     End If
                                 End If
                                 'if Null value is different
                                 If (SyncField.Null <> fd.Null) Then
                                     If fd.Null = False Then
-                                        ChnageQueryComand &= " NOT NULL "
+                                        ChnageQueryComand &= ", ALTER COLUMN `" & SyncField.FieldName & "` SET NOT NULL "
                                     Else
-                                        ChnageQueryComand &= " NULL "
+                                        ChnageQueryComand &= ", ALTER COLUMN `" & SyncField.FieldName & "` DROP NOT NULL "
                                     End If
                                 End If
                             End If
@@ -90,7 +91,7 @@ Partial Public Class FormHome
                             If Not FormManageDb.Renamefieldlist.Contains(fd) Then
                                 Dim AddFieldExist = ActiveTBTable.Fields.Exists(Function(x) x.FieldName = fd.FieldName)
                                 If Not AddFieldExist Then
-                                    AllAlterCommand &= "ALTER TABLE `" & ActiveTBTable.Name & "` ADD COLUMN  `" & fd.FieldName & "` " & CreateDbTableField(fd) & ";"
+                                    AllAlterCommand &= "ALTER TABLE `" & ActiveTBTable.Name & "` ADD COLUMN  `" & fd.FieldName & "` " & CreateDbTableFieldPostgre(fd) & ";"
                                 End If
                             Else
                                 Dim renamefd = ActiveTBTable.Fields.FirstOrDefault(Function(x) x.FieldName = fd.oldFieldName)
@@ -135,7 +136,7 @@ Partial Public Class FormHome
             If FormManageDb.Renametablelist.Count > 0 Then
                 For Each item In FormManageDb.Renametablelist
                     If item.Label <> "" And item.Value <> "" Then
-                        RenameAllDropTableCommand &= "RENAME TABLE `" & item.Label & "` TO `" & item.Value & "`;"
+                        RenameAllDropTableCommand &= "ALTER TABLE `" & item.Label & "` RENAME TO `" & item.Value & "`;"
                     End If
                 Next
             End If
@@ -229,27 +230,31 @@ Partial Public Class FormHome
                     ' SQLite has no statement for changing a column's type, nullability, default
                     ' or key, or for removing a column. Any such difference rebuilds the table
                     ' instead: rename it to old_<name>, create the designed table, copy the rows,
-                    ' then drop the old copy.
-                    Dim pre_pra = "PRAGMA foreign_keys=off;"
+                    ' then drop the old copy. legacy_alter_table keeps the rename from pointing views
+                    ' and other tables' foreign keys at old_<name>, which is dropped at the end.
+                    Dim pre_pra = "PRAGMA foreign_keys=off;PRAGMA legacy_alter_table=ON;"
                     Dim renametable = "ALTER TABLE " & tb.Name & " RENAME TO old_" & tb.Name & ";"
                     Dim create_new_tbl = CreateDbTableSqlite(tb)
                     Dim insall_data = ""
-                    For Each fd In ActiveTBTable.Fields
-                        If fd.FieldName <> "" Then
-                            insall_data &= fd.FieldName & ", "
+                    Dim insall_into = ""
+                    For Each fd In exfd
+                        ' Each designed field that has a column in the existing table is copied by
+                        ' name, a renamed field from its old column. New fields get no value.
+                        Dim fromfd = If(FormManageDb.Renamefieldlist.Contains(fd), fd.OldFieldName, fd.FieldName)
+                        If ActiveTBTable.Fields.Exists(Function(x) x.FieldName = fromfd) Then
+                            insall_into &= fd.FieldName & ", "
+                            insall_data &= fromfd & ", "
                         End If
                     Next
                     ' Trim removes the trailing ", " left after the last column name.
                     insall_data = insall_data.Trim.Trim(",".ToCharArray)
+                    insall_into = insall_into.Trim.Trim(",".ToCharArray)
                     If insall_data <> "" Then
-                        ' The copy lists the existing table's columns and inserts them by
-                        ' position, so it needs the new table to have that many columns in
-                        ' matching order.
-                        Dim insert = "INSERT INTO " & tb.Name & " SELECT " & insall_data & " FROM old_" & tb.Name & ";"
+                        Dim insert = "INSERT INTO " & tb.Name & " (" & insall_into & ") SELECT " & insall_data & " FROM old_" & tb.Name & ";"
                         Dim drop = "DROP TABLE IF EXISTS old_" & tb.Name & ";"
-                        Dim pos_pra = "PRAGMA foreign_keys=on;"
-                        ' The rebuild script is only added when a rebuild was flagged and the
-                        ' existing table has at least one named column.
+                        Dim pos_pra = "PRAGMA legacy_alter_table=OFF;PRAGMA foreign_keys=on;"
+                        ' The rebuild script is only added when a rebuild was flagged and at least
+                        ' one column is copied.
                         If reCreateTbl Then
                             reInsertTbs &= pre_pra & renametable & create_new_tbl & insert & drop & pos_pra
                         End If

@@ -36,9 +36,11 @@ Partial Public Class FormHome
         Dim sql, postqueries As String
         sql = ""
         postqueries = ""
-        If tb.Fields.FindAll(Function(a) a.IsPending = True).Count > 0 Then
+        ' Rows left with an empty name (the editor seeds a new table with blank rows) are skipped,
+        ' as in CreateDbTable.
+        If tb.Fields.FindAll(Function(a) a.IsPending = True And a.FieldName <> "").Count > 0 Then
             sql = "CREATE TABLE `" & tb.Name & "` ("
-            Dim fids As List(Of TableField) = tb.Fields.FindAll(Function(a) a.IsPending = True)
+            Dim fids As List(Of TableField) = tb.Fields.FindAll(Function(a) a.IsPending = True And a.FieldName <> "")
             For Each fd As TableField In fids
                 sql = sql & fd.FieldName & " " & CreateDbTableFieldSqlite(fd) & ","
 
@@ -59,8 +61,10 @@ Partial Public Class FormHome
         Dim fieldtype As String = fd.FieldType.ToUpper.Replace("INT", "INTEGER")
         If fd.AutoIncrement Then fieldtype = "INTEGER"
         sql = sql & " " & fieldtype
-        If fd.Size <> "" Then
-            sql = sql & " "
+        ' The size stays part of the declared type, e.g. "VARCHAR (50)", except on an
+        ' auto-increment column, which SQLite accepts only as a bare INTEGER PRIMARY KEY.
+        If fd.Size <> "" And Not fd.AutoIncrement Then
+            sql = sql & " (" & fd.Size & ") "
         Else
             sql = sql & " "
         End If
@@ -71,12 +75,10 @@ Partial Public Class FormHome
                 sql = sql & " DEFAULT '" & fd.DefaultValue & "'"
             End If
         End If
-        If fd.Null Then
-            If Not fd.Null Then
-                sql = sql & " NOT NULL "
-            Else
-                sql = sql & " NULL "
-            End If
+        If Not fd.Null Then
+            sql = sql & " NOT NULL "
+        Else
+            sql = sql & " NULL "
         End If
         If fd.KeyType = "PRIMARY" Then
             sql = sql & " PRIMARY KEY "

@@ -112,6 +112,12 @@ Partial Public Class FormHome
     Public AppFooterTemplate As String = ""
     Public UtilComponentTemplate As String = ""
     Public ProjectLayoutCodes As New List(Of ProjectLayoutCode)
+    Public AppSettingPath As String = ""
+    Public Const BrowserKeyPath As String = "\Software\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION"
+    Public CustomViewList As New List(Of LabelValue)
+    Private Function fm(p As ProjectMenu) As Boolean
+        Return p.DataTable = ActTable.Name
+    End Function
     Public MenuStylesList As New List(Of String)
     Public FormDesignList As New List(Of String)
     Public UserCssHelperCode As String = ""

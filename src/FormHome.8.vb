@@ -779,7 +779,7 @@ Partial Public Class FormHome
 				_tempv = ReplacePseudoCode(_tempv, "wrapperclass", subcomp.WrapperClass, False, False)
 				' If the table or page name has no match in ActiveTables, the chained lookup
 				' throws. The outer Catch logs it, and this subpage adds no markup.
-				Dim pagecon = ActiveTables.FirstOrDefault(Function(c) c.TableName = subcomp.TableName).ActionPages.FirstOrDefault(Function(c) c.PageName = subcomp.PageName)
+				Dim pagecon = ActiveTables.FirstOrDefault(Function(c) c.Name = subcomp.TableName).ActionPages.FirstOrDefault(Function(c) c.Name = subcomp.PageName)
 				Dim link = subcomp.Link
 				_tempv = ReplacePseudoCode(_tempv, "path", link, False, False)
 

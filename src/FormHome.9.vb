@@ -154,10 +154,10 @@ Partial Class FormHome
             index_result = CodeActions("index_class_controller")
 
 
-            ' Assumes a table marked CreateLoginTable exists while login is configured. Its
+            ' Assumes the LoginTable exists while login is configured. Its
             ' accountedit page and the password field below are also used without a check for
             ' Nothing.
-            Dim tb = ActiveTables.FirstOrDefault(Function(b) b.CreateLoginTable = True)
+            Dim tb = ActiveTables.FirstOrDefault(Function(b) b.Name = LoginRegistrationConfig.LoginTable)
 
 
             If LoginRegistrationConfig.AllowUserToRegister Then
@@ -177,7 +177,7 @@ Partial Class FormHome
                 End If
             End If
             'work on the password verification method
-            Dim passwordfield = LoginRegistrationConfig.RegisterActionPage.FormFields.FirstOrDefault(Function(rx) rx.FieldDBFieldName = LoginRegistrationConfig.PasswordField)
+            Dim passwordfield = LoginRegistrationConfig.RegisterActionPage.FormFields.FirstOrDefault(Function(rx) rx.FieldName = LoginRegistrationConfig.PasswordField)
             ' Any value other than the two named ones is taken as the name of a hash function and
             ' written into the hashfunction placeholder.
             If passwordfield.TextBoxPasswordProperties.PasswordHashing = "PHP_Default" Then
@@ -346,7 +346,7 @@ Partial Class FormHome
         End Try
         Try
             If LoginRegistrationConfig.isConfigured Then
-                code = ReplacePseudoCode(code, "useridfield", ActiveTables.First(Function(x) x.CreateLoginTable = True).PrimaryKey, False, False)
+                code = ReplacePseudoCode(code, "useridfield", ActiveTables.First(Function(x) x.Name = LoginRegistrationConfig.LoginTable).PrimaryKey, False, False)
             End If
         Catch ex As Exception
         End Try
@@ -380,7 +380,7 @@ Partial Class FormHome
         Try
             For Each r As Match In regReplacePseudoHtmlLang.Matches(page)
                 Dim pagephrase = r.Groups.Item(1).Value()
-                Dim phrase = AppLanguagePhrases.FirstOrDefault(Function(ph) ph.ParentPageName = pagephrase)
+                Dim phrase = AppLanguagePhrases.FirstOrDefault(Function(ph) ph.CodeID = pagephrase)
                 If phrase IsNot Nothing Then
                     Dim defaultTranslation = ""
                     If ishtml Then

@@ -349,6 +349,7 @@ Partial Public Class FormHome
                 Dim Fi As New System.IO.DirectoryInfo(tempdir)
                 MenuStylesList.Add(Fi.Name)
             Next
+            MenuStylesList.Sort(StringComparer.Ordinal)
             For Each tempdir In My.Computer.FileSystem.GetDirectories(Path.Combine(SystemTemplateDirectory, "loginformdesign\")).ToList()
                 Dim Fi As New System.IO.DirectoryInfo(tempdir)
                 FormDesignList.Add(Fi.Name)
@@ -393,7 +394,7 @@ Partial Public Class FormHome
             ProjectMenuCollection.Add(New ProjectMenuObject("Navbar Top Left", New List(Of ProjectMenu), False))
             ProjectMenuCollection.Add(New ProjectMenuObject("Navbar Top Right", New List(Of ProjectMenu), True))
             '-----------------------Set ProjectLanguage------------------
-            AppLanguagePhrases = CodeLang.Where(Function(x) (x.LanguageCode = "EN")).FirstOrDefault.Phrases
+            AppLanguagePhrases = CodeLang.Where(Function(x) (x.ID.ToUpper = "EN")).FirstOrDefault.Phrases
             UpdateDatabaseTreeView()
             DatabaseTreeView.SelectedNode = DatabaseTreeView.Nodes(0).Nodes(0)
             FlashFooterMsg("Project Connected Successfully")

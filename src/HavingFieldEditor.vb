@@ -28,7 +28,7 @@ Public Class HavingFieldEditor
         Return value
     End Function
 
-    Public Overrides Function GetEditStyle(context As ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
+    Public Overrides Function GetEditStyle(context As System.ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) Then
             ' Modal puts an ellipsis button in the grid; otherwise the base style applies.
             Return UITypeEditorEditStyle.Modal

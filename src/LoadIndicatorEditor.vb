@@ -3,7 +3,7 @@ Imports System.Drawing.Design
 Imports System.Windows.Forms
 Imports System.Windows.Forms.Design
 ''' <summary>
-''' Modal editor that opens FormPaginationSettings seeded with the current load setting.
+''' Modal editor that opens FormSetPagination seeded with the current load setting.
 ''' </summary>
 Public Class LoadIndicatorEditor
     Inherits UITypeEditor
@@ -16,12 +16,12 @@ Public Class LoadIndicatorEditor
             service = DirectCast(provider.GetService(GetType(IWindowsFormsEditorService)), IWindowsFormsEditorService)
             If (Not service Is Nothing) Then
                 ' Show dialog as a modal dialog box.
-                Dim myFrm As New FormPaginationSettings
-                myFrm.LoadSetting = value ' set the starter value of the property
+                Dim myFrm As New FormSetPagination
+                myFrm.SetValue = value ' set the starter value of the property
 
-                ' Only OK takes myFrm.LoadSetting; any other result keeps the incoming value.
+                ' Only OK takes myFrm.SetValue; any other result keeps the incoming value.
                 If service.ShowDialog(myFrm) = System.Windows.Forms.DialogResult.OK Then
-                    value = myFrm.LoadSetting ' set the new value of the property
+                    value = myFrm.SetValue ' set the new value of the property
                 End If
                 ' If service is null, return default value.
             Else

@@ -116,8 +116,9 @@ Public Class MSSqlDB
                         fdefault = fdefault.Replace("('", "").Replace("')", "")
                         Dim extra As String = Sqlreader.Item(6).ToString
                         ' An IsIdentity value of 1 becomes "auto_increment". Any other value is
-                        ' kept as read.
-                        If extra = 1 Then
+                        ' kept as read, including "" when COLUMNPROPERTY gives NULL (a table outside
+                        ' the default schema); the string compare keeps that from throwing.
+                        If extra = "1" Then
                             extra = "auto_increment"
                         End If
                         Dim key As String = Sqlreader.Item(5).ToString

@@ -5,7 +5,7 @@ Imports System.Drawing.Drawing2D
 Imports System.ComponentModel
 Imports System.Drawing.Design
 ''' <summary>
-''' Edits a SQL text string through FormMenuDatasource's SqlText.
+''' Edits a SQL text string through FormQueryEditor's SqlQuery.
 ''' </summary>
 Public Class MenuDataSourceEditor
     Inherits UITypeEditor
@@ -14,12 +14,12 @@ Public Class MenuDataSourceEditor
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) AndAlso (Not provider Is Nothing) Then
             service = CType(provider.GetService(GetType(System.Windows.Forms.Design.IWindowsFormsEditorService)), System.Windows.Forms.Design.IWindowsFormsEditorService)
             If Not service Is Nothing Then
-                Dim form As New FormMenuDatasource
+                Dim form As New FormQueryEditor
                 ' A non-string value throws on this cast; Nothing passes through.
-                form.SqlText = CType(value, [String])
+                form.SqlQuery = CType(value, [String])
                 ' Only OK replaces the value; any other result keeps the original text.
                 If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
-                    value = form.SqlText
+                    value = form.SqlQuery
                 End If
             Else
                 ' Without an editor service this returns Nothing, not the incoming value.
@@ -29,7 +29,7 @@ Public Class MenuDataSourceEditor
         Return value
     End Function
 
-    Public Overrides Function GetEditStyle(context As ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
+    Public Overrides Function GetEditStyle(context As System.ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) Then
             Return UITypeEditorEditStyle.Modal
         End If

@@ -29,7 +29,7 @@ Public Class MenuItemsEditor
         Return value
     End Function
 
-    Public Overrides Function GetEditStyle(context As ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
+    Public Overrides Function GetEditStyle(context As System.ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) Then
             Return UITypeEditorEditStyle.Modal
         End If

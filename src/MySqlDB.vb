@@ -35,7 +35,7 @@ Public Class MySqlDB
 
         End Try
     End Sub
-    Public Function CreateDatabase(dbname As String)
+    Public Function CreateDatabase(dbname As String) Implements iDB.CreateDatabase
         Dim sql As String = "CREATE DATABASE " & dbname
         Dim xc As New MySqlCommand(sql, DBConnection)
         Return xc.ExecuteNonQuery()
@@ -54,7 +54,7 @@ Public Class MySqlDB
         Return xc.ExecuteNonQuery()
     End Function
 
-    Public Function ShowDatabases()
+    Public Function ShowDatabases() Implements iDB.ShowDatabases
         Try
             Dim sql As String = "SHOW databases"
             Dim xc As New MySqlCommand(sql, DBConnection)
@@ -67,13 +67,13 @@ Public Class MySqlDB
 
     End Function
 
-    Public Function ShowDataBaseTables()
+    Public Function ShowDataBaseTables() Implements iDB.ShowDataBaseTables
         Dim sql As String = "SHOW FULL TABLES"
         Dim xc As New MySqlCommand(sql, DBConnection)
         Return xc.ExecuteReader
     End Function
 
-    Public Function CreateDBViewQuery(Viewname As String, sql As String)
+    Public Function CreateDBViewQuery(Viewname As String, sql As String) Implements iDB.CreateDBViewQuery
         Dim Connection As New MySqlConnection(ConnectionString)
         Connection.Open()
         ' CREATE OR REPLACE lets one call both create a new view and overwrite an existing one.
@@ -108,15 +108,15 @@ Public Class MySqlDB
         Return ResultField
     End Function
 
-    Public Function ExecuteReader(ByVal CommandText As String)
+    Public Function ExecuteReader(ByVal CommandText As String) Implements iDB.ExecuteReader
         Dim xc As New MySqlCommand(CommandText, DBConnection)
         Return xc.ExecuteReader
     End Function
-    Public Function ShowDBViewQuery(Viewname As String)
+    Public Function ShowDBViewQuery(Viewname As String) Implements iDB.ShowDBViewQuery
         Dim xc As New MySqlCommand("SHOW CREATE VIEW " & Viewname, DBConnection)
         Return xc.ExecuteReader()
     End Function
-    Public Function DropDatabseView(ViewName As String)
+    Public Function DropDatabseView(ViewName As String) Implements iDB.DropDatabseView
         Dim c As New MySqlConnection(ConnectionString)
         c.Open()
         Dim cm As String = "Drop View " & ViewName
@@ -126,7 +126,7 @@ Public Class MySqlDB
         Return z
     End Function
 
-    Public Function ExecuteNonReader(ByVal CommandText As String)
+    Public Function ExecuteNonReader(ByVal CommandText As String) Implements iDB.ExecuteNonReader
         Dim dc As New MySqlConnection(ConnectionString)
         dc.Open()
         Dim xc As New MySqlCommand(CommandText, dc)
@@ -134,7 +134,7 @@ Public Class MySqlDB
         dc.Close()
         Return val
     End Function
-    Public Function ListTableFieldValue(comd As String, field As String) As List(Of String)
+    Public Function ListTableFieldValue(comd As String, field As String) As List(Of String) Implements iDB.ListTableFieldValue
         Dim ds As New MySqlConnection(ConnectionString)
         ds.Open()
         Dim vf As New MySqlCommand(comd, ds)

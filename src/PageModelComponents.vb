@@ -30,7 +30,7 @@ Public Class PaginationSettingEditor
         Return value
     End Function
 
-    Public Overrides Function GetEditStyle(context As ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
+    Public Overrides Function GetEditStyle(context As System.ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) Then
             Return UITypeEditorEditStyle.Modal
         End If
@@ -61,7 +61,7 @@ Public Class RecordDeleteSettingEditor
         Return value
     End Function
 
-    Public Overrides Function GetEditStyle(context As ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
+    Public Overrides Function GetEditStyle(context As System.ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) Then
             Return UITypeEditorEditStyle.Modal
         End If
@@ -91,7 +91,7 @@ Public Class SendMailActionEditor
         Return value
     End Function
 
-    Public Overrides Function GetEditStyle(context As ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
+    Public Overrides Function GetEditStyle(context As System.ComponentModel.ITypeDescriptorContext) As Drawing.Design.UITypeEditorEditStyle
         ' Modal gives the grid an ellipsis button; without an instance the base style is returned.
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) Then
             Return UITypeEditorEditStyle.Modal

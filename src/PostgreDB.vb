@@ -21,11 +21,11 @@ Public Class PostgreDB
             MsgBox("No Connection Established Please make Sure That your MySQL Server is Started" & vbCrLf & vbCrLf & "Error Message:" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Could Not Load Database")
         End Try
     End Sub
-    Public Function ShowDBViewQuery(Viewname As String)
+    Public Function ShowDBViewQuery(Viewname As String) Implements iDB.ShowDBViewQuery
         Dim xc As New NpgsqlCommand("SHOW CREATE VIEW " & Viewname, DBConnection)
         Return xc.ExecuteReader()
     End Function
-    Public Function DropDatabseView(ViewName As String)
+    Public Function DropDatabseView(ViewName As String) Implements iDB.DropDatabseView
         Dim c As New NpgsqlConnection(ConnectionString)
         c.Open()
         Dim cm As String = "Drop View " & ViewName
@@ -43,13 +43,13 @@ Public Class PostgreDB
         End Try
     End Sub
 
-    Public Function ShowDatabases()
+    Public Function ShowDatabases() Implements iDB.ShowDatabases
         ' Template databases are left out of the list.
         Dim sql As String = "SELECT datname FROM pg_database WHERE datistemplate = false"
         Dim xc As New NpgsqlCommand(sql, DBConnection)
         Return xc.ExecuteReader()
     End Function
-    Public Function CreateDatabase(DBName As String)
+    Public Function CreateDatabase(DBName As String) Implements iDB.CreateDatabase
         Dim sql As String = "CREATE DATABASE " & DBName
         Dim xc As New NpgsqlCommand(sql, DBConnection)
         Return xc.ExecuteNonQuery()
@@ -66,7 +66,7 @@ Public Class PostgreDB
         Return xc.ExecuteNonQuery()
     End Function
 
-    Public Function ShowDataBaseTables()
+    Public Function ShowDataBaseTables() Implements iDB.ShowDataBaseTables
         ' Only tables and views in the public schema are listed. table_type tells a table ('BASE
         ' TABLE') from a view ('VIEW').
         Dim sql As String = "SELECT table_name,table_type FROM information_schema.tables  WHERE (table_type = 'BASE TABLE' or table_type = 'VIEW') AND (table_schema = 'public')"
@@ -76,9 +76,9 @@ Public Class PostgreDB
     Public Function ExplainTablesFields(Table As DBTable) As List(Of TableField) Implements iDB.ExplainTablesFields
         Dim ResultField As New List(Of TableField)
         Try
-            ' The table name is passed as a parameter. No schema is filtered, so a name found in
-            ' several schemas yields the columns of each.
-            Dim sql As String = "select column_name, data_type,column_default from INFORMATION_SCHEMA.COLUMNS where table_name = @tablename"
+            ' The table name is passed as a parameter. Only the public schema is read, as in
+            ' ShowDataBaseTables, and the columns come in table order.
+            Dim sql As String = "select column_name, data_type,column_default from INFORMATION_SCHEMA.COLUMNS where table_name = @tablename and table_schema = 'public' order by ordinal_position"
             Dim gxc As New NpgsqlCommand(sql, DBConnection)
             gxc.Parameters.AddWithValue("tablename", Table.Name)
             Dim Data As NpgsqlDataReader = gxc.ExecuteReader()
@@ -129,7 +129,7 @@ Public Class PostgreDB
         Return ResultField
     End Function
 
-    Public Function CreateDBViewQuery(Viewname As String, sql As String)
+    Public Function CreateDBViewQuery(Viewname As String, sql As String) Implements iDB.CreateDBViewQuery
         Dim Connection As New NpgsqlConnection(ConnectionString)
         Connection.Open()
         ' The old view is dropped first because PostgreSQL will not replace a view whose columns
@@ -141,17 +141,34 @@ Public Class PostgreDB
         Return result
     End Function
 
-    Public Function ExecuteReader(ByVal CommandText As String)
-        Return Nothing
-
+    Public Function ExecuteReader(ByVal CommandText As String) Implements iDB.ExecuteReader
+        Dim xc As New NpgsqlCommand(CommandText, DBConnection)
+        Return xc.ExecuteReader
     End Function
 
-    Public Function ExecuteNonReader(ByVal CommandText As String)
+    Public Function ExecuteNonReader(ByVal CommandText As String) Implements iDB.ExecuteNonReader
         Dim dc As New NpgsqlConnection(ConnectionString)
         dc.Open()
         Dim xc As New NpgsqlCommand(CommandText, dc)
         Dim val As Integer = xc.ExecuteNonQuery
         dc.Close()
         Return val
+    End Function
+    Public Function ListTableFieldValue(comd As String, field As String) As List(Of String) Implements iDB.ListTableFieldValue
+        Dim ds As New NpgsqlConnection(ConnectionString)
+        ds.Open()
+        Dim vf As New NpgsqlCommand(comd, ds)
+        Dim data As NpgsqlDataReader = vf.ExecuteReader
+        Dim vals As New List(Of String)
+        If data.HasRows Then
+            While data.Read
+                vals.Add(data.GetValue(0).ToString)
+            End While
+            ds.Close()
+            Return vals
+        Else
+            ds.Close()
+            Return Nothing
+        End If
     End Function
 End Class

@@ -34,7 +34,7 @@ Public Class ProjectMenu
     End Sub
 
     ''' <summary>
-    ''' The grid shows the link as "path"; the name has no public accessor and is fixed at
+    ''' The grid shows the link as "path"; the name is read through DataTable and is fixed at
     ''' construction.
     ''' </summary>
     Public Property path As String
@@ -62,6 +62,16 @@ Public Class ProjectMenu
         End Set
         Get
             Return _icon
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' The name given at construction, the table name for a table's menu.
+    ''' </summary>
+    <Browsable(False)>
+    Public ReadOnly Property DataTable As String
+        Get
+            Return _name
         End Get
     End Property
 

@@ -130,6 +130,11 @@ Public Class TableField
     End Property
 
 
+    ''' <summary>
+    ''' True while the field is part of the design that the next SQLite sync writes to the database.
+    ''' </summary>
+    <Browsable(False)>
+    Public Property IsPending As Boolean = True
     Public Property OldFieldName() As String
         Get
             Return Me._OldFieldName

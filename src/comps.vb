@@ -21,7 +21,7 @@ Public Class RangeFieldComponent
 	''' "Component Design", because it sorts categories alphabetically.
 	''' </summary>
 	<System.ComponentModel.Description("Bind the control to a database table field")> _
-	<System.ComponentModel.TypeConverterAttribute(GetType(ActiveDesignPageFieldsList))> _
+	<System.ComponentModel.TypeConverterAttribute(GetType(CurrentDesignPageFieldsList))> _
 	<System.ComponentModel.Category("01. Data Bind")> _
 Public Property FieldName() As String
 		Get
@@ -196,7 +196,7 @@ Public Class MultiChoiceListComponent
 	Dim _field As String = ""
 
 	<System.ComponentModel.Description("Bind the control to a database table field")> _
-	<System.ComponentModel.TypeConverterAttribute(GetType(ActiveDesignPageFieldsList))> _
+	<System.ComponentModel.TypeConverterAttribute(GetType(CurrentDesignPageFieldsList))> _
 	<System.ComponentModel.Category("01. Data Bind")> _
 	Public Property FieldName() As String
 		Get
@@ -266,7 +266,7 @@ Public Class SingleChoiceListComponent
 	Dim _field As String = ""
 
 	<System.ComponentModel.Description("Bind the control to a database table field")> _
-	<System.ComponentModel.TypeConverterAttribute(GetType(ActiveDesignPageFieldsList))> _
+	<System.ComponentModel.TypeConverterAttribute(GetType(CurrentDesignPageFieldsList))> _
 	<System.ComponentModel.Category("01. Data Bind")> _
 	Public Property FieldName() As String
 		Get
@@ -314,7 +314,7 @@ Public Class SingleChoiceListComponent
 	Public Property ButtonGroupVertical() As Boolean = False
 
 	<System.ComponentModel.Browsable(False)> _
-	<System.ComponentModel.TypeConverterAttribute(GetType(ActiveDesignPageFieldsList))> _
+	<System.ComponentModel.TypeConverterAttribute(GetType(CurrentDesignPageFieldsList))> _
 	<System.ComponentModel.Category("01. Data Bind")> _
 	<System.ComponentModel.Description("Bind the control to a database table field")> _
 	Public Property TableName As String = ""
@@ -337,7 +337,7 @@ Public Class DropDownMenuListComponent
 	Dim _field As String = ""
 
 	<System.ComponentModel.Description("Bind the control to a database table field")> _
-	<System.ComponentModel.TypeConverterAttribute(GetType(ActiveDesignPageFieldsList))> _
+	<System.ComponentModel.TypeConverterAttribute(GetType(CurrentDesignPageFieldsList))> _
 	<System.ComponentModel.Category("01. Data Bind")> _
 	Public Property FieldName() As String
 		Get
@@ -416,7 +416,7 @@ Public Class NavMenuListComponent
 	Dim _field As String = ""
 
 	<System.ComponentModel.Description("Bind the control to a database table field")> _
-	<System.ComponentModel.TypeConverterAttribute(GetType(ActiveDesignPageFieldsList))> _
+	<System.ComponentModel.TypeConverterAttribute(GetType(CurrentDesignPageFieldsList))> _
 	<System.ComponentModel.Category("01. Data Bind")> _
 	Public Property FieldName() As String
 		Get

@@ -19,6 +19,15 @@
     Public PageType As String
     Public MeProp As ActionViewField
 
+    Sub New(ByVal parent As ActionViewField)
+        MeProp = parent
+        _viewtag = FormHome.ViewTagList(0)
+        PlainTextProperties = New FieldDisplayListTagTextProp(Me)
+        ImageTagProperties = New FieldDisplayListTagImageProp(Me)
+        CustomTagProperties = New FieldDisplayListTagCustomProp(Me)
+        NoneTagProperties = New FieldDisplayNoneTagCustomProp(Me)
+    End Sub
+
     ''' <summary>
     ''' These wrappers are not created here. When a wrapper is built on this instance, its
     ''' Parent points back here and this field may point to the wrapper, giving a cycle. Binary

@@ -1,0 +1,3 @@
+<footer class="footer p-3 text-center">
+	<?php echo SITE_NAME; ?>
+</footer>

@@ -1,0 +1,3 @@
+// Shared Vue components of the generated app.
+__vuetrumbowygcomponent
+__vueflatpickrcomponent

@@ -1,0 +1,7 @@
+<?php
+/**
+ * View helpers of the generated app.
+ */
+class Html
+{
+}

@@ -1,0 +1,109 @@
+Imports System.Collections.Concurrent
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's own forms on one UI thread, as the program does, and answers the modal
+''' dialogs and message boxes that its code opens: each one is recorded in Shown and closed with
+''' the next answer from Answers (OK when none is queued).
+''' </summary>
+Public Module ProgramHost
+    Public ReadOnly Shown As New ConcurrentQueue(Of String)
+    Public ReadOnly Answers As New ConcurrentQueue(Of DialogResult)
+    Public DialogHandler As Func(Of Form, Boolean)
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private UiThread As Thread
+    Private Started As Boolean = False
+
+    Private Sub Start()
+        If Started Then Return
+        Started = True
+        Dim ready As New ManualResetEventSlim(False)
+        UiThread = New Thread(Sub()
+                                  Dim closer As New Windows.Forms.Timer With {.Interval = 150}
+                                  AddHandler closer.Tick, AddressOf CloseDialogs
+                                  closer.Start()
+                                  ready.Set()
+                                  For Each a In Work.GetConsumingEnumerable()
+                                      a()
+                                  Next
+                              End Sub)
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.IsBackground = True
+        UiThread.Start()
+        ready.Wait()
+    End Sub
+
+    Private Sub CloseDialogs(sender As Object, e As EventArgs)
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.Modal AndAlso f.Visible Then
+                Dim texts = String.Join(" | ", AllTexts(f).Where(Function(t) t <> ""))
+                Shown.Enqueue(f.GetType().Name & ": " & f.Text & " | " & texts)
+                If DialogHandler IsNot Nothing AndAlso DialogHandler(f) Then Continue For
+                Dim answer As DialogResult = DialogResult.OK
+                If Not Answers.TryDequeue(answer) Then answer = DialogResult.OK
+                f.DialogResult = answer
+            End If
+        Next
+    End Sub
+
+    Private Iterator Function AllTexts(c As Control) As IEnumerable(Of String)
+        For Each child As Control In c.Controls
+            Yield child.Text
+            For Each t In AllTexts(child)
+                Yield t
+            Next
+        Next
+    End Function
+
+    ''' <summary>Runs the action on the UI thread and waits for it; its exception is thrown here.</summary>
+    Public Sub OnUi(action As Action)
+        Start()
+        Dim failure As Exception = Nothing
+        Using done As New ManualResetEventSlim(False)
+            Work.Add(Sub()
+                         Try
+                             action()
+                             Application.DoEvents()
+                         Catch ex As Exception
+                             failure = ex
+                         Finally
+                             done.Set()
+                         End Try
+                     End Sub)
+            If Not done.Wait(TimeSpan.FromMinutes(3)) Then Throw New TimeoutException("UI action did not finish: " & String.Join(" / ", Shown))
+        End Using
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    Public Function OnUi(Of T)(f As Func(Of T)) As T
+        Dim result As T
+        OnUi(Sub() result = f())
+        Return result
+    End Function
+
+    ''' <summary>Empties the record of shown dialogs and returns what it held.</summary>
+    Public Function TakeShown() As List(Of String)
+        Dim list As New List(Of String)
+        Dim s As String = Nothing
+        While Shown.TryDequeue(s)
+            list.Add(s)
+        End While
+        Return list
+    End Function
+
+    ''' <summary>Disposes every form the program made, then runs the finalizers while the display is there.</summary>
+    Public Sub Shutdown()
+        OnUi(Sub()
+                 Dim forms = VueRad.My.MyProject.Forms
+                 For Each field In forms.GetType().GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic)
+                     Dim f = TryCast(field.GetValue(forms), Form)
+                     If f IsNot Nothing AndAlso Not f.IsDisposed Then f.Dispose()
+                 Next
+                 For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                     f.Dispose()
+                 Next
+                 GC.Collect()
+                 GC.WaitForPendingFinalizers()
+             End Sub)
+    End Sub
+End Module
