@@ -91,6 +91,48 @@ Public Module ProgramHost
         Return list
     End Function
 
+    ''' <summary>The main window, started once the way the program starts it (its trial notice answered).</summary>
+    Public Function Home() As VueRad.FormHome
+        Return OnUi(Function()
+                        Dim f = VueRad.My.MyProject.Forms.FormHome
+                        If Not f.Visible Then f.Show()
+                        Return f
+                    End Function)
+    End Function
+
+    ''' <summary>
+    ''' Makes a new project through the new-project dialog, as a user fills it in: kind is MYSQL,
+    ''' POSTGRE or SQLITE; database is the database name, or the SQLite file's path. Returns the main window.
+    ''' </summary>
+    Public Function NewProject(kind As String, database As String, Optional projectDir As String = Nothing) As VueRad.FormHome
+        Dim main = Home()
+        If projectDir Is Nothing Then projectDir = Path.Combine(Path.GetTempPath(), "vr-project-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        OnUi(Sub()
+                 Dim f = VueRad.My.MyProject.Forms.FormNewProject
+                 f.Show()
+                 Select Case kind
+                     Case "MYSQL" : f.OptionMysql.Checked = True
+                     Case "POSTGRE" : f.Optionpostgre.Checked = True
+                     Case Else : f.OptionSqlite.Checked = True
+                 End Select
+                 f.TxtProjectName.Text = "shop"
+                 f.TxtProjectLocation.Text = projectDir
+                 If kind = "SQLITE" Then
+                     f.TxtSqliteFile.Text = database
+                 Else
+                     Dim server = If(kind = "MYSQL", TestDatabases.MySqlServer, TestDatabases.PostgreServer)
+                     Dim parts = server.Split(";"c).Where(Function(p) p.Contains("=")).ToDictionary(Function(p) p.Split("="c)(0).ToLower(), Function(p) p.Split("="c)(1))
+                     f.TxtDBServer.Text = parts("server")
+                     f.TxtPort.Text = parts("port")
+                     f.TxtDbUsername.Text = If(parts.ContainsKey("uid"), parts("uid"), parts("user id"))
+                     f.TxtDbPaasword.Text = If(parts.ContainsKey("pwd"), parts("pwd"), parts("password"))
+                     f.TxtDatabaseName.Text = database
+                 End If
+                 f.Button1.PerformClick()
+             End Sub)
+        Return main
+    End Function
+
     ''' <summary>Disposes every form the program made, then runs the finalizers while the display is there.</summary>
     Public Sub Shutdown()
         OnUi(Sub()
