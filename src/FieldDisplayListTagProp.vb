@@ -18,6 +18,7 @@ Public Class FieldDisplayListTagProp
     Sub New(ByVal parent As ActionListField)
         MeProp = parent
         _listtag = FormHome.ViewTagList(0)
+        _displaylabel = MakeTextReadable(parent.FieldName)
         PlainTextProperties = New FieldDisplayListTagTextProp(Me)
         ImageTagProperties = New FieldDisplayListTagImageProp(Me)
         CustomTagProperties = New FieldDisplayListTagCustomProp(Me)

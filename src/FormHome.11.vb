@@ -91,7 +91,7 @@ Partial Public Class FormHome
             ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "dbhost", ProjectDatabaseServer, False, False)
         End If
 
-        ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "dbport", SystemConfig.DatabasePort, False, False)
+        ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "dbport", ProjectDatabasePort, False, False)
         ' Lowercasing comes first so the replacements match any case. "MSSQL" becomes "sqlsrv",
         ' and "postgre" inside the name becomes "pgsql".
         ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "dbtype", SystemConfig.DatabaseType.ToLower().Replace("postgre", "pgsql").Replace("mssql", "sqlsrv"), False, False)

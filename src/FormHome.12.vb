@@ -1258,7 +1258,7 @@ nextactioncode:
                         ElseIf viewfield.ListTagProperty.PageLink = "--CurrentRecordDetail--" Then
                             pagelinkcode = "'/" & viewfield.FieldTable.Name.ToLower & "/view/0'"
                         Else
-                            pagelinkcode = viewfield.ListTagProperty.PageLink.Replace("--CurrentRecordDetail--", "")
+                            pagelinkcode = If(viewfield.ListTagProperty.PageLink, "").Replace("--CurrentRecordDetail--", "")
                             ' Custom links are quoted and given a leading slash unless they
                             ' contain both quote kinds. "products/list" becomes '/products/list',
                             ' and an empty link becomes '/'.

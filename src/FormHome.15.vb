@@ -502,6 +502,8 @@ Partial Public Class FormHome
                 ' Tables that generate pages show the page grid; other tables show the table grid
                 ' alone with the fields panel collapsed.
                 If ActTable.GeneratePage Then
+                    SplitContainertableandfields.Panel2Collapsed = False
+                    SplitContainertableandfields.Panel1Collapsed = True
                     UpdateActionPageDatSource()
                 Else
                     SetActiveTableGridView()

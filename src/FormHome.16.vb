@@ -448,7 +448,7 @@ Partial Public Class FormHome
     Public Sub UpdatePageComponentProperty()
         Dim comp As PageComponent = ActiveComp.Component
         Dim tfp As ActionPage = (From tb In ActiveTables
-                                  Where tb.Name = comp.TableName).FirstOrDefault().ActionPages.FirstOrDefault(Function(f) f.Name = comp.SubPage)
+                                  Where tb.Name.ToLower = comp.TableName).FirstOrDefault().ActionPages.FirstOrDefault(Function(f) f.Name.ToLower = comp.PageName)
         Dim compType As String = tfp.Type.ToLower()
         ActivePageFieldsList.Clear()
         ' The leading "" gives the field choices a blank entry.

@@ -21,9 +21,9 @@ Partial Class FormHome
             ' row is the active target.
             colNum = "col-md-6"
 
-            ' Map nodes are matched by tag prefix before the level check, so a map tag at any
+            ' Map nodes are matched by text tag prefix before the level check, so a map tag at any
             ' depth creates a map.
-            If node.Tag.StartsWith("GoogleMap") Then
+            If TypeOf node.Tag Is String AndAlso node.Tag.StartsWith("GoogleMap") Then
 
                 Dim gMap As String = node.Tag
                 Dim ngMap As New GoogleMap

@@ -413,7 +413,7 @@ Partial Public Class FormHome
     ''' longer placeholder that starts with pcode is hit as well, e.g. "num" with 1 turns "__number"
     ''' into "1ber".
     ''' </summary>
-    Public Function ReplacePseudoCode(code As String, pcode As String, Optional pvalue As String = "", Optional hasattr As Boolean = True, Optional replacequote As Boolean = False) As String
+    Public Function ReplacePseudoCode(code As String, pcode As String, Optional pvalue As String = "", Optional hasattr As Boolean = False, Optional replacequote As Boolean = False) As String
         If Not hasattr Then
             If replacequote Then
                 code = code.Replace("__" & pcode & "=""""", pvalue)

@@ -27,6 +27,8 @@ Partial Class FormHome
             Dim propertyDescriptor As PropertyDescriptor = TypeDescriptor.GetProperties(GetType(T))(strPropertyName)
             Dim attributes As BrowsableAttribute = propertyDescriptor.Attributes(GetType(BrowsableAttribute))
             Dim isBrowsableField As FieldInfo = attributes.[GetType]().GetField("Browsable", BindingFlags.Instance Or BindingFlags.IgnoreCase Or BindingFlags.NonPublic)
+            ' Mono keeps the value in the auto-property's backing field.
+            If isBrowsableField Is Nothing Then isBrowsableField = attributes.[GetType]().GetField("<Browsable>k__BackingField", BindingFlags.Instance Or BindingFlags.NonPublic)
             isBrowsableField.SetValue(attributes, bIsBrowsable)
         Catch ex As Exception
             MsgBox(ex.Message & " : Error Caused By SetBrowsableProperty")

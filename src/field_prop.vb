@@ -22,6 +22,7 @@
     Sub New(ByVal parent As ActionViewField)
         MeProp = parent
         _viewtag = FormHome.ViewTagList(0)
+        _displaylabel = MakeTextReadable(parent.FieldName)
         PlainTextProperties = New FieldDisplayListTagTextProp(Me)
         ImageTagProperties = New FieldDisplayListTagImageProp(Me)
         CustomTagProperties = New FieldDisplayListTagCustomProp(Me)

@@ -3,6 +3,10 @@
 <head>
 	<meta charset="<?php echo PAGE_ENCODING; ?>">
 	<meta name="viewport" content="<?php echo META_VIEWPORT; ?>">
+	<meta name="theme-color" content="<?php echo META_THEME_COLOR; ?>">
+	<meta name="author" content="<?php echo htmlspecialchars(META_AUTHOR); ?>">
+	<meta name="description" content="<?php echo htmlspecialchars(META_DESCRIPTION); ?>">
+	<meta name="keywords" content="<?php echo htmlspecialchars(META_KEYWORDS); ?>">
 	<title><?php echo SITE_NAME; ?></title>
 	<link rel="icon" href="assets/images/<?php echo SITE_FAVICON; ?>">
 	<link rel="stylesheet" href="assets/css/__pagefontcss.css">
@@ -19,9 +23,25 @@
 		<?php include "app/views/partials/components/appheader.php"; ?>
 		__activeuserinit
 		__checkactiveuser
+		<div v-if="flashMsg" class="alert alert-success flash-msg">{{ flashMsg }}</div>
 		<router-view></router-view>
 		__includepagefooter
 	</div>
+	<script>
+		var appBaseUrl = '<?php echo set_url(''); ?>';
+		var defaultPageLimit = <?php echo intval(MAX_RECORD_COUNT); ?>;
+	</script>
+	__vuescript
+	__veevalidatelang
+	__themejsinclude
+	__htmleditorpluginjs
+	__datepluginjs
+	__selectizepluginjs
+	__fileuploadpluginjs
+	__chartsplugin
+	__googlemapscript
+	__imagepreviewpluginjs
+	<script src="assets/js/vue-script.js"></script>
 	<?php
 	$components = array(
 		__allcomponentfilename
@@ -34,17 +54,6 @@
 	__dashboards
 	include "app/views/partials/components/utils.php";
 	?>
-	__vuescript
-	__veevalidatelang
-	__themejsinclude
-	__htmleditorpluginjs
-	__datepluginjs
-	__selectizepluginjs
-	__fileuploadpluginjs
-	__chartsplugin
-	__googlemapscript
-	__imagepreviewpluginjs
-	<script src="assets/js/vue-script.js"></script>
 	<script>
 		var veeValidateLocale = '__veevalidatelocaleid';
 		var navbarClass = '__navbarclass';
@@ -56,6 +65,7 @@
 		__fileuploadplugininit
 		__googlemapinitscript
 		__allvuecomponenttemplate
+		startApp(routes);
 	</script>
 </body>
 </html>
