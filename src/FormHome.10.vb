@@ -175,6 +175,7 @@ Partial Public Class FormHome
         End If
         AllPageMenuList = ""
         For Each TB As DBTable In Me.ActiveTables
+            If Not TB.GeneratePage Then Continue For
             ' Each table's pages go in a lower-cased, sanitized folder named after the table.
             Dim ViewFolder As String = AppFunc.SanitizeStringVariable(TB.Name, "_").ToLower
             For Each ap As ActionPage In TB.ActionPages

@@ -50,12 +50,12 @@ Partial Public Class FormHome
         Me.AppHeaderTemplate = Me.regReplacePseudoCode.Replace(Me.AppHeaderTemplate, "")
         Me.AppHeaderTemplate = Me.ReplacePagePseudoIcons(Me.AppHeaderTemplate)
         Me.AppHeaderTemplate = Me.ReplacePagePseudoHTMLLanguage(Me.AppHeaderTemplate, True)
-        Me.AppFooterTemplate = Me.regReplacePseudoCode.Replace(Me.AppFooterTemplate, "")
         Me.AppFooterTemplate = Me.ReplacePagePseudoIcons(Me.AppFooterTemplate)
         Me.AppFooterTemplate = Me.ReplacePagePseudoHTMLLanguage(Me.AppFooterTemplate, True)
 
+        ' The language chooser goes in before the footer's placeholders are stripped below.
         If SystemConfig.EnableMultiLanguage Then
-            ReplacePseudoCode(AppFooterTemplate, "applanguagechange", CodeViews("applanguagechange"), False, False)
+            AppFooterTemplate = ReplacePseudoCode(AppFooterTemplate, "applanguagechange", CodeViews("applanguagechange"), False, False)
         End If
 
         Me.AppFooterTemplate = Me.regReplacePseudoCode.Replace(Me.AppFooterTemplate, "")
@@ -86,30 +86,27 @@ Partial Public Class FormHome
 
         Dim strl As String
 
-        ' The language file is named after the lowercased default language. For example, "English"
-        ' is written as languages/english.ini.
+        ' One language file per language of CodeLang, named after the lowercased language name.
+        ' For example, "English" is written as languages/english.ini. Every file holds every key;
+        ' a key that is one of the language's phrases gets that language's text, any other key
+        ' the default text.
         If SystemConfig.EnableMultiLanguage Then
-            strl = ""
-            If LoginRegistrationConfig.isConfigured Then
+            For Each lang As AppLanguage In CodeLang
+                strl = ""
                 ' Keys are sorted by label, so the ini file comes out in the same order on every
                 ' publish. With login configured, the PWORD_ prefix is stripped: "PWORD_Username"
                 ' becomes the line username = "value". Without login, those keys are left out
                 ' entirely.
                 For Each keyrans As LabelValue In (From c As LabelValue In AllLangKeys Order By c.Label).ToList
-                    strl = strl & keyrans.Label.Replace("PWORD_", "").ToLower & " = " & Chr(34) & keyrans.Value & Chr(34) & vbCrLf & vbCrLf
-
-                Next
-            Else
-                For Each keyrans As LabelValue In (From c As LabelValue In AllLangKeys Order By c.Label).ToList
-                    If Not keyrans.Label.StartsWith("PWORD_") Then
-                        strl = strl & keyrans.Label.ToLower & " = " & Chr(34) & keyrans.Value & Chr(34) & vbCrLf & vbCrLf
+                    If LoginRegistrationConfig.isConfigured Or Not keyrans.Label.StartsWith("PWORD_") Then
+                        Dim langphrase = lang.Phrases.FirstOrDefault(Function(ph) ph.Name = keyrans.Label)
+                        strl = strl & keyrans.Label.Replace("PWORD_", "").ToLower & " = " & Chr(34) & If(langphrase Is Nothing, keyrans.Value, langphrase.Phrase) & Chr(34) & vbCrLf & vbCrLf
                     End If
-
                 Next
-            End If
 
-            'create the language file
-            WriteProjectFile(Me.ProjectDir & "languages/" & SystemConfig.DefaultLanguage.ToLower & ".ini", strl)
+                'create the language file
+                WriteProjectFile(Me.ProjectDir & "languages/" & lang.Name.ToLower & ".ini", strl)
+            Next
         End If
 
         ' Each plugin block only fills placeholders when its flag is set. The html editor and date

@@ -26,10 +26,11 @@ Partial Public Class FormHome
         IndexPageSections.Add(asection)
 
 
-        ' Interface texts are rewritten from the phrase table only when the saved language differs
-        ' from the system one, and any values already in these settings are overwritten. Storing
-        ' the new language and saving makes later connects skip this block.
-        If AppSettings.DefaultLanguage <> SystemConfig.DefaultLanguage Then
+        ' Interface texts are rewritten from the phrase table when the saved language differs
+        ' from the system one, or when they are still empty (AppSettings is first made in
+        ' FormHome_Load before the phrases are loaded). Any values already in these settings are
+        ' overwritten. Storing the new language and saving makes later connects skip this block.
+        If AppSettings.DefaultLanguage <> SystemConfig.DefaultLanguage OrElse String.IsNullOrEmpty(AppSettings.AddPageSubmitButtonText) Then
             AppSettings.AddPageSubmitButtonText = GetPhraseText("BTN_submit")
             AppSettings.EditPageSubmitButtonText = GetPhraseText("BTN_update")
             AppSettings.ExportButtonText = GetPhraseText("BTN_export")

@@ -151,7 +151,8 @@ Partial Public Class FormHome
 							Next
 						End If
 
-						If hadactioncompnent = False Then
+						' Only wizard steps get the next button.
+						If isfromwizard And hadactioncompnent = False Then
 							nextbutton = CStr(CodeViews("wizardnextbtn"))
 						End If
 
@@ -168,12 +169,12 @@ Partial Public Class FormHome
 								End If
 								cprop &= " submitbuttontext=""" & _t.NextButtonText & """"
 							End If
-							' The next button is appended after every component of a step, not
-							' once per step. A wizard step with three components renders three
-							' buttons. Steps holding an add or edit subpage get none.
-							Dim pcontent = SetAllPageContent(_c, isfromwizard, cprop) & nextbutton
+							Dim pcontent = SetAllPageContent(_c, isfromwizard, cprop)
 							pagecontent &= pcontent
 						Next
+						' The next button follows the step's components, once per step. Steps
+						' holding an add or edit subpage get none.
+						pagecontent &= nextbutton
 						pagecontainer = ReplacePseudoCode(pagecontainer, "modalbuttontext", _t.ModalButtonText, False, False)
 						pagecontainer = ReplacePseudoCode(pagecontainer, "buttontext", _t.ButtonText, False, False)
 						pagecontainer = ReplacePseudoCode(pagecontainer, "buttonclass", _t.ModalButtonClass, False, False)
@@ -779,7 +780,7 @@ Partial Public Class FormHome
 				_tempv = ReplacePseudoCode(_tempv, "wrapperclass", subcomp.WrapperClass, False, False)
 				' If the table or page name has no match in ActiveTables, the chained lookup
 				' throws. The outer Catch logs it, and this subpage adds no markup.
-				Dim pagecon = ActiveTables.FirstOrDefault(Function(c) c.Name = subcomp.TableName).ActionPages.FirstOrDefault(Function(c) c.Name = subcomp.PageName)
+				Dim pagecon = ActiveTables.FirstOrDefault(Function(c) c.Name.ToLower = subcomp.TableName.ToLower).ActionPages.FirstOrDefault(Function(c) c.Name.ToLower = subcomp.PageName.ToLower)
 				Dim link = subcomp.Link
 				_tempv = ReplacePseudoCode(_tempv, "path", link, False, False)
 

@@ -197,7 +197,7 @@ Partial Class FormHome
             ''update the edit function for accounts
             'edit account
             'updates the editaccount function 
-            Dim oneaccountpage As ActionPage = tb.ActionPages.FirstOrDefault(Function(px) px.Name = "accountedit")
+            Dim oneaccountpage As ActionPage = tb.ActionPages.FirstOrDefault(Function(px) px.Name.ToLower = "accountedit")
             'rename the edit function
 
             Dim editaccountfunction As String = oneaccountpage.ControllerCode
@@ -289,6 +289,7 @@ Partial Class FormHome
 
 
         For Each tbcm In ActiveTables
+            If Not tbcm.GeneratePage Then Continue For
             local_class_code = generateClassCode(tbcm)
             local_class_code = ReplacePseudoCode(local_class_code, "controllertype", controllerType, False, False)
             local_class_code = ReplacePagePseudoHTMLLanguage(local_class_code, False)

@@ -60,7 +60,7 @@ Public Class FormNewProject
                     FormHome.ProjectName = TxtProjectName.Text
                     ' Trailing slashes are stripped and then exactly one backslash is added, so
                     ' "C:\site\" and "C:\site" both give "C:\site\".
-                    FormHome.ProjectDir = TxtProjectLocation.Text.Trim("/").Trim("\") & "\"
+                    FormHome.ProjectDir = TxtProjectLocation.Text.TrimEnd("/"c, "\"c) & "\"
 
                     ' For SQLite the stored connection string is the file path itself, not the
                     ' "Data Source=" string built by SetConnectionString.
@@ -69,7 +69,7 @@ Public Class FormNewProject
                     FormHome.SystemConfig.SystemLocation = FormHome.ProjectDir
                     ' The stored name is relative to the project folder and uses forward slashes.
                     ' "C:\site\db\app.sqlite" with location "C:\site" gives "db/app.sqlite".
-                    FormHome.ProjectDatabaseName = dbfile.Replace(TxtProjectLocation.Text, "").Trim("/").Trim("\").Replace("\", "/")
+                    FormHome.ProjectDatabaseName = dbfile.Replace(TxtProjectLocation.Text.Replace("/", "\"), "").Trim("/").Trim("\").Replace("\", "/")
                     FormHome.ProjectDatabaseConnectionString = FormHome.SystemConfig.ConnectionString
                     FormHome.SystemConfig.SiteAddr = TxtSiteAddr.Text
                     FormHome.SystemConfig.IconPack = SelectedIcon
@@ -103,7 +103,7 @@ Public Class FormNewProject
                     FormHome.ProjectDatabaseUserPassword = TxtDbPaasword.Text
                     FormHome.ProjectDatabasePort = TxtPort.Text
                     FormHome.ProjectName = TxtProjectName.Text
-                    FormHome.ProjectDir = TxtProjectLocation.Text.Trim("/").Trim("\") & "\"
+                    FormHome.ProjectDir = TxtProjectLocation.Text.TrimEnd("/"c, "\"c) & "\"
                     FormHome.SystemConfig.ConnectionString = dbconstr
                     FormHome.ProjectDatabaseConnectionString = FormHome.SystemConfig.ConnectionString
                     FormHome.SystemConfig.IconPack = SelectedIcon

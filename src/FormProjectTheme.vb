@@ -24,7 +24,9 @@ Public Class FormProjectTheme
     End Sub
 
     Private Sub updatepreview()
-        ' The preview page must already contain an element with id "selectedtheme".
+        ' The preview page must already contain an element with id "selectedtheme". Without a
+        ' browser engine (as under Mono) no page is loaded and there is nothing to preview.
+        If WebBrowser1.Document Is Nothing Then Return
         WebBrowser1.Document.GetElementById("selectedtheme").SetAttribute("href", seltheme.CssPath)
     End Sub
 
@@ -66,6 +68,7 @@ Public Class FormProjectTheme
         ' For example, Primary with light text gives "navbar navbar-expand-lg  fixed-top
         ' bg-primary navbar-dark".
         NavbarClass = "navbar navbar-expand-lg  fixed-top " + NavbarClass
+        If WebBrowser1.Document Is Nothing Then Return
         WebBrowser1.Document.GetElementById("navbar").SetAttribute("classname", NavbarClass)
 
     End Sub

@@ -8,13 +8,20 @@ foreach (array('USER_ID', 'USER_NAME', 'USER_ROLE', 'USER_PHOTO', 'USER_EMAIL') 
 	}
 }
 
-/** Phrases of languages/<DEFAULT_LANGUAGE>.ini (written when multi-language is on). */
+/** The language of the session (chosen with index/setlanguage/<name>) or DEFAULT_LANGUAGE. */
+function current_language()
+{
+	$lang = (isset($_SESSION[APP_ID . 'language']) ? $_SESSION[APP_ID . 'language'] : '');
+	return ($lang !== '' && is_file(ROOT . 'languages/' . $lang . '.ini') ? $lang : strtolower(DEFAULT_LANGUAGE));
+}
+
+/** Phrases of languages/<current_language()>.ini (one file per language, written when multi-language is on). */
 function get_lang($key)
 {
 	static $phrases = null;
 	if ($phrases === null) {
 		$phrases = array();
-		$file = ROOT . 'languages/' . strtolower(DEFAULT_LANGUAGE) . '.ini';
+		$file = ROOT . 'languages/' . current_language() . '.ini';
 		if (is_file($file)) {
 			$phrases = parse_ini_file($file, false, INI_SCANNER_RAW);
 		}
@@ -50,6 +57,23 @@ function date_now()
 function time_now()
 {
 	return date('H:i:s');
+}
+
+/** The request token that check_csrf() (system/BaseController.php) compares. */
+function csrf_token()
+{
+	if (empty($_SESSION['csrf_token'])) {
+		$_SESSION['csrf_token'] = bin2hex(random_bytes(16));
+	}
+	return $_SESSION['csrf_token'];
+}
+
+/** A full address of the app (for links in mails), e.g. http://host/app/index/verifyemail/x. */
+function site_url($path = '')
+{
+	$scheme = ((!empty($_SERVER['HTTPS']) && $_SERVER['HTTPS'] != 'off') ? 'https' : 'http');
+	$host = (isset($_SERVER['HTTP_HOST']) ? $_SERVER['HTTP_HOST'] : 'localhost');
+	return $scheme . '://' . $host . set_url($path);
 }
 
 function set_url($path = '')

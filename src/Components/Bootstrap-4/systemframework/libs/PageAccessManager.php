@@ -16,7 +16,8 @@ class PageAccessManager
 		}
 		$parts = explode('/', $page_path . '/');
 		$table = $parts[0];
-		$page = ($parts[1] == 'index' ? 'list' : $parts[1]);
+		// The list page's own functions (index, import_data) count as the list page.
+		$page = (in_array($parts[1], array('index', 'import_data')) ? 'list' : $parts[1]);
 		if (!isset($permissions[$table]) && in_array($table, array('index', 'home', 'account', 'components', 'report'))) {
 			return true;
 		}

@@ -8,6 +8,6 @@
 <div id="sidebar" class="sidenav sidenav-__sidenavfixedpos bg-__sidenavbarbgvariant navbar-__sidenavbartextcolor">
 	__ifloginconditionopen
 	__userprofileincludestatement
-	__ifloginconditionclose
 	__menuincludestatementnavbarsideleft
+	__ifloginconditionclose
 </div>

@@ -1,7 +1,7 @@
 <nav id="topnav" class="navbar navbar-expand-lg fixed-top navbar-__navbartype bg-__navbarbgvariant navbar-__navbartextcolor">
 	<a class="navbar-brand" href="./"><?php echo SITE_NAME; ?></a>
-	__menuincludestatementnavbartopleft
 	__ifloginconditionopen
+	__menuincludestatementnavbartopleft
 	__menuincludestatementnavbartopright
 	__usermenuincludestatement
 	__ifloginconditionclose

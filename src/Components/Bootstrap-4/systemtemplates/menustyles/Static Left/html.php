@@ -2,6 +2,6 @@
 	<a class="navbar-brand" href="./"><?php echo SITE_NAME; ?></a>
 	__ifloginconditionopen
 	__userprofileincludestatement
-	__ifloginconditionclose
 	__menuincludestatementnavbarsideleft
+	__ifloginconditionclose
 </div>

@@ -21,15 +21,15 @@
 <body id="__pagebodyid">
 	<div id="app">
 		<?php include "app/views/partials/components/appheader.php"; ?>
-		__activeuserinit
-		__checkactiveuser
 		<div v-if="flashMsg" class="alert alert-success flash-msg">{{ flashMsg }}</div>
-		<router-view></router-view>
+		__checkactiveuser
 		__includepagefooter
 	</div>
 	<script>
 		var appBaseUrl = '<?php echo set_url(''); ?>';
 		var defaultPageLimit = <?php echo intval(MAX_RECORD_COUNT); ?>;
+		var csrfToken = '<?php echo csrf_token(); ?>';
+		__activeuserinit
 	</script>
 	__vuescript
 	__veevalidatelang

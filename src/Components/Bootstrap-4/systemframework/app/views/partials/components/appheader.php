@@ -1,8 +1,7 @@
 <?php
 __allmenulist
 ?>
-<div id="appheader" data-submenu="__navbartype">
+<div id="appheader" data-submenu="__navbartype" __submenustylelisttag>
 	__allpagemenulist
-	__submenustylelisttag
 	__menuhtmlcontent
 </div>
