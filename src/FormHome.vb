@@ -283,6 +283,7 @@ Partial Public Class FormHome
             End If
         Catch ex As Exception
             MsgBox("Something went wrong. Please Visit https://studio-tools.example for more info" & vbNewLine & vbNewLine & ex.Message, MsgBoxStyle.Critical, "Trial Software Failed to Start")
+            CloseApp = True
         End Try
     End Sub
 

@@ -102,10 +102,14 @@ Public Module ProgramHost
 
     ''' <summary>
     ''' Makes a new project through the new-project dialog, as a user fills it in: kind is MYSQL,
-    ''' POSTGRE or SQLITE; database is the database name, or the SQLite file's path. Returns the main window.
+    ''' POSTGRE or SQLITE; database is the database name, or the SQLite file's path. The program's
+    ''' questions are answered as a user would: a SQLite file outside the project folder is copied
+    ''' into it only when copySqlite is set, and a project already open is let go. Returns the main window.
     ''' </summary>
-    Public Function NewProject(kind As String, database As String, Optional projectDir As String = Nothing) As VueRad.FormHome
+    Public Function NewProject(kind As String, database As String, Optional projectDir As String = Nothing, Optional copySqlite As Boolean = False) As VueRad.FormHome
         Dim main = Home()
+        If kind = "SQLITE" Then Answers.Enqueue(If(copySqlite, DialogResult.Yes, DialogResult.No))
+        If OnUi(Function() main.ActiveTables.Count) > 0 Then Answers.Enqueue(DialogResult.Yes)
         If projectDir Is Nothing Then projectDir = Path.Combine(Path.GetTempPath(), "vr-project-" & Guid.NewGuid().ToString("N").Substring(0, 8))
         OnUi(Sub()
                  Dim f = VueRad.My.MyProject.Forms.FormNewProject

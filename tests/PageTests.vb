@@ -1,0 +1,182 @@
+Imports System.ComponentModel
+Imports System.Drawing.Design
+Imports System.Windows.Forms.Design
+
+<Collection("Program")>
+Public Class PageTests
+    ''' <summary>A new project on a fresh SQLite shop with the products table chosen in the database tree.</summary>
+    Private Shared Function StartProducts() As FormHome
+        Dim home = ProgramHost.NewProject("SQLITE", TestDatabases.CreateShop("SQLITE"))
+        ProgramHost.OnUi(Sub() home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "products"))
+        ProgramHost.TakeShown()
+        Return home
+    End Function
+
+    ''' <summary>
+    ''' Runs action on the UI thread while the dialog of type T is filled by fill once it shows. fill runs
+    ''' after the closing timer's tick, so the message boxes it brings up are answered; the dialog is
+    ''' closed with Cancel if fill leaves it open.
+    ''' </summary>
+    Private Shared Sub WithDialog(Of T As Form)(fill As Action(Of T), action As Action)
+        Dim state = 0
+        ProgramHost.DialogHandler = Function(f)
+                                        If Not TypeOf f Is T Then Return False
+                                        If state = 0 Then
+                                            state = 1
+                                            f.BeginInvoke(Sub()
+                                                              fill(DirectCast(f, T))
+                                                              state = 2
+                                                          End Sub)
+                                        ElseIf state = 2 Then
+                                            f.DialogResult = DialogResult.Cancel
+                                        End If
+                                        Return True
+                                    End Function
+        Try
+            ProgramHost.OnUi(action)
+        Finally
+            ProgramHost.DialogHandler = Nothing
+        End Try
+    End Sub
+
+    ''' <summary>"Create Action Page" with the dialog filled in and Okay pressed; returns the dialog's result.</summary>
+    Private Shared Function AddPage(home As FormHome, name As String, type As String) As DialogResult
+        WithDialog(Of FormAddActionPage)(Sub(d)
+                                             d.TxtPageName.Text = name
+                                             d.ComboPageType.SelectedItem = type
+                                             d.Button1.PerformClick()
+                                         End Sub, Sub() home.ButtonCreateActionPage.PerformClick())
+        Return ProgramHost.OnUi(Function() VueRad.My.MyProject.Forms.FormAddActionPage.DialogResult)
+    End Function
+
+    ''' <summary>Chooses the products page named name in the page grid.</summary>
+    Private Shared Function SelectPage(home As FormHome, name As String) As ActionPage
+        Return ProgramHost.OnUi(Function()
+                                    Dim i = home.ActTable.ActionPages.FindIndex(Function(p) p.Name = name)
+                                    home.DataGridViewActionPages.CurrentCell = home.DataGridViewActionPages.Rows(i).Cells(0)
+                                    Return home.ActActionPage
+                                End Function)
+    End Function
+
+    ''' <summary>Edits the page grid's "Where" with its own editor: the conditions are typed into the filter dialog's rows, then Okay.</summary>
+    Private Shared Sub EditWhere(home As FormHome, ParamArray conditions As String())
+        WithDialog(Of FormEditFilterFields)(Sub(d)
+                                                For i = 0 To conditions.Length - 1
+                                                    d.WhereGridView.CurrentCell = d.WhereGridView.Rows(i).Cells(0)
+                                                    d.WhereGridView.BeginEdit(False)
+                                                    d.WhereGridView.EditingControl.Text = conditions(i)
+                                                    d.WhereGridView.EndEdit()
+                                                Next
+                                                d.Button1.PerformClick()
+                                            End Sub,
+                                            Sub()
+                                                Dim target = home.PropertyGridPageProperty.SelectedObject
+                                                Dim prop = TypeDescriptor.GetProperties(target).Cast(Of PropertyDescriptor).First(Function(p) p.DisplayName = "Where")
+                                                Dim editor = DirectCast(prop.GetEditor(GetType(UITypeEditor)), UITypeEditor)
+                                                Dim host As New EditorHost(target)
+                                                prop.SetValue(target, editor.EditValue(host, host, prop.GetValue(target)))
+                                            End Sub)
+    End Sub
+
+    ''' <summary>What the property grid gives a modal editor: its context and a dialog service.</summary>
+    Private Class EditorHost
+        Implements ITypeDescriptorContext, IWindowsFormsEditorService
+        Private ReadOnly Target As Object
+        Sub New(target As Object)
+            Me.Target = target
+        End Sub
+        Public Function GetService(serviceType As Type) As Object Implements IServiceProvider.GetService
+            Return If(serviceType Is GetType(IWindowsFormsEditorService), Me, Nothing)
+        End Function
+        Public Function ShowDialog(dialog As Form) As DialogResult Implements IWindowsFormsEditorService.ShowDialog
+            Return dialog.ShowDialog()
+        End Function
+        Public ReadOnly Property Instance As Object Implements ITypeDescriptorContext.Instance
+            Get
+                Return Target
+            End Get
+        End Property
+        Public ReadOnly Property Container As IContainer Implements ITypeDescriptorContext.Container
+        Public ReadOnly Property PropertyDescriptor As PropertyDescriptor Implements ITypeDescriptorContext.PropertyDescriptor
+        Public Sub OnComponentChanged() Implements ITypeDescriptorContext.OnComponentChanged
+        End Sub
+        Public Function OnComponentChanging() As Boolean Implements ITypeDescriptorContext.OnComponentChanging
+            Return True
+        End Function
+        Public Sub CloseDropDown() Implements IWindowsFormsEditorService.CloseDropDown
+        End Sub
+        Public Sub DropDownControl(control As Control) Implements IWindowsFormsEditorService.DropDownControl
+        End Sub
+    End Class
+
+    ''' <summary>"Add custom field" on the chosen page with the expression dialog filled in and Okay pressed.</summary>
+    Private Shared Sub AddCustomField(home As FormHome, name As String, expression As String)
+        WithDialog(Of FormCustomFieldExpression)(Sub(d)
+                                                     d.TxtFieldName.Text = name
+                                                     d.TxtFieldExpression.Text = expression
+                                                     d.Button1.PerformClick()
+                                                 End Sub, Sub() home.ButtonAddActionField.PerformClick())
+    End Sub
+
+    <Theory>
+    <InlineData("list")>
+    <InlineData("view")>
+    <InlineData("edit")>
+    <InlineData("delete")>
+    Public Sub PageAddedThroughDialogGetsFieldsMenuEntriesPermissionsAndCode(type As String)
+        Dim home = StartProducts()
+        Assert.Equal(DialogResult.OK, AddPage(home, "top_sellers", type))
+        ProgramHost.OnUi(Sub()
+                             Dim page = home.ActTable.ActionPages.Single(Function(p) p.Name = "top_sellers")
+                             Assert.Equal(type, page.Type)
+                             ' One field per table column on the collection that matches the type; none for other types.
+                             Dim expected = {"id", "title", "price", "category_id"}
+                             Assert.Equal(If(type = "list", expected, {}), page.ListFields.Select(Function(f) f.FieldName).ToArray())
+                             Assert.Equal(If(type = "view", expected, {}), page.ViewFields.Select(Function(f) f.FieldName).ToArray())
+                             Assert.Equal(If(type = "edit", expected, {}), page.FormFields.Select(Function(f) f.FieldName).ToArray())
+                             Dim menu = home.ProjectMenuCollection.First.MenuList
+                             Assert.Contains(menu, Function(m) m.path = "products/top_sellers" AndAlso m.label = "Top Sellers")
+                             Assert.Contains(menu.First(Function(m) m.path = "products").submenu, Function(m) m.path = "products/top_sellers")
+                             Assert.NotEmpty(home.ProjectUsersRoles)
+                             Assert.All(home.ProjectUsersRoles, Sub(r) Assert.Contains(r.Permissions, Function(p) p.PageName = "products" AndAlso p.PageAction = "top_sellers" AndAlso p.Permision))
+                             home.UpdateCodes()
+                             Assert.Contains("function top_sellers(", page.ControllerCode)
+                         End Sub)
+    End Sub
+
+    <Theory>
+    <InlineData("List")>
+    <InlineData("")>
+    Public Sub RefusedPageNameIsToldAndLeavesTableAsItWas(name As String)
+        Dim home = StartProducts()
+        Dim before = ProgramHost.OnUi(Function() home.ActTable.ActionPages.Count)
+        Assert.NotEqual(DialogResult.OK, AddPage(home, name, "list"))
+        Assert.Contains(ProgramHost.TakeShown(), Function(s) s.StartsWith("MessageBoxForm"))
+        Assert.Equal(before, ProgramHost.OnUi(Function() home.ActTable.ActionPages.Count))
+    End Sub
+
+    <Fact>
+    Public Sub FilterAndCustomFieldFromDialogsReachListPageSql()
+        Dim home = StartProducts()
+        Dim page = SelectPage(home, "List")
+        EditWhere(home, "price > 10", "category_id = 1")
+        AddCustomField(home, "doubled", "price * 2")
+        ProgramHost.OnUi(Sub()
+                             ' The dialog's rows are joined with AND; the blank rows are left out.
+                             Assert.Equal("price > 10 AND category_id = 1", page.ListPageProperty.Filters)
+                             Assert.Equal("price * 2", page.ListFields.Single(Function(f) f.FieldName = "doubled").FieldExpression)
+                             home.UpdateCodes()
+                             Assert.Contains("price > 10 AND category_id = 1", page.ControllerCode)
+                             Assert.Contains("price * 2 AS doubled", page.ControllerCode)
+                         End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub IndentXmlIndentsByTagNesting()
+        ' Blank lines go; each line is indented one tab per open tag, and a comment, a void and a self-closing tag open none.
+        Dim template = String.Join(vbCrLf, "<template>", "      <div class=""card"">", "<!-- heading -->", "   <h3>Title</h3>", "", "   ", "<img src=""a.png"">", "<br/>", "<ul>", "<li>One</li>", "</ul>", "    </div>", "</template>")
+        Dim expected = String.Join(vbCrLf, "<template>", vbTab & "<div class=""card"">", vbTab & vbTab & "<!-- heading -->", vbTab & vbTab & "<h3>Title</h3>", vbTab & vbTab & "<img src=""a.png"">", vbTab & vbTab & "<br/>", vbTab & vbTab & "<ul>", vbTab & vbTab & vbTab & "<li>One</li>", vbTab & vbTab & "</ul>", vbTab & "</div>", "</template>")
+        Dim home = ProgramHost.Home()
+        Assert.Equal(expected, ProgramHost.OnUi(Function() home.IndentXML(template)))
+    End Sub
+End Class

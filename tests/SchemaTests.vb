@@ -1,0 +1,150 @@
+Imports System.Reflection
+Imports System.Text.RegularExpressions
+Imports VueRad
+
+<Collection("Program")>
+Public Class SchemaTests
+    ''' <summary>
+    ''' The schema editor's save: categories.status renamed to state, a stock field added to
+    ''' products and products.price dropped; the rows stay. MySQL and SQLite are edited in the
+    ''' database-management dialog; for PostgreSQL the dialog is refused, so its copy of the tables
+    ''' is made as the dialog's Load makes it and saved through StartDBSyncUpdate, as its save button does.
+    ''' </summary>
+    <Theory>
+    <InlineData("MYSQL")>
+    <InlineData("POSTGRE")>
+    <InlineData("SQLITE")>
+    Public Sub SaveRenamesAddsAndDropsFieldsKeepingRows(kind As String)
+        Dim db = TestDatabases.CreateShop(kind)
+        TestDatabases.Query(kind, db, "UPDATE categories SET status = 'hidden' WHERE id = 2")
+        Dim home = Start(kind, db)
+        Dim saved As Boolean
+        If kind = "POSTGRE" Then
+            ProgramHost.OnUi(Sub() home.BtnManageDB.PerformClick())
+            Assert.Contains(ProgramHost.TakeShown(), Function(s) s.Contains("POSTGRE DBM NOT Supported"))
+            saved = ProgramHost.OnUi(Function()
+                                         Dim dlg = VueRad.My.MyProject.Forms.FormManageDb
+                                         dlg.Renametablelist = New List(Of LabelValue)
+                                         dlg.Renamefieldlist = New List(Of TableField)
+                                         Dim tables = home.ActiveTables.FindAll(Function(t) t.Type.ToLower.Contains("table")).Select(Function(t) CType(t.Clone, DBTable)).ToList()
+                                         For Each f In tables.SelectMany(Function(t) t.Fields)
+                                             f.OldFieldName = f.FieldName
+                                         Next
+                                         EditShop(dlg, Function(name)
+                                                           dlg.Acttable = tables.First(Function(t) t.Name = name)
+                                                           Return dlg.Acttable
+                                                       End Function, False)
+                                         Return home.StartDBSyncUpdate(tables)
+                                     End Function)
+        Else
+            ' The dialog is edited and saved once; should the save not close it, it is cancelled.
+            Dim state = 0
+            Dim failure As Exception = Nothing
+            ProgramHost.DialogHandler = Function(f)
+                                            Dim dlg = TryCast(f, FormManageDb)
+                                            If dlg Is Nothing Then Return False
+                                            If state = 0 Then
+                                                state = 1
+                                                ' Run from the dialog's message loop, not inside the timer's tick, so the
+                                                ' message boxes the edits open are answered too.
+                                                dlg.BeginInvoke(New MethodInvoker(Sub()
+                                                                                      Try
+                                                                                          EditShop(dlg, Function(name) Pick(dlg, name), True)
+                                                                                          dlg.Button2.PerformClick()
+                                                                                      Catch ex As Exception
+                                                                                          failure = ex
+                                                                                      End Try
+                                                                                      state = 2
+                                                                                  End Sub))
+                                            ElseIf state = 2 Then
+                                                dlg.DialogResult = DialogResult.Cancel
+                                            End If
+                                            Return True
+                                        End Function
+            Try
+                saved = ProgramHost.OnUi(Function()
+                                             ' A fresh dialog: under Mono the grid of one shown before fails to rebind on the next showing.
+                                             VueRad.My.MyProject.Forms.FormManageDb = Nothing
+                                             home.BtnManageDB.PerformClick()
+                                             Return VueRad.My.MyProject.Forms.FormManageDb.DialogResult = DialogResult.OK
+                                         End Function)
+            Finally
+                ProgramHost.DialogHandler = Nothing
+            End Try
+            If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        End If
+        Assert.DoesNotContain(ProgramHost.TakeShown(), Function(s) s.Contains("Sql Query Error"))
+        Assert.True(saved)
+
+        Assert.Equal({"Books", "Games"}, TestDatabases.Query(kind, db, "SELECT name FROM categories ORDER BY id"))
+        Assert.Equal({"active", "hidden"}, TestDatabases.Query(kind, db, "SELECT state FROM categories ORDER BY id"))
+        Assert.Equal({"Atlas", "Chess"}, TestDatabases.Query(kind, db, "SELECT title FROM products ORDER BY id"))
+        Assert.Equal({"2"}, TestDatabases.Query(kind, db, "SELECT COUNT(*) FROM products WHERE stock IS NULL"))
+        Assert.ThrowsAny(Of Exception)(Function() TestDatabases.Query(kind, db, "SELECT status FROM categories"))
+        Assert.ThrowsAny(Of Exception)(Function() TestDatabases.Query(kind, db, "SELECT price FROM products"))
+        Dim fields = ProgramHost.OnUi(Function() home.ActiveTables.Where(Function(t) t.Name = "products" Or t.Name = "categories").SelectMany(Function(t) t.Fields.Select(Function(f) t.Name & "." & f.FieldName)).ToList())
+        Assert.Contains("categories.state", fields)
+        Assert.Contains("products.stock", fields)
+        Assert.DoesNotContain("categories.status", fields)
+        Assert.DoesNotContain("products.price", fields)
+    End Sub
+
+    ''' <summary>
+    ''' A new project on the shop: a SQLite file is used where it is (the copy prompt answered No)
+    ''' and a project already open is let go (its prompt answered Yes).
+    ''' </summary>
+    Private Shared Function Start(kind As String, db As String) As FormHome
+        Dim home = ProgramHost.NewProject(kind, db)
+        ProgramHost.TakeShown()
+        Return home
+    End Function
+
+    ''' <summary>The edits a user makes in the dialog: through its buttons, or on the copy itself where there is no dialog.</summary>
+    Private Shared Sub EditShop(dlg As FormManageDb, pick As Func(Of String, DBTable), viaButtons As Boolean)
+        Dim categories = pick("categories")
+        categories.Fields.First(Function(f) f.FieldName = "status").FieldName = "state"
+        Dim products = pick("products")
+        If viaButtons Then dlg.ToolStripButton3.PerformClick() Else products.Fields.Add(New TableField("", "Varchar", products, "", "", ""))
+        products.Fields.Last().FieldName = "stock"
+        products.Fields.Last().FieldType = "INT"
+        Dim price = products.Fields.First(Function(f) f.FieldName = "price")
+        If viaButtons Then
+            dlg.ActiveFieldsDataGridView.Rows(products.Fields.IndexOf(price)).Selected = True
+            ProgramHost.Answers.Enqueue(DialogResult.Yes)
+            dlg.ToolStripButton4.PerformClick()
+        Else
+            products.Fields.Remove(price)
+        End If
+    End Sub
+
+    ''' <summary>Clicks the table's node in the dialog's tree, as a user does; returns the table the dialog then edits.</summary>
+    Private Shared Function Pick(dlg As FormManageDb, name As String) As DBTable
+        Dim node = dlg.TreeViewComponents.Nodes("Tables").Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = name)
+        GetType(TreeView).GetMethod("OnNodeMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(dlg.TreeViewComponents, {New TreeNodeMouseClickEventArgs(node, MouseButtons.Left, 1, 0, 0)})
+        Return dlg.Acttable
+    End Function
+
+    ''' <summary>
+    ''' A project whose server password no longer matches, or whose SQLite file has gone: the sync
+    ''' shows the connect error, returns False, keeps the project's tables and creates no file.
+    ''' </summary>
+    <Theory>
+    <InlineData("MYSQL")>
+    <InlineData("SQLITE")>
+    Public Sub SyncFailsOnWrongPasswordOrMissingFile(kind As String)
+        Dim db = TestDatabases.CreateShop(kind)
+        Dim home = Start(kind, db)
+        Dim synced = ProgramHost.OnUi(Function()
+                                          If kind = "SQLITE" Then
+                                              File.Delete(db)
+                                          Else
+                                              home.SystemConfig.ConnectionString = Regex.Replace(home.SystemConfig.ConnectionString, "Password=[^;]*", "Password=wrong")
+                                          End If
+                                          Return home.SyncDataBase()
+                                      End Function)
+        Assert.False(synced)
+        Assert.Contains(ProgramHost.TakeShown(), Function(s) s.Contains("Could Not Load Database"))
+        If kind = "SQLITE" Then Assert.False(File.Exists(db))
+        Assert.True(ProgramHost.OnUi(Function() home.ActiveTables.Exists(Function(t) t.Name = "products")))
+    End Sub
+End Class
