@@ -123,7 +123,11 @@ Public Class PublishTests
         ''' <summary>Sends the request, checks that it answered 200 and returns its JSON.</summary>
         Function Json(method As String, page As String, Optional form As String = Nothing) As JObject
             Dim a = Send(method, page, form)
-            Assert.True(a.Status = 200, method & " " & page & ": " & a.Status & " " & a.Text & vbLf & Log.ToString())
+            If a.Status <> 200 Then
+                SyncLock Log
+                    Assert.True(False, method & " " & page & ": " & a.Status & " " & a.Text & vbLf & Log.ToString())
+                End SyncLock
+            End If
             Return JObject.Parse(a.Text)
         End Function
 

@@ -1,0 +1,376 @@
+Imports System.Net
+Imports System.Net.Sockets
+Imports System.Reflection
+Imports System.Threading
+Imports Newtonsoft.Json.Linq
+
+''' <summary>
+''' The features set in the program's own dialogs (login and roles, dashboards, CSV import, menu,
+''' languages), published through its publish path and tried on the site served by php -S.
+''' </summary>
+<Collection("Program")>
+Public Class FeatureTests
+    Private Const Users As String = "CREATE TABLE users (id INT AUTO_INCREMENT PRIMARY KEY, username VARCHAR(50) NOT NULL, email VARCHAR(100) NOT NULL, password VARCHAR(255), role VARCHAR(30))"
+
+    ''' <summary>A new MariaDB shop project in a new folder (with a users table when asked); a project already open is let go.</summary>
+    Private Shared Function Start(ByRef dir As String, Optional withUsers As Boolean = False) As String
+        Dim db = TestDatabases.CreateShop("MYSQL")
+        If withUsers Then TestDatabases.Query("MYSQL", db, Users)
+        dir = Path.Combine(Path.GetTempPath(), "vr-feature-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        ProgramHost.NewProject("MYSQL", db, dir)
+        ProgramHost.TakeShown()
+        Return db
+    End Function
+
+    ''' <summary>
+    ''' Clicks open a modal dialog of type T and fills it with fill, run from the dialog's own
+    ''' message loop (so the message boxes it opens are answered); fill ends with the dialog's OK.
+    ''' </summary>
+    Private Shared Sub InDialog(Of T As Form)(open As Action, fill As Action(Of T))
+        Dim state = 0
+        Dim failure As Exception = Nothing
+        ProgramHost.DialogHandler = Function(f)
+                                        Dim d = TryCast(f, T)
+                                        If d Is Nothing Then Return False
+                                        If state = 0 Then
+                                            state = 1
+                                            d.BeginInvoke(New MethodInvoker(Sub()
+                                                                                Try
+                                                                                    fill(d)
+                                                                                Catch ex As Exception
+                                                                                    failure = ex
+                                                                                End Try
+                                                                                state = 2
+                                                                            End Sub))
+                                        ElseIf state = 2 Then
+                                            d.DialogResult = DialogResult.Cancel
+                                        End If
+                                        Return True
+                                    End Function
+        Try
+            ProgramHost.OnUi(open)
+        Finally
+            ProgramHost.DialogHandler = Nothing
+        End Try
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>
+    ''' Login on the users table through FormConfigureRegistrationLogin (its fields, then OK) and the
+    ''' role field through FormManagePermissions; there the User role loses each page in denied
+    ''' ("table/page") by its check box.
+    ''' </summary>
+    Private Shared Sub ConfigureLogin(home As FormHome, ParamArray denied As String())
+        ProgramHost.OnUi(Sub()
+                             Dim c = home.LoginRegistrationConfig
+                             c.LoginTable = "users"
+                             c.UserNameField = "username"
+                             c.PasswordField = "password"
+                             c.EmailField = "email"
+                             c.UserIDField = "id"
+                             c.PhotoField = ""
+                         End Sub)
+        InDialog(Of FormConfigureRegistrationLogin)(Sub() home.ToolStripButton7.PerformClick(),
+                                                    Sub(d)
+                                                        d.txttable.SelectedItem = "users"
+                                                        d.Button1.PerformClick()
+                                                    End Sub)
+        Assert.True(ProgramHost.OnUi(Function() home.LoginRegistrationConfig.isConfigured))
+        InDialog(Of FormManagePermissions)(Sub() home.ToolStripButton9.PerformClick(),
+                                           Sub(d)
+                                               d.ComboBoxRoleField.SelectedItem = "role"
+                                               d.ListBoxRoles.SelectedItem = "User"
+                                               For Each row As DataGridViewRow In d.PermissionsGridView.Rows
+                                                   Dim p = CType(row.DataBoundItem, TablePermissions)
+                                                   If denied.Contains((p.PageName & "/" & p.PageAction).ToLower) Then
+                                                       d.PermissionsGridView.CurrentCell = row.Cells(d.ColumnAllowed.Index)
+                                                       row.Cells(d.ColumnAllowed.Index).Value = False
+                                                       d.PermissionsGridView.EndEdit()
+                                                   End If
+                                               Next
+                                               d.ButtonOk.PerformClick()
+                                           End Sub)
+        Assert.Equal("role", ProgramHost.OnUi(Function() home.LoginRegistrationConfig.RoleField))
+    End Sub
+
+    ''' <summary>Publishes as the publish dialog's button does; the UI runs until the publish ends.</summary>
+    Private Shared Sub Publish(home As FormHome)
+        ProgramHost.OnUi(Sub()
+                             home.PublishedFirstCompleted = False
+                             home.LoadPublishFiles()
+                             home.StartProjectPublish()
+                             While Not home.PublishedFirstCompleted
+                                 Application.DoEvents()
+                                 Thread.Sleep(20)
+                             End While
+                         End Sub)
+        Assert.True(ProgramHost.OnUi(Function() home.IsProjectPublished), ProgramHost.OnUi(Function() home.PublishLogs))
+        ProgramHost.TakeShown()
+    End Sub
+
+    ''' <summary>The project folder served by php -S on a free loopback port, with one cookie session.</summary>
+    Private Class Site
+        Implements IDisposable
+        Private ReadOnly Php As Process
+        Private ReadOnly Url As String
+        Private ReadOnly Cookies As New CookieContainer
+        Private ReadOnly Log As New Text.StringBuilder
+
+        Sub New(dir As String)
+            Dim l As New TcpListener(IPAddress.Loopback, 0)
+            l.Start()
+            Dim port = CType(l.LocalEndpoint, IPEndPoint).Port
+            l.Stop()
+            Url = "http://127.0.0.1:" & port & "/"
+            Php = New Process With {.StartInfo = New ProcessStartInfo("php", "-S 127.0.0.1:" & port) With {
+                .WorkingDirectory = dir, .UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True}}
+            AddHandler Php.ErrorDataReceived, AddressOf Received
+            AddHandler Php.OutputDataReceived, AddressOf Received
+            Php.Start()
+            Php.BeginErrorReadLine()
+            Php.BeginOutputReadLine()
+            For i = 1 To 100
+                Try
+                    Using c As New TcpClient("127.0.0.1", port)
+                    End Using
+                    Exit For
+                Catch ex As SocketException
+                    Thread.Sleep(50)
+                End Try
+            Next
+        End Sub
+
+        Private Sub Received(sender As Object, e As DataReceivedEventArgs)
+            SyncLock Log
+                Log.AppendLine(e.Data)
+            End SyncLock
+        End Sub
+
+        ''' <summary>Sends the request (a POST body of the given type) in the session; returns the status and the answer's text.</summary>
+        Function Send(method As String, page As String, Optional body As Byte() = Nothing, Optional type As String = "application/x-www-form-urlencoded") As (Status As Integer, Text As String)
+            Dim req = CType(WebRequest.Create(Url & page), HttpWebRequest)
+            req.Method = method
+            req.Proxy = Nothing
+            req.CookieContainer = Cookies
+            If method = "POST" Then
+                req.ContentType = type
+                Using s = req.GetRequestStream()
+                    If body IsNot Nothing Then s.Write(body, 0, body.Length)
+                End Using
+            End If
+            Dim resp As HttpWebResponse
+            Try
+                resp = CType(req.GetResponse(), HttpWebResponse)
+            Catch ex As WebException When ex.Response IsNot Nothing
+                resp = CType(ex.Response, HttpWebResponse)
+            End Try
+            Using r As New StreamReader(resp.GetResponseStream())
+                Return (CInt(resp.StatusCode), r.ReadToEnd())
+            End Using
+        End Function
+
+        Function Form(page As String, fields As String) As (Status As Integer, Text As String)
+            Return Send("POST", page, Text.Encoding.UTF8.GetBytes(fields))
+        End Function
+
+        ''' <summary>Posts the file in the multipart form field "file".</summary>
+        Function Upload(page As String, fileName As String, content As String) As (Status As Integer, Text As String)
+            Dim b = "----vr" & Guid.NewGuid().ToString("N")
+            Dim body = "--" & b & vbCrLf & "Content-Disposition: form-data; name=""file""; filename=""" & fileName & """" & vbCrLf &
+                "Content-Type: application/octet-stream" & vbCrLf & vbCrLf & content & vbCrLf & "--" & b & "--" & vbCrLf
+            Return Send("POST", page, Text.Encoding.UTF8.GetBytes(body), "multipart/form-data; boundary=" & b)
+        End Function
+
+        ''' <summary>Sends the request, checks that it answered 200 and returns its JSON.</summary>
+        Function Json(a As (Status As Integer, Text As String)) As JObject
+            Assert.True(a.Status = 200, a.Status & " " & a.Text & vbLf & Log.ToString())
+            Return JObject.Parse(a.Text)
+        End Function
+
+        ''' <summary>Registers the user (role User) through index/register, then logs in through index/login.</summary>
+        Sub RegisterAndLogin(name As String)
+            Dim reg As New JObject From {{"username", name}, {"email", name & "@shop.test"}, {"password", "pw1234"}, {"confirm_password", "pw1234"}, {"role", "User"}}
+            Assert.True(CBool(Json(Send("POST", "index/register", Text.Encoding.UTF8.GetBytes(reg.ToString()), "application/json"))("success")))
+            Assert.Equal(200, Form("index/login", "username=" & name & "&password=pw1234").Status)
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            If Not Php.HasExited Then Php.Kill()
+            Php.WaitForExit()
+            Php.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>
+    ''' Login with a role field; the User role loses the categories list in FormManagePermissions.
+    ''' The generated access rules hold that; on the site a registered user logs in and is refused
+    ''' the categories list but given the products list; logged out, a list needs login.
+    ''' </summary>
+    <Fact>
+    Public Sub RegisteredUserIsRefusedPagesOutsideRole()
+        Dim dir As String = Nothing
+        Start(dir, True)
+        Dim home = ProgramHost.Home()
+        ConfigureLogin(home, "categories/list")
+        Publish(home)
+        Dim access = ProgramHost.OnUi(Function() home.ResourceAccessLevelCode).Replace(vbCr, "").Replace(vbLf, "")
+        Assert.Contains("'administrator' => array('categories' => array('list','view','add','edit','delete')", access)
+        Assert.Contains("'user' => array('categories' => array('view','add','edit','delete'),'product_list' => array('list','view'),'products' => array('list',", access)
+        Assert.Contains("$userRoleField = 'role'", access)
+        Using site As New Site(dir)
+            Assert.Equal(401, site.Send("GET", "products/list").Status)
+            site.RegisterAndLogin("bob")
+            Assert.Equal(403, site.Send("GET", "categories/list").Status)
+            Assert.Equal(200, site.Send("GET", "categories/view/1").Status)
+            Assert.Equal(2, CInt(site.Json(site.Send("GET", "products/list"))("total_records")))
+            site.Send("GET", "index/logout")
+            Assert.Equal(401, site.Send("GET", "products/list").Status)
+        End Using
+    End Sub
+
+    Private Shared Iterator Function AllNodes(nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        For Each n As TreeNode In nodes
+            Yield n
+            For Each c In AllNodes(n.Nodes)
+                Yield c
+            Next
+        Next
+    End Function
+
+    ''' <summary>Double-clicks the palette node (root's child of that text) with the chosen page's first column as target; returns the component added.</summary>
+    Private Shared Function AddFromPalette(home As FormHome, root As String, node As String) As Object
+        home.TreeViewPageComponents.SelectedNode = home.TreeViewPageComponents.Nodes(0).Nodes(0)
+        home.TreeViewComponents.SelectedNode = home.TreeViewComponents.Nodes(root).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = node)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(home.TreeViewComponents, {EventArgs.Empty})
+        Return AllNodes(home.TreeViewPageComponents.Nodes).Select(Function(n) TryCast(n.Tag, DashboardComponents)).Last(Function(c) c IsNot Nothing).Component
+    End Function
+
+    ''' <summary>
+    ''' A dashboard page for the User role added through BtnAddDashboard, with a record count of
+    ''' products and a bar chart whose two datasets are made in FormConfigureChart. On the site a
+    ''' registered user's home page holds both; their endpoints answer what the SQL gives.
+    ''' </summary>
+    <Fact>
+    Public Sub DashboardShowsRecordCountAndTwoDatasetChart()
+        Dim dir As String = Nothing
+        Dim db = Start(dir, True)
+        Dim home = ProgramHost.Home()
+        ConfigureLogin(home)
+        InDialog(Of FormManageDashboards)(Sub() home.BtnAddDashboard.PerformClick(),
+                                          Sub(d)
+                                              d.ComboBoxName.Text = "User"
+                                              d.CheckedListBoxRoles.SetItemChecked(d.CheckedListBoxRoles.Items.IndexOf("User"), True)
+                                              d.ButtonOk.PerformClick()
+                                          End Sub)
+        Dim counts = "SELECT categories.name AS label, COUNT(products.id) AS value FROM categories LEFT JOIN products ON products.category_id = categories.id GROUP BY categories.name ORDER BY categories.name"
+        Dim sums = "SELECT categories.name AS label, COALESCE(SUM(products.price), 0) AS value FROM categories LEFT JOIN products ON products.category_id = categories.id GROUP BY categories.name ORDER BY categories.name"
+        Dim chart = ProgramHost.OnUi(Function()
+                                         Assert.Equal("User", home.PageCombobox.Text)
+                                         Assert.IsType(Of RecordCountComponent)(AddFromPalette(home, "recordcounts", "products"))
+                                         Return CType(AddFromPalette(home, "charts", "Bar Chart"), ChartComponent)
+                                     End Function)
+        ' The chart's datasets are edited as its DataSet property's editor (ChartDataSetEditor) edits them.
+        InDialog(Of FormConfigureChart)(Sub()
+                                            chart.Title = "Stock"
+                                            chart.LabelField = "label"
+                                            chart.ValueField = "value"
+                                            Dim dlg As New FormConfigureChart With {.Datasets = chart.DataSet}
+                                            If dlg.ShowDialog() = DialogResult.OK Then chart.DataSet = dlg.Datasets
+                                        End Sub,
+                                        Sub(d)
+                                            d.ButtonAdd.PerformClick()
+                                            CType(d.DatasetPropertyGrid.SelectedObject, ChartDataset).SqlQuery = counts
+                                            d.ButtonAdd.PerformClick()
+                                            CType(d.DatasetPropertyGrid.SelectedObject, ChartDataset).SqlQuery = sums
+                                            d.ButtonOk.PerformClick()
+                                        End Sub)
+        Assert.Equal(2, chart.DataSet.Count)
+        Publish(home)
+        Using site As New Site(dir)
+            site.RegisterAndLogin("ann")
+            Dim page = site.Send("GET", "").Text
+            Assert.Contains("name=""getcount_products""", page)
+            Assert.Contains("datapath=""components/Bar_Chart_Stock""", page)
+            Assert.Equal(CInt(TestDatabases.Query("MYSQL", db, "SELECT COUNT(*) FROM products")(0)), CInt(site.Json(site.Send("GET", "components/getcount_products"))("value")))
+            Dim data = site.Json(site.Send("GET", "components/bar_chart_stock"))
+            Assert.Equal(TestDatabases.Query("MYSQL", db, "SELECT label FROM (" & counts & ") t"), data("labels").Select(Function(v) CStr(v)).ToList())
+            Assert.Equal(TestDatabases.Query("MYSQL", db, "SELECT value FROM (" & counts & ") t"), data("datasets")(0).Select(Function(v) CStr(v)).ToList())
+            Assert.Equal(TestDatabases.Query("MYSQL", db, "SELECT value FROM (" & sums & ") t"), data("datasets")(1).Select(Function(v) CStr(v)).ToList())
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' CSV import switched on for the categories list (JSON off) and off for the products list: a
+    ''' CSV file with a header row adds its rows; another file type, or a list without import, is refused.
+    ''' </summary>
+    <Fact>
+    Public Sub ListPageImportsCsvRows()
+        Dim dir As String = Nothing
+        Dim db = Start(dir)
+        Dim home = ProgramHost.Home()
+        ProgramHost.OnUi(Sub()
+                             For Each t In home.ActiveTables.Where(Function(x) x.Name = "categories" Or x.Name = "products")
+                                 Dim import = t.ActionPages.First(Function(p) p.Name.ToLower = "list").ListPageProperty.TableTemplateOptions.ImportCSVData
+                                 import.Enabled = t.Name = "categories"
+                                 import.JsonEnabled = False
+                             Next
+                         End Sub)
+        Publish(home)
+        Dim csv = "name,status" & vbCrLf & "Puzzles,active" & vbCrLf & """Cards, Dice"",hidden" & vbCrLf
+        Using site As New Site(dir)
+            Dim answer = site.Json(site.Upload("categories/import_data", "new.csv", csv))
+            Assert.True(CBool(answer("success")))
+            Assert.Equal(2, CInt(answer("imported")))
+            Assert.Equal(400, site.Upload("categories/import_data", "new.txt", csv).Status)
+            Assert.Equal(400, site.Upload("categories/import_data", "new.json", "[{""name"":""Kites""}]").Status)
+            Assert.NotEqual(200, site.Upload("products/import_data", "new.csv", "title" & vbCrLf & "Kite" & vbCrLf).Status)
+        End Using
+        Assert.Equal({"Books", "Games", "Puzzles", "Cards, Dice"}, TestDatabases.Query("MYSQL", db, "SELECT name FROM categories ORDER BY id"))
+        Assert.Equal({"hidden"}, TestDatabases.Query("MYSQL", db, "SELECT status FROM categories WHERE name = 'Cards, Dice'"))
+        Assert.Equal({"2"}, TestDatabases.Query("MYSQL", db, "SELECT COUNT(*) FROM products"))
+    End Sub
+
+    ''' <summary>The menu on the home page links every table that gets pages, and not one left out.</summary>
+    <Fact>
+    Public Sub MenuLinksGeneratedTablesOnly()
+        Dim dir As String = Nothing
+        Start(dir)
+        Dim home = ProgramHost.Home()
+        ProgramHost.OnUi(Sub() home.ActiveTables.First(Function(t) t.Name = "categories").GeneratePage = False)
+        Publish(home)
+        Using site As New Site(dir)
+            Dim page = site.Send("GET", "").Text
+            Assert.Contains("href=""#/products""", page)
+            Assert.Contains("href=""#/product_list""", page)
+            Assert.DoesNotContain("href=""#/categories""", page)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Multi-language switched on in FormMultiLanguageSupport, with French (shipped in Locale.xml):
+    ''' publish writes its phrases to languages/french.ini, and choosing French on the site shows them.
+    ''' </summary>
+    <Fact>
+    Public Sub ChosenLanguageShowsItsPhrases()
+        Dim dir As String = Nothing
+        Start(dir)
+        Dim home = ProgramHost.Home()
+        InDialog(Of FormMultiLanguageSupport)(Sub() home.ToolStripButton15.PerformClick(),
+                                              Sub(d)
+                                                  Assert.Contains("French", d.ListBoxLanguages.Items.Cast(Of String)())
+                                                  d.CheckBoxEnableMultiLanguage.Checked = True
+                                                  d.ButtonOk.PerformClick()
+                                              End Sub)
+        Assert.True(ProgramHost.OnUi(Function() home.SystemConfig.EnableMultiLanguage))
+        Publish(home)
+        Assert.Contains("txt_search = ""Rechercher""", File.ReadAllText(Path.Combine(dir, "languages", "french.ini")))
+        Assert.Contains("txt_search = ""Search""", File.ReadAllText(Path.Combine(dir, "languages", "english.ini")))
+        Using site As New Site(dir)
+            Dim before = site.Send("GET", "").Text
+            Assert.Contains("placeholder=""Search""", before)
+            Assert.DoesNotContain("Rechercher", before)
+            Assert.True(CBool(site.Json(site.Send("GET", "index/setlanguage/french"))("success")))
+            Assert.Contains("placeholder=""Rechercher""", site.Send("GET", "").Text)
+        End Using
+    End Sub
+End Class
