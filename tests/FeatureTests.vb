@@ -1,5 +1,4 @@
 Imports System.Net
-Imports System.Net.Sockets
 Imports System.Reflection
 Imports System.Threading
 Imports Newtonsoft.Json.Linq
@@ -93,113 +92,7 @@ Public Class FeatureTests
         Assert.Equal("role", ProgramHost.OnUi(Function() home.LoginRegistrationConfig.RoleField))
     End Sub
 
-    ''' <summary>Publishes as the publish dialog's button does; the UI runs until the publish ends.</summary>
-    Private Shared Sub Publish(home As FormHome)
-        ProgramHost.OnUi(Sub()
-                             home.PublishedFirstCompleted = False
-                             home.LoadPublishFiles()
-                             home.StartProjectPublish()
-                             While Not home.PublishedFirstCompleted
-                                 Application.DoEvents()
-                                 Thread.Sleep(20)
-                             End While
-                         End Sub)
-        Assert.True(ProgramHost.OnUi(Function() home.IsProjectPublished), ProgramHost.OnUi(Function() home.PublishLogs))
-        ProgramHost.TakeShown()
-    End Sub
 
-    ''' <summary>The project folder served by php -S on a free loopback port, with one cookie session.</summary>
-    Private Class Site
-        Implements IDisposable
-        Private ReadOnly Php As Process
-        Private ReadOnly Url As String
-        Private ReadOnly Cookies As New CookieContainer
-        Private ReadOnly Log As New Text.StringBuilder
-
-        Sub New(dir As String)
-            Dim l As New TcpListener(IPAddress.Loopback, 0)
-            l.Start()
-            Dim port = CType(l.LocalEndpoint, IPEndPoint).Port
-            l.Stop()
-            Url = "http://127.0.0.1:" & port & "/"
-            Php = New Process With {.StartInfo = New ProcessStartInfo("php", "-S 127.0.0.1:" & port) With {
-                .WorkingDirectory = dir, .UseShellExecute = False, .RedirectStandardError = True, .RedirectStandardOutput = True}}
-            AddHandler Php.ErrorDataReceived, AddressOf Received
-            AddHandler Php.OutputDataReceived, AddressOf Received
-            Php.Start()
-            Php.BeginErrorReadLine()
-            Php.BeginOutputReadLine()
-            For i = 1 To 100
-                Try
-                    Using c As New TcpClient("127.0.0.1", port)
-                    End Using
-                    Exit For
-                Catch ex As SocketException
-                    Thread.Sleep(50)
-                End Try
-            Next
-        End Sub
-
-        Private Sub Received(sender As Object, e As DataReceivedEventArgs)
-            SyncLock Log
-                Log.AppendLine(e.Data)
-            End SyncLock
-        End Sub
-
-        ''' <summary>Sends the request (a POST body of the given type) in the session; returns the status and the answer's text.</summary>
-        Function Send(method As String, page As String, Optional body As Byte() = Nothing, Optional type As String = "application/x-www-form-urlencoded") As (Status As Integer, Text As String)
-            Dim req = CType(WebRequest.Create(Url & page), HttpWebRequest)
-            req.Method = method
-            req.Proxy = Nothing
-            req.CookieContainer = Cookies
-            If method = "POST" Then
-                req.ContentType = type
-                Using s = req.GetRequestStream()
-                    If body IsNot Nothing Then s.Write(body, 0, body.Length)
-                End Using
-            End If
-            Dim resp As HttpWebResponse
-            Try
-                resp = CType(req.GetResponse(), HttpWebResponse)
-            Catch ex As WebException When ex.Response IsNot Nothing
-                resp = CType(ex.Response, HttpWebResponse)
-            End Try
-            Using r As New StreamReader(resp.GetResponseStream())
-                Return (CInt(resp.StatusCode), r.ReadToEnd())
-            End Using
-        End Function
-
-        Function Form(page As String, fields As String) As (Status As Integer, Text As String)
-            Return Send("POST", page, Text.Encoding.UTF8.GetBytes(fields))
-        End Function
-
-        ''' <summary>Posts the file in the multipart form field "file".</summary>
-        Function Upload(page As String, fileName As String, content As String) As (Status As Integer, Text As String)
-            Dim b = "----vr" & Guid.NewGuid().ToString("N")
-            Dim body = "--" & b & vbCrLf & "Content-Disposition: form-data; name=""file""; filename=""" & fileName & """" & vbCrLf &
-                "Content-Type: application/octet-stream" & vbCrLf & vbCrLf & content & vbCrLf & "--" & b & "--" & vbCrLf
-            Return Send("POST", page, Text.Encoding.UTF8.GetBytes(body), "multipart/form-data; boundary=" & b)
-        End Function
-
-        ''' <summary>Sends the request, checks that it answered 200 and returns its JSON.</summary>
-        Function Json(a As (Status As Integer, Text As String)) As JObject
-            Assert.True(a.Status = 200, a.Status & " " & a.Text & vbLf & Log.ToString())
-            Return JObject.Parse(a.Text)
-        End Function
-
-        ''' <summary>Registers the user (role User) through index/register, then logs in through index/login.</summary>
-        Sub RegisterAndLogin(name As String)
-            Dim reg As New JObject From {{"username", name}, {"email", name & "@shop.test"}, {"password", "pw1234"}, {"confirm_password", "pw1234"}, {"role", "User"}}
-            Assert.True(CBool(Json(Send("POST", "index/register", Text.Encoding.UTF8.GetBytes(reg.ToString()), "application/json"))("success")))
-            Assert.Equal(200, Form("index/login", "username=" & name & "&password=pw1234").Status)
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            If Not Php.HasExited Then Php.Kill()
-            Php.WaitForExit()
-            Php.Dispose()
-        End Sub
-    End Class
 
     ''' <summary>
     ''' Login with a role field; the User role loses the categories list in FormManagePermissions.
@@ -217,7 +110,7 @@ Public Class FeatureTests
         Assert.Contains("'administrator' => array('categories' => array('list','view','add','edit','delete')", access)
         Assert.Contains("'user' => array('categories' => array('view','add','edit','delete'),'product_list' => array('list','view'),'products' => array('list',", access)
         Assert.Contains("$userRoleField = 'role'", access)
-        Using site As New Site(dir)
+        Using site As New PublishedSite(dir)
             Assert.Equal(401, site.Send("GET", "products/list").Status)
             site.RegisterAndLogin("bob")
             Assert.Equal(403, site.Send("GET", "categories/list").Status)
@@ -286,7 +179,7 @@ Public Class FeatureTests
                                         End Sub)
         Assert.Equal(2, chart.DataSet.Count)
         Publish(home)
-        Using site As New Site(dir)
+        Using site As New PublishedSite(dir)
             site.RegisterAndLogin("ann")
             Dim page = site.Send("GET", "").Text
             Assert.Contains("name=""getcount_products""", page)
@@ -317,7 +210,7 @@ Public Class FeatureTests
                          End Sub)
         Publish(home)
         Dim csv = "name,status" & vbCrLf & "Puzzles,active" & vbCrLf & """Cards, Dice"",hidden" & vbCrLf
-        Using site As New Site(dir)
+        Using site As New PublishedSite(dir)
             Dim answer = site.Json(site.Upload("categories/import_data", "new.csv", csv))
             Assert.True(CBool(answer("success")))
             Assert.Equal(2, CInt(answer("imported")))
@@ -338,7 +231,7 @@ Public Class FeatureTests
         Dim home = ProgramHost.Home()
         ProgramHost.OnUi(Sub() home.ActiveTables.First(Function(t) t.Name = "categories").GeneratePage = False)
         Publish(home)
-        Using site As New Site(dir)
+        Using site As New PublishedSite(dir)
             Dim page = site.Send("GET", "").Text
             Assert.Contains("href=""#/products""", page)
             Assert.Contains("href=""#/product_list""", page)
@@ -365,7 +258,7 @@ Public Class FeatureTests
         Publish(home)
         Assert.Contains("txt_search = ""Rechercher""", File.ReadAllText(Path.Combine(dir, "languages", "french.ini")))
         Assert.Contains("txt_search = ""Search""", File.ReadAllText(Path.Combine(dir, "languages", "english.ini")))
-        Using site As New Site(dir)
+        Using site As New PublishedSite(dir)
             Dim before = site.Send("GET", "").Text
             Assert.Contains("placeholder=""Search""", before)
             Assert.DoesNotContain("Rechercher", before)
