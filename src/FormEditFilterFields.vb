@@ -1,8 +1,13 @@
 Public Class FormEditFilterFields
 
     Public Property SelecteFields As String = ""
-    ' One row per condition of the WHERE text; GroupByStatement is used only as the row holder.
+    ' One row per condition of the WHERE (or HAVING) text; GroupByStatement is used only as the row holder.
     Dim conditions As List(Of GroupByStatement)
+    ''' <summary>The fields offered for a condition: the WHERE text works on the active table's fields.</summary>
+    Protected Overridable Function ConditionFields() As IEnumerable(Of String)
+        Return FormHome.ActTable.Fields.Select(Function(f) f.FieldName)
+    End Function
+
     Private Sub FormEditFilterFields_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         conditions = New List(Of GroupByStatement)
@@ -26,9 +31,9 @@ Public Class FormEditFilterFields
             conditions.Add(New GroupByStatement(""))
         Next
 
-        For Each field As TableField In FormHome.ActTable.Fields
-            If FieldList.Contains(field.FieldName) = False Then
-                FieldList.Add(field.FieldName)
+        For Each fieldName As String In ConditionFields()
+            If FieldList.Contains(fieldName) = False Then
+                FieldList.Add(fieldName)
             End If
         Next
 

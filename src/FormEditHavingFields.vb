@@ -1,94 +1,16 @@
+''' <summary>
+''' The HAVING conditions of a list page: the filter dialog, offering the page's selected fields
+''' and aliases instead of the table's fields.
+''' </summary>
 Public Class FormEditHavingFields
+    Inherits FormEditFilterFields
 
-    Public Property SelecteFields As String = ""
-    ' One row per condition of the HAVING text; GroupByStatement is used only as the row holder.
-    Dim conditions As List(Of GroupByStatement)
-    Private Sub FormEditHavingFields_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-
-        conditions = New List(Of GroupByStatement)
-        Dim FieldList As New List(Of String)
-        ' The blank item lets the empty rows and cleared cells hold "" as a valid combo value.
-        FieldList.Add("")
-
-        ' The text is split on " AND " exactly as written and joined back the same way on OK, so
-        ' conditions joined with OR, or a BETWEEN ... AND ..., come back unchanged.
-        If SelecteFields IsNot Nothing AndAlso SelecteFields.Trim() <> "" Then
-            For Each condition As String In SelecteFields.Trim().Split(New String() {" AND "}, StringSplitOptions.None)
-                If condition.Trim() <> "" Then
-                    conditions.Add(New GroupByStatement(condition.Trim()))
-                    FieldList.Add(condition.Trim())
-                End If
-            Next
-        End If
-
-        ' New rows cannot be added in the grid, so nine blank rows give space for new conditions.
-        For i = 0 To 8
-            conditions.Add(New GroupByStatement(""))
-        Next
-
-        ' HAVING works on the page's selected fields and aliases, so the list page's fields are
-        ' offered.
-        For Each field As ActionListField In FormHome.ActActionPage.ListFields
-            If FieldList.Contains(field.FieldName) = False Then
-                FieldList.Add(field.FieldName)
-            End If
-        Next
-
-        HavingGridView.AutoGenerateColumns = False
-        HavingGridView.AutoSize = True
-        HavingGridView.DataSource = conditions
-        HavingGridView.Columns.Clear()
-
-        With (HavingGridView)
-            Dim combo As System.Windows.Forms.DataGridViewComboBoxColumn = FormQueryCreator.CreateDatagridComboBox("Field", FieldList, 1, "")
-            combo.FlatStyle = FlatStyle.Flat
-            .Columns.Add(combo)
-        End With
+    Public Sub New()
+        Text = "Sql Having Conditions"
+        Label1.Text = "Having Conditions"
     End Sub
 
-    Private Sub HavingGridView_CellClick(sender As Object, e As DataGridViewCellEventArgs) Handles HavingGridView.CellClick
-        HavingGridView.BeginEdit(False)
-    End Sub
-
-    Private Sub HavingGridView_DataError(sender As Object, e As DataGridViewDataErrorEventArgs) Handles HavingGridView.DataError
-        e.Cancel = True
-    End Sub
-
-    Private Sub HavingGridView_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles HavingGridView.EditingControlShowing
-        Dim comboBoxControl As ComboBox = TryCast(e.Control, ComboBox)
-        If comboBoxControl IsNot Nothing Then
-            ' DropDown lets a whole condition be typed after picking a field, e.g. sum_of_price > 20.
-            comboBoxControl.DropDownStyle = ComboBoxStyle.DropDown
-        End If
-    End Sub
-
-    Private Sub HavingGridView_Validating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles HavingGridView.CellValidating
-        Dim comboBoxControl = CType(DirectCast(sender, DataGridView).EditingControl, DataGridViewComboBoxEditingControl)
-
-        If comboBoxControl IsNot Nothing Then
-            Dim grid = comboBoxControl.EditingControlDataGridView
-            Dim newText = comboBoxControl.Text
-
-            ' Typed text is added to the editing control and the column items so the cell keeps it.
-            If comboBoxControl.Items.IndexOf(newText) = -1 Then
-                comboBoxControl.Items.Add(newText)
-                Dim column = CType(grid.Columns(grid.CurrentCell.ColumnIndex), DataGridViewComboBoxColumn)
-                If column IsNot Nothing Then
-                    column.Items.Add(newText)
-                End If
-                grid.CurrentCell.Value = newText
-            End If
-        End If
-    End Sub
-
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
-        Dim items As New List(Of String)
-        For Each condition As GroupByStatement In conditions
-            If condition.Field <> "" Then
-                items.Add(condition.Field)
-            End If
-        Next
-        SelecteFields = String.Join(" AND ", items)
-        DialogResult = Windows.Forms.DialogResult.OK
-    End Sub
+    Protected Overrides Function ConditionFields() As IEnumerable(Of String)
+        Return FormHome.ActActionPage.ListFields.Select(Function(f) f.FieldName)
+    End Function
 End Class
