@@ -259,7 +259,9 @@ Partial Class FormHome
                     End If
 
                 End If
+            End If
 
+                ' Every new component, a map included, is attached relative to ActiveComp.
                 If ActiveComp.GetType = GetType(DashboardComponents) Then
 
                     Dim currentComp As DashboardComponents = ActiveComp
@@ -374,8 +376,6 @@ Partial Class FormHome
                     End If
 
                 End If
-
-            End If
 
             UpdateComponentTreeView()
         Catch ex As Exception

@@ -234,6 +234,7 @@ Partial Public Class FormHome
         If DashboardPages.FirstOrDefault(Function(fd) fd.Name.ToLower = PageCombobox.Text.ToLower) IsNot Nothing Then
             If MsgBox("Are you sure you want to remove this page", MsgBoxStyle.YesNo, "Remove Page") = MsgBoxResult.Yes Then
                 DashboardPages.Remove(DashboardPages.FirstOrDefault(Function(f) f.Name.ToLower = PageCombobox.Text.ToLower))
+                PageCombobox.Items.Remove(PageCombobox.SelectedItem)
                 PageCombobox.SelectedIndex = 0
                 PageCombobox_SelectedIndexChanged()
             End If

@@ -99,6 +99,22 @@ Public Class DesignerTests
         Assert.Empty(ProgramHost.TakeShown())
     End Sub
 
+    ''' <summary>A map double-clicked in the palette joins the Home page's first column and is on the published home page.</summary>
+    <Fact>
+    Public Sub MapFromPaletteIsOnPublishedPage()
+        Dim home = NewShopProject()
+        ProgramHost.OnUi(Sub()
+                             AddFromPalette(home, "Home", "GoogleMap", "googlemap")
+                             Dim map = CompNodes(home, "GoogleMap").Single()
+                             Assert.Contains(map.Tag, home.DashboardPages.Single(Function(p) p.Name = "Home").PageSection(0).Components(0).Components.Cast(Of Object)())
+                         End Sub)
+        Assert.Empty(ProgramHost.TakeShown())
+        Publishing.Publish(home)
+        Using site As New PublishedSite(ProgramHost.OnUi(Function() home.ProjectDir.TrimEnd("\"c)))
+            Assert.Contains("<app-map ref=""googlemap""", site.Send("GET", "").Text)
+        End Using
+    End Sub
+
     <Theory>
     <InlineData("products/View", "pagecomponent", "selectfield", "Component Not supported on the Page")>
     <InlineData("Home", "pagecomponent", "searchfield", "VueRad")>

@@ -192,6 +192,29 @@ Public Class FeatureTests
         End Using
     End Sub
 
+    ''' <summary>A dashboard page removed with Remove Page (answered Yes) leaves the page list; the designer shows the Home page, with no error.</summary>
+    <Fact>
+    Public Sub RemovedDashboardPageLeavesPageList()
+        Dim dir As String = Nothing
+        Start(dir)
+        Dim home = ProgramHost.Home()
+        InDialog(Of FormManageDashboards)(Sub() home.BtnAddDashboard.PerformClick(),
+                                          Sub(d)
+                                              d.ComboBoxName.Text = "Sales"
+                                              d.ButtonOk.PerformClick()
+                                          End Sub)
+        ProgramHost.TakeShown()
+        ProgramHost.Answers.Enqueue(DialogResult.Yes)
+        ProgramHost.OnUi(Sub()
+                             Assert.Equal("Sales", home.PageCombobox.Text)
+                             home.BtnRemoveDashboard.PerformClick()
+                             Assert.DoesNotContain("Sales", home.PageCombobox.Items.Cast(Of String)().ToList())
+                             Assert.Equal("Home", home.ActiveEditingPage)
+                             Assert.Equal("Home Components", home.LabelCurrentPageComponent.Text)
+                         End Sub)
+        Assert.StartsWith("MessageBoxForm: Remove Page", Assert.Single(ProgramHost.TakeShown()))
+    End Sub
+
     ''' <summary>
     ''' CSV import switched on for the categories list (JSON off) and off for the products list: a
     ''' CSV file with a header row adds its rows; another file type, or a list without import, is refused.
