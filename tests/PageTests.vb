@@ -4,9 +4,9 @@ Imports System.Windows.Forms.Design
 
 <Collection("Program")>
 Public Class PageTests
-    ''' <summary>A new project on a fresh SQLite shop with the products table chosen in the database tree.</summary>
-    Private Shared Function StartProducts() As FormHome
-        Dim home = ProgramHost.NewProject("SQLITE", TestDatabases.CreateShop("SQLITE"))
+    ''' <summary>A new project (in dir, when given) on a fresh SQLite shop, copied into it as the program offers, with the products table chosen in the database tree.</summary>
+    Private Shared Function StartProducts(Optional dir As String = Nothing) As FormHome
+        Dim home = ProgramHost.NewProject("SQLITE", TestDatabases.CreateShop("SQLITE"), dir, copySqlite:=True)
         ProgramHost.OnUi(Sub() home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "products"))
         ProgramHost.TakeShown()
         Return home
@@ -58,24 +58,28 @@ Public Class PageTests
                                 End Function)
     End Function
 
+    ''' <summary>Edits the page grid's property shown as name with its own editor; fill fills the dialog of type T that it opens.</summary>
+    Private Shared Sub EditPageProperty(Of T As Form)(home As FormHome, name As String, fill As Action(Of T))
+        WithDialog(fill, Sub()
+                             Dim target = home.PropertyGridPageProperty.SelectedObject
+                             Dim prop = TypeDescriptor.GetProperties(target).Cast(Of PropertyDescriptor).First(Function(p) p.DisplayName = name)
+                             Dim editor = DirectCast(prop.GetEditor(GetType(UITypeEditor)), UITypeEditor)
+                             Dim host As New EditorHost(target)
+                             prop.SetValue(target, editor.EditValue(host, host, prop.GetValue(target)))
+                         End Sub)
+    End Sub
+
     ''' <summary>Edits the page grid's "Where" with its own editor: the conditions are typed into the filter dialog's rows, then Okay.</summary>
     Private Shared Sub EditWhere(home As FormHome, ParamArray conditions As String())
-        WithDialog(Of FormEditFilterFields)(Sub(d)
-                                                For i = 0 To conditions.Length - 1
-                                                    d.WhereGridView.CurrentCell = d.WhereGridView.Rows(i).Cells(0)
-                                                    d.WhereGridView.BeginEdit(False)
-                                                    d.WhereGridView.EditingControl.Text = conditions(i)
-                                                    d.WhereGridView.EndEdit()
-                                                Next
-                                                d.Button1.PerformClick()
-                                            End Sub,
-                                            Sub()
-                                                Dim target = home.PropertyGridPageProperty.SelectedObject
-                                                Dim prop = TypeDescriptor.GetProperties(target).Cast(Of PropertyDescriptor).First(Function(p) p.DisplayName = "Where")
-                                                Dim editor = DirectCast(prop.GetEditor(GetType(UITypeEditor)), UITypeEditor)
-                                                Dim host As New EditorHost(target)
-                                                prop.SetValue(target, editor.EditValue(host, host, prop.GetValue(target)))
-                                            End Sub)
+        EditPageProperty(Of FormEditFilterFields)(home, "Where", Sub(d)
+                                                                     For i = 0 To conditions.Length - 1
+                                                                         d.WhereGridView.CurrentCell = d.WhereGridView.Rows(i).Cells(0)
+                                                                         d.WhereGridView.BeginEdit(False)
+                                                                         d.WhereGridView.EditingControl.Text = conditions(i)
+                                                                         d.WhereGridView.EndEdit()
+                                                                     Next
+                                                                     d.Button1.PerformClick()
+                                                                 End Sub)
     End Sub
 
     ''' <summary>What the property grid gives a modal editor: its context and a dialog service.</summary>
@@ -169,6 +173,40 @@ Public Class PageTests
                              Assert.Contains("price > 10 AND category_id = 1", page.ControllerCode)
                              Assert.Contains("price * 2 AS doubled", page.ControllerCode)
                          End Sub)
+    End Sub
+
+    ''' <summary>The load indicator chosen in the list page's pagination dialog is the one on the served site's list page.</summary>
+    <Fact>
+    Public Sub LoadIndicatorChosenForListPageIsOnServedPage()
+        Dim dir = Path.Combine(Path.GetTempPath(), "vr-page-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim home = StartProducts(dir)
+        SelectPage(home, "List")
+        EditPageProperty(Of FormSetPagination)(home, "PaginationSettings", Sub(d)
+                                                                               d.IndType.SelectedItem = "pulse-loader"
+                                                                               d.IndColor.SelectedItem = "red"
+                                                                               d.IndSize.SelectedItem = "36px"
+                                                                               d.Button1.PerformClick()
+                                                                           End Sub)
+        Publish(home)
+        Using site As New PublishedSite(dir)
+            Assert.Contains("<span class=""loader pulse-loader"" style=""color: red; width: 36px; height: 36px""></span>", site.Send("GET", "").Text)
+        End Using
+    End Sub
+
+    ''' <summary>The model-action dialog's own example, on the products table, runs before the served view page reads the record.</summary>
+    <Fact>
+    Public Sub ModelActionExampleRunsOnServedViewPage()
+        Dim dir = Path.Combine(Path.GetTempPath(), "vr-page-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim home = StartProducts(dir)
+        SelectPage(home, "View")
+        EditPageProperty(Of FormEditModelActionStatement)(home, "Action Before View", Sub(d)
+                                                                                        d.sqleditor_fctb.Text = d.RichTextBox1.Text.Replace("posts", "products").Replace("view_count", "price")
+                                                                                        d.Button1.PerformClick()
+                                                                                    End Sub)
+        Publish(home)
+        Using site As New PublishedSite(dir)
+            Assert.Equal(13.5D, CDec(site.Json(site.Send("GET", "products/view/1"))("price")))
+        End Using
     End Sub
 
     <Fact>

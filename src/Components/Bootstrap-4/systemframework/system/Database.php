@@ -85,6 +85,14 @@ class Database
 		return $stmt->rowCount();
 	}
 
+	/** Runs any statement (a page's model action, e.g. an UPDATE): the rows of a query, otherwise the number of rows changed. */
+	public function rawQuery($sql, $params = array())
+	{
+		$stmt = $this->pdo->prepare($sql);
+		$stmt->execute(array_values($params));
+		return ($stmt->columnCount() > 0 ? $stmt->fetchAll() : $stmt->rowCount());
+	}
+
 	/** Inserts one row and returns the new key value (or true when the table gives none). */
 	public function insert($table, $data, $primarykey = '')
 	{
