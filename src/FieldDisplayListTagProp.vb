@@ -103,9 +103,10 @@ Public Class FieldDisplayListTagProp
         Set(ByVal value As String)
 
             ' The link is copied to the active view field only while that field has none, so a
-            ' link already chosen for the view is kept. This copy runs before the primary-key
-            ' check below, so the view field keeps the value even when it is refused here.
-            If FormHome.ActActionViewField.ViewTagProperty.PageLink = "" Then
+            ' link already chosen for the view is kept; a field the view page lacks has none to
+            ' copy to. This copy runs before the primary-key check below, so the view field keeps
+            ' the value even when it is refused here.
+            If FormHome.ActActionViewField IsNot Nothing AndAlso FormHome.ActActionViewField.ViewTagProperty.PageLink = "" Then
                 FormHome.ActActionViewField.ViewTagProperty.PageLink = value
             End If
 
@@ -189,9 +190,8 @@ Public Class FieldDisplayListTagProp
         End Get
         Set(ByVal value As String)
             _recordfilter = value
-            ' The filter is mirrored onto the active view field. FormHome.ActActionViewField must
-            ' not be Nothing, or the setter throws after the local value is already stored.
-            FormHome.ActActionViewField.ViewTagProperty.RecordFilter = value
+            ' The filter is mirrored onto the active view field, unless the view page lacks this field.
+            If FormHome.ActActionViewField IsNot Nothing Then FormHome.ActActionViewField.ViewTagProperty.RecordFilter = value
         End Set
     End Property
 
@@ -216,8 +216,8 @@ Public Class FieldDisplayListTagProp
         Set(ByVal value As String)
             _headericon = value
             ' The active view field's header icon follows this one, in the same way as
-            ' RecordFilter, and needs FormHome.ActActionViewField to be set.
-            FormHome.ActActionViewField.ViewTagProperty.HeaderIcon = value
+            ' RecordFilter.
+            If FormHome.ActActionViewField IsNot Nothing Then FormHome.ActActionViewField.ViewTagProperty.HeaderIcon = value
         End Set
     End Property
 #End Region

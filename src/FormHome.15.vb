@@ -107,6 +107,9 @@ Partial Public Class FormHome
             DataGridViewActionPages.DataSource = ActTable.ActionPages
             DataGridViewActionPages.Columns(0).Width = 70
             DataGridViewActionPages.Columns(1).Width = 200
+            ' Under Mono the generated columns come out read-only; Generate and Custom stay tickable.
+            DataGridViewActionPages.Columns(0).ReadOnly = False
+            DataGridViewActionPages.Columns(2).ReadOnly = False
             ' Binding selects a row by itself, so every row is cleared first and only
             ' ActActionPageIndex ends up selected. Clearing rows fires SelectionChanged with no
             ' selected rows, which its Count guard skips.

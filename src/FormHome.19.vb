@@ -468,15 +468,16 @@ Partial Public Class FormHome
         Try
             If PageName <> "" Then
                 Dim CurrentViewExit As Integer
-                ' The duplicate check is an exact, case-sensitive match on the name as typed. The
-                ' name that is stored is the sanitized one.
-                CurrentViewExit = ActTable.ActionPages.FindAll(Function(p) p.Name = PageName).Count
+                ' The name is checked and stored sanitized, and matched ignoring case, as the
+                ' generated controller's functions are.
+                PageName = SanitizeStringVariable(PageName)
+                CurrentViewExit = ActTable.ActionPages.FindAll(Function(p) p.Name.ToLower = PageName.ToLower).Count
                 If CurrentViewExit > 0 Then
                     MsgBox(String.Concat("A Page With the Name ", PageName, " Already Exit"))
                     Return
                 Else
                     'add new view list, views, forms to all otable fields
-                    ac.Name = SanitizeStringVariable(PageName)
+                    ac.Name = PageName
                     ' Every page added here is marked as a sub view page.
                     ac.isSubViewPage = True
                     ActTable.ActionPages.Add(ac)

@@ -13,21 +13,22 @@ Partial Public Class FormHome
 #Region "views management"
 
     ''' <summary>
-    ''' Aligns the active list, view and form field references with the other action pages of the
-    ''' active table, matching them by field name.
+    ''' Points the active list, view and form field references at the field named
+    ''' ActActionFieldName on the other action pages of the active table. A page without that
+    ''' field (a custom field of another page) leaves its reference Nothing.
     ''' </summary>
     Private Sub SetOtherFieldsActiveProperties()
         For Each page As ActionPage In ActTable.ActionPages
 
             ' And does not short-circuit in VB, so both the type test and the Count test are
-            ' always evaluated. The Count test skips pages that have fewer fields than the active
-            ' index.
-            If (page.Type.ToLower = "list") And (page.ListFields.Count > ActActionFieldIndex) Then
-                ActActionListField = page.ListFields.FirstOrDefault(Function(x) x.FieldName = ActActionListField.FieldName)
-            ElseIf (page.Type.ToLower = "view") And (page.ViewFields.Count > ActActionFieldIndex) Then
-                ActActionViewField = page.ViewFields.FirstOrDefault(Function(x) x.FieldName = ActActionListField.FieldName)
-            ElseIf (((page.Type.ToLower = "add") Or (page.Type.ToLower = "edit")) And (page.FormFields.Count > ActActionFieldIndex)) Then
-                ActActionFormField = page.FormFields.FirstOrDefault(Function(x) x.FieldName = ActActionFormField.FieldName)
+            ' always evaluated. The Count test skips pages with no fields of their kind, such as
+            ' an edit page that takes its fields from the add page.
+            If (page.Type.ToLower = "list") And (page.ListFields.Count > 0) Then
+                ActActionListField = page.ListFields.FirstOrDefault(Function(x) x.FieldName = ActActionFieldName)
+            ElseIf (page.Type.ToLower = "view") And (page.ViewFields.Count > 0) Then
+                ActActionViewField = page.ViewFields.FirstOrDefault(Function(x) x.FieldName = ActActionFieldName)
+            ElseIf (((page.Type.ToLower = "add") Or (page.Type.ToLower = "edit")) And (page.FormFields.Count > 0)) Then
+                ActActionFormField = page.FormFields.FirstOrDefault(Function(x) x.FieldName = ActActionFieldName)
             End If
         Next
     End Sub
@@ -124,8 +125,7 @@ Partial Public Class FormHome
                     ActActionFieldIndex = 0
                 End If
                 ActActionFieldName = ActActionPage.ListFields(ActActionFieldIndex).FieldName
-                ' This runs before the field below is reassigned, so the lookups in the other
-                ' pages match on the field that was active before this call. Keep this order.
+                ' The other pages' fields are looked up by ActActionFieldName, so it is set first.
                 SetOtherFieldsActiveProperties()
                 ActActionListField = ActActionPage.ListFields.FirstOrDefault(Function(x) x.FieldName = ActActionFieldName)
                 If (ActActionListField.ListTagProperty.DisplayType.ToLower() = "plaintext") Then

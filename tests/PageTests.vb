@@ -146,6 +146,7 @@ Public Class PageTests
 
     <Theory>
     <InlineData("List")>
+    <InlineData("list")>
     <InlineData("")>
     Public Sub RefusedPageNameIsToldAndLeavesTableAsItWas(name As String)
         Dim home = StartProducts()
@@ -153,6 +154,53 @@ Public Class PageTests
         Assert.NotEqual(DialogResult.OK, AddPage(home, name, "list"))
         Assert.Contains(ProgramHost.TakeShown(), Function(s) s.StartsWith("MessageBoxForm"))
         Assert.Equal(before, ProgramHost.OnUi(Function() home.ActTable.ActionPages.Count))
+    End Sub
+
+    ''' <summary>A name with a space is stored sanitized, with its permissions, and the same name typed again is refused.</summary>
+    <Fact>
+    Public Sub PageNameWithSpaceIsAddedOnce()
+        Dim home = StartProducts()
+        Assert.Equal(DialogResult.OK, AddPage(home, "book card", "list"))
+        Assert.NotEqual(DialogResult.OK, AddPage(home, "book card", "list"))
+        Assert.Contains(ProgramHost.TakeShown(), Function(s) s.StartsWith("MessageBoxForm"))
+        ProgramHost.OnUi(Sub()
+                             Assert.Single(home.ActTable.ActionPages, Function(p) p.Name = "book_card")
+                             Assert.All(home.ProjectUsersRoles, Sub(r) Assert.Contains(r.Permissions, Function(p) p.PageAction = "book_card"))
+                         End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' A click on category_id in the add page's field grid, then the "Select" input type: the
+    ''' select properties show, and the published add page has the select.
+    ''' </summary>
+    <Fact>
+    Public Sub FieldClickedOnAddPageBecomesSelectOnPublishedPage()
+        Dim home = StartProducts()
+        SelectPage(home, "Add")
+        ProgramHost.OnUi(Sub()
+                             Dim row = home.ActActionPage.FormFields.FindIndex(Function(f) f.FieldName = "category_id")
+                             GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(home.ActiveActionFieldsDataGridView, {New DataGridViewCellEventArgs(1, row)})
+                             home.RadioButtonSelectField.PerformClick()
+                             Assert.Same(home.ActActionPage.FormFields(row).SelectProperties, home.PropertyGridFormTextbox.SelectedObject)
+                         End Sub)
+        Publish(home)
+        Dim add = File.ReadAllText(Path.Combine(home.ProjectDir.TrimEnd("\"c), "app", "views", "partials", "products", "add.php"))
+        Assert.Contains("<app-select v-model=""data['category_id']""", add)
+    End Sub
+
+    ''' <summary>Unticking Generate of the view page in the pages grid switches that page off.</summary>
+    <Fact>
+    Public Sub PagesGridGenerateCanBeUnticked()
+        Dim home = StartProducts()
+        ProgramHost.OnUi(Sub()
+                             Dim g = home.DataGridViewActionPages
+                             g.CurrentCell = g.Rows(1).Cells(0)
+                             Assert.True(g.BeginEdit(False))
+                             CType(g.CurrentCell, IDataGridViewEditingCell).EditingCellFormattedValue = False
+                             g.NotifyCurrentCellDirty(True)
+                             g.EndEdit()
+                             Assert.False(home.ActTable.ActionPages(1).Generate)
+                         End Sub)
     End Sub
 
     <Fact>
