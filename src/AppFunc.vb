@@ -317,4 +317,30 @@ Public Class AppFunc
         Return StrConv(str.Replace("-", " ").Replace("_", " "), VbStrConv.ProperCase)
     End Function
 
+    ''' <summary>
+    ''' Clears a control's bindings before it is bound again. Mono keeps a cleared binding listening
+    ''' to its control, so each is set to Never first, or an edit would reach every object bound
+    ''' before. Mono also raises no TextChanged for a pick in a DropDownList combo box, so a pick
+    ''' writes the combo box's bindings itself (before its SelectedIndexChanged handlers run).
+    ''' </summary>
+    Public Shared Sub ClearBindings(c As Control)
+        For Each b As Binding In c.DataBindings
+            b.DataSourceUpdateMode = DataSourceUpdateMode.Never
+            b.ControlUpdateMode = ControlUpdateMode.Never
+        Next
+        c.DataBindings.Clear()
+        If TypeOf c Is ComboBox Then
+            RemoveHandler CType(c, ComboBox).SelectedValueChanged, AddressOf WriteBindings
+            AddHandler CType(c, ComboBox).SelectedValueChanged, AddressOf WriteBindings
+        End If
+    End Sub
+
+    Private Shared Sub WriteBindings(sender As Object, e As EventArgs)
+        Dim combo As ComboBox = sender
+        If combo.SelectedIndex < 0 Then Return
+        For Each b As Binding In combo.DataBindings
+            If b.DataSourceUpdateMode <> DataSourceUpdateMode.Never Then b.WriteValue()
+        Next
+    End Sub
+
 End Class

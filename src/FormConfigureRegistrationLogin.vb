@@ -229,21 +229,21 @@ Public Class FormConfigureRegistrationLogin
         Try
             ' Bindings are cleared before they are re-added, because adding a second binding to
             ' the same property throws when the form is loaded again.
-            txtusername.DataBindings.Clear()
-            txtpassword.DataBindings.Clear()
-            txttable.DataBindings.Clear()
-            txtuserid.DataBindings.Clear()
-            txtemail.DataBindings.Clear()
-            txtphoto.DataBindings.Clear()
+            ClearBindings(txtusername)
+            ClearBindings(txtpassword)
+            ClearBindings(txttable)
+            ClearBindings(txtuserid)
+            ClearBindings(txtemail)
+            ClearBindings(txtphoto)
 
-            TxtAuthJWT.DataBindings.Clear()
-            TxtAuthSession.DataBindings.Clear()
-            ComboBoxAuthMethod.DataBindings.Clear()
-            CheckboxPasswordreset.DataBindings.Clear()
-            CheckBoxallowuserreg.DataBindings.Clear()
-            CheckboxRememberMe.DataBindings.Clear()
-            CheckBoxLoginAfterRegistration.DataBindings.Clear()
-            txtregemailverification.DataBindings.Clear()
+            ClearBindings(TxtAuthJWT)
+            ClearBindings(TxtAuthSession)
+            ClearBindings(ComboBoxAuthMethod)
+            ClearBindings(CheckboxPasswordreset)
+            ClearBindings(CheckBoxallowuserreg)
+            ClearBindings(CheckboxRememberMe)
+            ClearBindings(CheckBoxLoginAfterRegistration)
+            ClearBindings(txtregemailverification)
 
             txttable.Items.Clear()
             ' The blank first entry lets the developer clear the table choice, which turns login

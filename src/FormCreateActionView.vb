@@ -40,7 +40,7 @@ Public Class FormCreateActionView
         If r > -1 Then
             Dim action As ActionPage = Alist(r)
             With sqleditor_fctb
-                .DataBindings.Clear()
+                ClearBindings(sqleditor_fctb)
                 ' Clearing first avoids adding a second binding on Text. OnPropertyChanged writes
                 ' each edit into the action's CustomSqlText as it is typed.
                 .DataBindings.Add("Text", action, "CustomSqlText", True, DataSourceUpdateMode.OnPropertyChanged)

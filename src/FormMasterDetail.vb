@@ -41,11 +41,13 @@ Public Class FormMasterDetail
                 TxtMasterField.Text = ""
             End If
 
-            TxtDetailTable.DataBindings.Clear()
-            TxtDetailTableField.DataBindings.Clear()
-            TxtListPageDisplayStyle.DataBindings.Clear()
-            TxtDetailPage.DataBindings.Clear()
-            TxtRecordDisplayTxt.DataBindings.Clear()
+            ClearBindings(TxtDetailTable)
+            ClearBindings(TxtDetailTableField)
+            ClearBindings(TxtListPageDisplayStyle)
+            ClearBindings(TxtDetailPage)
+            ClearBindings(TxtRecordDisplayTxt)
+            ClearBindings(TxtMasterTable)
+            ClearBindings(TxtMasterField)
             ' OnPropertyChanged writes each pick into RecordDetail at once, without waiting for
             ' validation.
             TxtDetailTable.DataBindings.Add("Text", RecordDetail, "DetailTable", True, DataSourceUpdateMode.OnPropertyChanged)

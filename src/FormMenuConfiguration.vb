@@ -27,10 +27,10 @@ Public Class FormMenuConfiguration
                 Next
             Next
             'Binding Table
-            TxtMenuBg.DataBindings.Clear()
+            ClearBindings(TxtMenuBg)
             ' Cleared first so that loading the form again does not bind the same property twice.
-            TxtMenuPos.DataBindings.Clear()
-            TxtCheckLightText.DataBindings.Clear()
+            ClearBindings(TxtMenuPos)
+            ClearBindings(TxtCheckLightText)
 
             TxtMenuBg.DataBindings.Add("Text", FormHome.SystemConfig.SelectedMenuStyle, "SideNavBgColor")
             TxtMenuPos.DataBindings.Add("Text", FormHome.SystemConfig.SelectedMenuStyle, "SideNavPosition")
@@ -244,10 +244,10 @@ Public Class FormMenuConfiguration
             End If
 
             'Binding Table
-            TxtPath.DataBindings.Clear()
-            Txtlabel.DataBindings.Clear()
-            TxtTarget.DataBindings.Clear()
-            TxtIcon.DataBindings.Clear()
+            ClearBindings(TxtPath)
+            ClearBindings(Txtlabel)
+            ClearBindings(TxtTarget)
+            ClearBindings(TxtIcon)
 
             ActiveMenu = e.Node.Tag
 

@@ -55,9 +55,9 @@ Public Class FormPageSelector
             End If
             ' Bindings are cleared before rebinding so that edits to the combo boxes stop writing
             ' into the previously selected join.
-            TxtRightField.DataBindings.Clear()
-            TxtJoinType.DataBindings.Clear()
-            TxtLeftField.DataBindings.Clear()
+            ClearBindings(TxtRightField)
+            ClearBindings(TxtJoinType)
+            ClearBindings(TxtLeftField)
 
 
             TxtLeftField.Items.Clear()

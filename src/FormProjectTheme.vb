@@ -17,8 +17,8 @@ Public Class FormProjectTheme
 
     Sub UpdateTxtBindings()
         ' Existing bindings are cleared first because binding the same property twice throws.
-        CheckBoxTextColor.DataBindings.Clear()
-        ComboBoxBgColor.DataBindings.Clear()
+        ClearBindings(CheckBoxTextColor)
+        ClearBindings(ComboBoxBgColor)
         CheckBoxTextColor.DataBindings.Add("Checked", seltheme, "NavbarLightText")
         ComboBoxBgColor.DataBindings.Add("Text", seltheme, "NavbarVariant")
     End Sub

@@ -55,26 +55,24 @@ Public Class FeatureTests
     End Sub
 
     ''' <summary>
-    ''' Login on the users table through FormConfigureRegistrationLogin (its fields, then OK) and the
-    ''' role field through FormManagePermissions; there the User role loses each page in denied
+    ''' Login on the users table through FormConfigureRegistrationLogin (its table and fields picked
+    ''' in its combo boxes, then OK), which adds the account pages and the login columns; then the
+    ''' role field through FormManagePermissions, where the User role loses each page in denied
     ''' ("table/page") by its check box.
     ''' </summary>
-    Private Shared Sub ConfigureLogin(home As FormHome, ParamArray denied As String())
-        ProgramHost.OnUi(Sub()
-                             Dim c = home.LoginRegistrationConfig
-                             c.LoginTable = "users"
-                             c.UserNameField = "username"
-                             c.PasswordField = "password"
-                             c.EmailField = "email"
-                             c.UserIDField = "id"
-                             c.PhotoField = ""
-                         End Sub)
+    Private Shared Sub ConfigureLogin(home As FormHome, db As String, ParamArray denied As String())
         InDialog(Of FormConfigureRegistrationLogin)(Sub() home.ToolStripButton7.PerformClick(),
                                                     Sub(d)
                                                         d.txttable.SelectedItem = "users"
+                                                        d.txtusername.SelectedItem = "username"
+                                                        d.txtpassword.SelectedItem = "password"
+                                                        d.txtemail.SelectedItem = "email"
+                                                        d.txtuserid.SelectedItem = "id"
                                                         d.Button1.PerformClick()
                                                     End Sub)
         Assert.True(ProgramHost.OnUi(Function() home.LoginRegistrationConfig.isConfigured))
+        Assert.Equal({"AccountEdit", "AccountView", "UserRegister"}, ProgramHost.OnUi(Function() home.ActiveTables.First(Function(t) t.Name = "users").ActionPages.Select(Function(p) p.Name).ToList().GetRange(2, 3)))
+        Assert.Equal({"id", "username", "email", "password", "role", "login_session_key", "email_status", "password_reset_key"}, TestDatabases.Query("MYSQL", db, "SHOW COLUMNS FROM users"))
         InDialog(Of FormManagePermissions)(Sub() home.ToolStripButton9.PerformClick(),
                                            Sub(d)
                                                d.ComboBoxRoleField.SelectedItem = "role"
@@ -102,9 +100,9 @@ Public Class FeatureTests
     <Fact>
     Public Sub RegisteredUserIsRefusedPagesOutsideRole()
         Dim dir As String = Nothing
-        Start(dir, True)
+        Dim db = Start(dir, True)
         Dim home = ProgramHost.Home()
-        ConfigureLogin(home, "categories/list")
+        ConfigureLogin(home, db, "categories/list")
         Publish(home)
         Dim access = ProgramHost.OnUi(Function() home.ResourceAccessLevelCode).Replace(vbCr, "").Replace(vbLf, "")
         Assert.Contains("'administrator' => array('categories' => array('list','view','add','edit','delete')", access)
@@ -148,7 +146,7 @@ Public Class FeatureTests
         Dim dir As String = Nothing
         Dim db = Start(dir, True)
         Dim home = ProgramHost.Home()
-        ConfigureLogin(home)
+        ConfigureLogin(home, db)
         InDialog(Of FormManageDashboards)(Sub() home.BtnAddDashboard.PerformClick(),
                                           Sub(d)
                                               d.ComboBoxName.Text = "User"
@@ -237,6 +235,26 @@ Public Class FeatureTests
             Assert.Contains("href=""#/product_list""", page)
             Assert.DoesNotContain("href=""#/categories""", page)
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Two menu items selected in turn in FormMenuConfiguration and the second relabelled there:
+    ''' only the second takes the new label.
+    ''' </summary>
+    <Fact>
+    Public Sub MenuLabelEditReachesOnlyTheChosenItem()
+        Dim dir As String = Nothing
+        Start(dir)
+        Dim home = ProgramHost.Home()
+        InDialog(Of FormMenuConfiguration)(Sub() home.ToolStripButton10.PerformClick(),
+                                           Sub(d)
+                                               Dim items = d.MenuTreeView.Nodes(0).Nodes.Cast(Of TreeNode)()
+                                               d.MenuTreeView.SelectedNode = items.First(Function(n) n.Text = "Categories")
+                                               d.MenuTreeView.SelectedNode = items.First(Function(n) n.Text = "Products")
+                                               d.Txtlabel.Text = "Goods"
+                                               d.Button1.PerformClick()
+                                           End Sub)
+        Assert.Equal({"Home", "Categories", "Product List", "Goods"}, ProgramHost.OnUi(Function() home.ProjectMenuCollection(0).MenuList.Select(Function(m) m.label).ToList()))
     End Sub
 
     ''' <summary>
