@@ -373,7 +373,8 @@ Public Class ActionPage
             Else
                 titleColumn.ColumnWidth = "col-12"
             End If
-            headerComponent.Text = pageTitleText
+            ' The heading shows the page's pagetitle prop, so it follows the page's PageTitle.
+            headerComponent.Text = "{{ pagetitle }}"
             headerComponent.CssClass = "record-title"
             Dim titleDashboard As New DashboardComponents(headerComponent, "Header")
             titleColumn.Components.Add(titleDashboard)

@@ -116,7 +116,7 @@ Partial Public Class FormHome
         If IsNothing(pf) Then
             Try
                 My.Computer.FileSystem.WriteAllText(fullpath, txt, False, utf8withoutbom)
-                PublishCurrentFilePath.Text = fullpath
+                BeginInvoke(New MethodInvoker(Sub() PublishCurrentFilePath.Text = fullpath))
             Catch ex As Exception
                 Writelog("Error writing to the file" + fullpath + ":Error Message" + ex.Message, True)
             End Try
@@ -124,7 +124,7 @@ Partial Public Class FormHome
             If pf.Publish Then
                 Try
                     My.Computer.FileSystem.WriteAllText(fullpath, txt, False, utf8withoutbom)
-                    PublishCurrentFilePath.Text = fullpath
+                    BeginInvoke(New MethodInvoker(Sub() PublishCurrentFilePath.Text = fullpath))
                 Catch ex As Exception
                     Writelog("Error writing to the file" + fullpath + ":Error Message" + ex.Message, True)
                 End Try

@@ -379,7 +379,7 @@ Partial Public Class FormHome
 
         End If
 
-        SetPreviewUrl()
+        BeginInvoke(New MethodInvoker(AddressOf SetPreviewUrl))
     End Sub
 
     ''' <summary>

@@ -67,9 +67,9 @@ Public Class FormNewProject
                     FormHome.SystemConfig.ConnectionString = TxtSqliteFile.Text
                     FormHome.SystemConfig.PromptOnDirectoryChange = False
                     FormHome.SystemConfig.SystemLocation = FormHome.ProjectDir
-                    ' The stored name is relative to the project folder and uses forward slashes.
-                    ' "C:\site\db\app.sqlite" with location "C:\site" gives "db/app.sqlite".
-                    FormHome.ProjectDatabaseName = dbfile.Replace(TxtProjectLocation.Text.Replace("/", "\"), "").Trim("/").Trim("\").Replace("\", "/")
+                    ' The stored name uses forward slashes and is relative to the project folder when the file is
+                    ' inside it ("C:\site\db\app.sqlite" with location "C:\site" gives "db/app.sqlite"), else its full path.
+                    FormHome.ProjectDatabaseName = dbfile.Replace("/", "\").Replace(TxtProjectLocation.Text.Replace("/", "\").TrimEnd("\"c) & "\", "").Replace("\", "/")
                     FormHome.ProjectDatabaseConnectionString = FormHome.SystemConfig.ConnectionString
                     FormHome.SystemConfig.SiteAddr = TxtSiteAddr.Text
                     FormHome.SystemConfig.IconPack = SelectedIcon

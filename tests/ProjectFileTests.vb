@@ -30,7 +30,7 @@ Public Class ProjectFileTests
     End Sub
 
     ''' <summary>Changes a property as the grid's editor does: writes the value, then raises PropertyValueChanged.</summary>
-    Private Shared Sub EditInGrid(grid As PropertyGrid, label As String, value As Object)
+    Friend Shared Sub EditInGrid(grid As PropertyGrid, label As String, value As Object)
         Dim root = grid.SelectedGridItem
         While root.Parent IsNot Nothing
             root = root.Parent

@@ -10,14 +10,14 @@ Imports Newtonsoft.Json.Linq
 Public Class PublishTests
     ''' <summary>
     ''' A new project in a new folder on a fresh shop; the SQLite file is copied into the folder when
-    ''' the program offers it. Returns the database (for SQLite, the copy the site uses).
+    ''' the program offers it and copySqlite is set. Returns the database (for SQLite, the file the site uses).
     ''' </summary>
-    Private Shared Function StartProject(kind As String, dir As String) As String
+    Private Shared Function StartProject(kind As String, dir As String, Optional copySqlite As Boolean = True) As String
         Dim db = TestDatabases.CreateShop(kind)
-        ProgramHost.NewProject(kind, db, dir, copySqlite:=True)
+        ProgramHost.NewProject(kind, db, dir, copySqlite)
         Assert.True(ProgramHost.Answers.IsEmpty)
         ProgramHost.TakeShown()
-        Return If(kind = "SQLITE", Path.Combine(dir, "db", Path.GetFileName(db)), db)
+        Return If(kind = "SQLITE" AndAlso copySqlite, Path.Combine(dir, "db", Path.GetFileName(db)), db)
     End Function
 
     Private Shared Function NewDir() As String
@@ -26,13 +26,14 @@ Public Class PublishTests
 
 
 
+    ''' <summary>The SQLite file is left where it is, outside the project folder (the copy prompt answered No).</summary>
     <Theory>
     <InlineData("MYSQL")>
     <InlineData("POSTGRE")>
     <InlineData("SQLITE")>
     Public Sub PublishedSiteListsAddsEditsViewsAndDeletesRows(kind As String)
         Dim dir = NewDir()
-        Dim db = StartProject(kind, dir)
+        Dim db = StartProject(kind, dir, copySqlite:=False)
         Publish(ProgramHost.Home())
         Dim rows = Function(sql As String) TestDatabases.Query(kind, db, sql)
         Using site As New PublishedSite(dir)
@@ -73,6 +74,22 @@ Public Class PublishTests
         Using site As New PublishedSite(dir)
             Assert.Equal(404, site.Send("GET", "categories/list").Status)
             Assert.Equal(2, CInt(site.Json(site.Send("GET", "products/list"))("total_records")))
+        End Using
+    End Sub
+
+    ''' <summary>A list page's title typed in its property grid is the heading of the served list page.</summary>
+    <Fact>
+    Public Sub ListPageTitleIsServedPageHeading()
+        Dim dir = NewDir()
+        StartProject("SQLITE", dir)
+        Dim home = ProgramHost.Home()
+        ProgramHost.OnUi(Sub()
+                             home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "products")
+                             ProjectFileTests.EditInGrid(home.PropertyGridPageProperty, "PageTitle", "'Our Catalogue'")
+                         End Sub)
+        Publish(home)
+        Using site As New PublishedSite(dir)
+            Assert.Matches("(?s)id=""productsListTemplate"">.*?<h3 class=""record-title"">{{ pagetitle }}</h3>.*?pagetitle: { default: 'Our Catalogue' }", site.Send("GET", "").Text)
         End Using
     End Sub
 

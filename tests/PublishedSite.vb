@@ -23,11 +23,7 @@ Public Module Publishing
                                         Return True
                                     End Function
         Try
-            ' The publish worker writes the status bar from its own thread; under Mono that can race
-            ' the UI thread's painting inside libgdiplus and crash the process, so the status bar
-            ' is not shown while a test publishes.
             ProgramHost.OnUi(Sub()
-                                 home.StatusStrip1.Visible = False
                                  home.ToolStripButton2.PerformClick()
                                  While home.BackgroundWorkerPublish.IsBusy
                                      Application.DoEvents()
@@ -36,7 +32,6 @@ Public Module Publishing
                              End Sub)
         Finally
             ProgramHost.DialogHandler = Nothing
-            ProgramHost.OnUi(Sub() home.StatusStrip1.Visible = True)
         End Try
         For Each s In switchOff
             Assert.Contains(listed, Function(p) p.EndsWith(s))
