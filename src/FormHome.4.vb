@@ -317,8 +317,9 @@ Partial Public Class FormHome
                                 End If
                             End If
                             ' A difference in AutoIncrement already fails the check above, so the
-                            ' type is already in Changes before this keyword is added.
-                            If NewTbFll.AutoIncrement <> tbFd.AutoIncrement Then
+                            ' type is already in Changes before this keyword is added; a column
+                            ' that loses it is restated without it.
+                            If NewTbFll.AutoIncrement <> tbFd.AutoIncrement And tbFd.AutoIncrement Then
                                 Changes += " auto_increment "
                             End If
 

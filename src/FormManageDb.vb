@@ -75,6 +75,11 @@ Public Class FormManageDb
         Try
             ActiveFieldsDataGridView.AutoGenerateColumns = False
             ActiveFieldsDataGridView.AutoSize = True
+            ' Unbound, and with a fresh BindingContext, so under Mono the grid keeps no current cell
+            ' or list position from the rows it showed before (a dropped row, or the last opening);
+            ' clearing or adding the columns would throw on them.
+            ActiveFieldsDataGridView.DataSource = Nothing
+            ActiveFieldsDataGridView.BindingContext = New BindingContext()
             ActiveFieldsDataGridView.Columns.Clear()
             DBnameTextbox.Text = Acttable.Name
             ' A table with no fields is seeded with an INT id row and ten blank VARCHAR rows.
@@ -240,5 +245,15 @@ Public Class FormManageDb
         ' Handling this event stops the grid's default error dialog for a cell value it cannot
         ' accept.
         e.Cancel = True
+    End Sub
+    Private Sub ActiveFieldsDataGridView_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles ActiveFieldsDataGridView.CellContentClick
+        ' A clicked check box is written to its field at once from its own value, and its edit is
+        ' ended: under Mono the grid's commit reads the text editor left from an earlier cell,
+        ' which DataError cancels, and the grid then keeps the check box cell in edit mode.
+        Dim cell = TryCast(ActiveFieldsDataGridView.CurrentCell, DataGridViewCheckBoxCell)
+        If cell IsNot Nothing Then
+            cell.Value = cell.EditingCellFormattedValue
+            ActiveFieldsDataGridView.CancelEdit()
+        End If
     End Sub
 End Class

@@ -78,7 +78,7 @@ Public Class PostgreDB
         Try
             ' The table name is passed as a parameter. Only the public schema is read, as in
             ' ShowDataBaseTables, and the columns come in table order.
-            Dim sql As String = "select column_name, data_type,column_default from INFORMATION_SCHEMA.COLUMNS where table_name = @tablename and table_schema = 'public' order by ordinal_position"
+            Dim sql As String = "select column_name, data_type,column_default, numeric_precision, numeric_scale from INFORMATION_SCHEMA.COLUMNS where table_name = @tablename and table_schema = 'public' order by ordinal_position"
             Dim gxc As New NpgsqlCommand(sql, DBConnection)
             gxc.Parameters.AddWithValue("tablename", Table.Name)
             Dim Data As NpgsqlDataReader = gxc.ExecuteReader()
@@ -111,6 +111,11 @@ Public Class PostgreDB
                         ' names, for example character varying.
                         If fieldtype.ToLower() = "integer" Then
                             fieldtype = "INT"
+                        End If
+                        ' A numeric column with a declared precision keeps it with its scale, as
+                        ' numeric(10,2), which TableField reads as the field's size.
+                        If fieldtype = "numeric" And Data.Item(3).ToString <> "" Then
+                            fieldtype &= "(" & Data.Item(3).ToString & "," & Data.Item(4).ToString & ")"
                         End If
                         Dim field As New TableField(fieldName, fieldtype, Table, Extra, extra2, key)
                         ResultField.Add(field)

@@ -115,16 +115,18 @@ Public Class SqliteDB
     End Function
 
     ''' <summary>
-    ''' SQLite has no CREATE OR REPLACE VIEW, so an existing view is dropped first.
+    ''' SQLite has no CREATE OR REPLACE VIEW, so an existing view is dropped first. SQLite checks a
+    ''' view's tables and columns only when it is read, so the new view is read once in the same
+    ''' transaction: a view over a missing table fails here, as on MySQL, and is rolled back when
+    ''' the command and connection are disposed, which frees the file.
     ''' </summary>
     Public Function CreateDBViewQuery(Viewname As String, sql As String) As Object Implements iDB.CreateDBViewQuery
-        Dim Connection As SQLiteConnection = NewConnection()
-        Connection.Open()
-        Dim qr As String = "DROP VIEW IF EXISTS `" & Viewname.Replace("`", "``") & "`;CREATE VIEW `" & Viewname.Replace("`", "``") & "` AS " & sql
-        Dim xc As New SQLiteCommand(qr, Connection)
-        Dim result As Integer = xc.ExecuteNonQuery()
-        Connection.Close()
-        Return result
+        Dim name As String = "`" & Viewname.Replace("`", "``") & "`"
+        Dim qr As String = "BEGIN;DROP VIEW IF EXISTS " & name & ";CREATE VIEW " & name & " AS " & sql & ";SELECT * FROM " & name & " LIMIT 0;COMMIT;"
+        Using Connection As SQLiteConnection = NewConnection(), xc As New SQLiteCommand(qr, Connection)
+            Connection.Open()
+            Return xc.ExecuteNonQuery()
+        End Using
     End Function
 
     ''' <summary>

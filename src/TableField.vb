@@ -48,13 +48,13 @@ Public Class TableField
         Me._fieldinfo = FieldInfo
 
         Me._fieldtb = fieldtb
-        ' FieldType keeps only the letters and Size keeps the first run of digits. For example,
-        ' "decimal(10,2)" gives DECIMAL and "10", and "varchar(64)" gives VARCHAR and "64".
-        ' Without digits the size stays "255".
+        ' FieldType keeps only the letters and Size keeps the first run of digits with its scale,
+        ' if any. For example, "decimal(10,2)" gives DECIMAL and "10,2", and "varchar(64)" gives
+        ' VARCHAR and "64". Without digits the size stays "255".
         Dim ft As String = System.Text.RegularExpressions.Regex.Replace(_datatype, "[^a-zA-Z]", "").Trim.ToUpper()
         _fieldtype = ft
         If System.Text.RegularExpressions.Regex.IsMatch(_datatype, "\d+") Then
-            _size = System.Text.RegularExpressions.Regex.Match(_datatype, "\d+").Value
+            _size = System.Text.RegularExpressions.Regex.Match(_datatype, "\d+(\s*,\s*\d+)?").Value
         End If
         If key = "" Then
             Me._isprimarykey = False
@@ -205,8 +205,8 @@ Public Class TableField
                 End If
             ElseIf value = "DECIMAL" Then
                 ' DECIMAL size becomes precision,scale. "" gives "10,2", "8" gives "8,2", and "20"
-                ' (over 12) gives "10,2". Anything else, including a value that already has a
-                ' comma, is reset to "10,2" with a message.
+                ' (over 12) gives "10,2". A precision,scale such as "8,3" is kept; anything else is
+                ' reset to "10,2" with a message.
                 If Size = "" Then
                     Size = "10,2"
                 ElseIf Not Size.Contains(",") And IsNumeric(Size) Then
@@ -216,7 +216,7 @@ Public Class TableField
                     Else
                         Size = Size + ",2"
                     End If
-                Else
+                ElseIf Not System.Text.RegularExpressions.Regex.IsMatch(Size, "^\d+\s*,\s*\d+$") Then
                     Size = "10,2"
                     MsgBox("Value Must Be inform of  '10,2'")
                 End If
@@ -398,14 +398,15 @@ Public Class TableField
 
         Set(ByVal value As String)
             ' Any non-empty key makes the column not nullable, writing _null directly without
-            ' going through the Null setter.
+            ' going through the Null setter. A new PRIMARY key takes the key off the table's other
+            ' PRIMARY fields.
             If value <> "" Then
                 Me._null = False
                 If value = "PRIMARY" Then
-                    FieldTable.Fields.RemoveAll(Function(g As TableField)
+                    FieldTable.Fields.FindAll(Function(g As TableField)
                                                     Return g.KeyType.ToUpper() = "PRIMARY"
 
-                                                End Function)
+                                                End Function).ForEach(Sub(g As TableField) g._keytype = "")
 
                 End If
                 Me._keytype = value

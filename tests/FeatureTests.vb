@@ -22,39 +22,6 @@ Public Class FeatureTests
     End Function
 
     ''' <summary>
-    ''' Clicks open a modal dialog of type T and fills it with fill, run from the dialog's own
-    ''' message loop (so the message boxes it opens are answered); fill ends with the dialog's OK.
-    ''' </summary>
-    Private Shared Sub InDialog(Of T As Form)(open As Action, fill As Action(Of T))
-        Dim state = 0
-        Dim failure As Exception = Nothing
-        ProgramHost.DialogHandler = Function(f)
-                                        Dim d = TryCast(f, T)
-                                        If d Is Nothing Then Return False
-                                        If state = 0 Then
-                                            state = 1
-                                            d.BeginInvoke(New MethodInvoker(Sub()
-                                                                                Try
-                                                                                    fill(d)
-                                                                                Catch ex As Exception
-                                                                                    failure = ex
-                                                                                End Try
-                                                                                state = 2
-                                                                            End Sub))
-                                        ElseIf state = 2 Then
-                                            d.DialogResult = DialogResult.Cancel
-                                        End If
-                                        Return True
-                                    End Function
-        Try
-            ProgramHost.OnUi(open)
-        Finally
-            ProgramHost.DialogHandler = Nothing
-        End Try
-        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
-    End Sub
-
-    ''' <summary>
     ''' Login on the users table through FormConfigureRegistrationLogin (its fields, then OK) and the
     ''' role field through FormManagePermissions; there the User role loses each page in denied
     ''' ("table/page") by its check box.

@@ -37,41 +37,10 @@ Public Class SchemaTests
                                          Return home.StartDBSyncUpdate(tables)
                                      End Function)
         Else
-            ' The dialog is edited and saved once; should the save not close it, it is cancelled.
-            Dim state = 0
-            Dim failure As Exception = Nothing
-            ProgramHost.DialogHandler = Function(f)
-                                            Dim dlg = TryCast(f, FormManageDb)
-                                            If dlg Is Nothing Then Return False
-                                            If state = 0 Then
-                                                state = 1
-                                                ' Run from the dialog's message loop, not inside the timer's tick, so the
-                                                ' message boxes the edits open are answered too.
-                                                dlg.BeginInvoke(New MethodInvoker(Sub()
-                                                                                      Try
-                                                                                          EditShop(dlg, Function(name) Pick(dlg, name), True)
-                                                                                          dlg.Button2.PerformClick()
-                                                                                      Catch ex As Exception
-                                                                                          failure = ex
-                                                                                      End Try
-                                                                                      state = 2
-                                                                                  End Sub))
-                                            ElseIf state = 2 Then
-                                                dlg.DialogResult = DialogResult.Cancel
-                                            End If
-                                            Return True
-                                        End Function
-            Try
-                saved = ProgramHost.OnUi(Function()
-                                             ' A fresh dialog: under Mono the grid of one shown before fails to rebind on the next showing.
-                                             VueRad.My.MyProject.Forms.FormManageDb = Nothing
-                                             home.BtnManageDB.PerformClick()
-                                             Return VueRad.My.MyProject.Forms.FormManageDb.DialogResult = DialogResult.OK
-                                         End Function)
-            Finally
-                ProgramHost.DialogHandler = Nothing
-            End Try
-            If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+            saved = EditInDialog(home, Sub(dlg)
+                                           EditShop(dlg, Function(name) Pick(dlg, name), True)
+                                           dlg.Button2.PerformClick()
+                                       End Sub)
         End If
         Assert.DoesNotContain(ProgramHost.TakeShown(), Function(s) s.Contains("Sql Query Error"))
         Assert.True(saved)
@@ -87,6 +56,79 @@ Public Class SchemaTests
         Assert.Contains("products.stock", fields)
         Assert.DoesNotContain("categories.status", fields)
         Assert.DoesNotContain("products.price", fields)
+    End Sub
+
+    ''' <summary>Opens the schema editor from the main window and makes the edits in it; returns whether it closed with OK, as its save does.</summary>
+    Private Shared Function EditInDialog(home As FormHome, edit As Action(Of FormManageDb)) As Boolean
+        InDialog(Of FormManageDb)(Sub() home.BtnManageDB.PerformClick(), edit)
+        Return ProgramHost.OnUi(Function() VueRad.My.MyProject.Forms.FormManageDb.DialogResult = DialogResult.OK)
+    End Function
+
+    ''' <summary>Types text into a cell of the dialog's field grid, or picks it in a combo cell, as a user does.</summary>
+    Private Shared Sub TypeInto(grid As DataGridView, row As Integer, column As String, text As String)
+        grid.CurrentCell = grid.Rows(row).Cells(column)
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = text
+        grid.EndEdit()
+    End Sub
+
+    ''' <summary>
+    ''' The schema editor opened a second time in the session: after a Drop Field its grid still has
+    ''' its columns, and a field typed into a new row reaches the database.
+    ''' </summary>
+    <Fact>
+    Public Sub SecondOpeningDropsAndAddsFields()
+        Dim db = TestDatabases.CreateShop("MYSQL")
+        Dim home = Start("MYSQL", db)
+        EditInDialog(home, Sub(dlg) dlg.Button1.PerformClick())
+        Assert.True(EditInDialog(home, Sub(dlg)
+                                           Pick(dlg, "categories")
+                                           dlg.ActiveFieldsDataGridView.CurrentCell = dlg.ActiveFieldsDataGridView.Rows(2).Cells(0)
+                                           ProgramHost.Answers.Enqueue(DialogResult.Yes)
+                                           dlg.ToolStripButton4.PerformClick()
+                                           dlg.ToolStripButton3.PerformClick()
+                                           TypeInto(dlg.ActiveFieldsDataGridView, 2, "FieldName", "code")
+                                           dlg.Button2.PerformClick()
+                                       End Sub))
+        Assert.Equal({"2"}, TestDatabases.Query("MYSQL", db, "SELECT COUNT(*) FROM categories WHERE code IS NULL"))
+        Assert.ThrowsAny(Of Exception)(Function() TestDatabases.Query("MYSQL", db, "SELECT status FROM categories"))
+    End Sub
+
+    ''' <summary>
+    ''' products.title made the PRIMARY key in the grid, once id's AutoInc check box is clicked off:
+    ''' id stays with its values, title becomes the table's key, and the save shows no message (its
+    ''' sync leaves the decimal(10,2) price as it is).
+    ''' </summary>
+    <Theory>
+    <InlineData("MYSQL")>
+    <InlineData("SQLITE")>
+    Public Sub PrimaryKeyChangeKeepsOtherColumns(kind As String)
+        Dim db = TestDatabases.CreateShop(kind)
+        Dim home = Start(kind, db)
+        Assert.True(EditInDialog(home, Sub(dlg)
+                                           Pick(dlg, "products")
+                                           Dim grid = dlg.ActiveFieldsDataGridView
+                                           grid.CurrentCell = grid.Rows(0).Cells("AutoIncrement")
+                                           GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, 0)})
+                                           TypeInto(grid, 1, "KeyType", "PRIMARY")
+                                           dlg.Button2.PerformClick()
+                                       End Sub))
+        Assert.DoesNotContain(ProgramHost.TakeShown(), Function(s) s.StartsWith("MessageBoxForm"))
+        Assert.Equal({"1", "2"}, TestDatabases.Query(kind, db, "SELECT id FROM products ORDER BY id"))
+        Assert.Equal({"title"}, ProgramHost.OnUi(Function() home.ActiveTables.First(Function(t) t.Name = "products").Fields.Where(Function(f) f.PrimaryKey).Select(Function(f) f.FieldName).ToArray()))
+    End Sub
+
+    ''' <summary>products.price, a decimal(10,2), renamed in the grid keeps its cents.</summary>
+    <Fact>
+    Public Sub DecimalRenameKeepsScale()
+        Dim db = TestDatabases.CreateShop("MYSQL")
+        Dim home = Start("MYSQL", db)
+        Assert.True(EditInDialog(home, Sub(dlg)
+                                           Pick(dlg, "products")
+                                           TypeInto(dlg.ActiveFieldsDataGridView, 2, "FieldName", "cost")
+                                           dlg.Button2.PerformClick()
+                                       End Sub))
+        Assert.Equal({"12.50", "20.00"}, TestDatabases.Query("MYSQL", db, "SELECT cost FROM products ORDER BY id"))
     End Sub
 
     ''' <summary>

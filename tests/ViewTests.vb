@@ -113,6 +113,27 @@ Public Class ViewTests
         Assert.False(ProgramHost.OnUi(Function() home.DatabaseTreeView.Nodes("views").Nodes.Cast(Of TreeNode).Any(Function(n) n.Text = "cheap_products")))
     End Sub
 
+    ''' <summary>
+    ''' On SQLite a database view over a table that does not exist is refused when it is created, as
+    ''' on MySQL: the add-view dialog shows its error, and the same view with its query mended is
+    ''' then made in the file.
+    ''' </summary>
+    <Fact>
+    Public Sub SqliteViewOverMissingTableIsRefused()
+        Dim db = TestDatabases.CreateShop("SQLITE")
+        Dim home = Start("SQLITE", db)
+        InDialog(Of FormAddView)(Sub() home.CreateDatabaseViewToolStripMenuItem.PerformClick(),
+                                 Sub(d)
+                                     d.TxtViewName.Text = "cheap_products"
+                                     d.FormSqlEditor1.sqleditor_fctb.Text = "SELECT id, title FROM nowhere"
+                                     d.Button1.PerformClick()
+                                     d.FormSqlEditor1.sqleditor_fctb.Text = "SELECT id, title FROM products WHERE price < 15"
+                                     d.Button1.PerformClick()
+                                 End Sub)
+        Assert.Single(ProgramHost.TakeShown(), Function(s) s.Contains("Error Creating View"))
+        Assert.Equal({"Atlas"}, TestDatabases.Query("SQLITE", db, "SELECT title FROM cheap_products"))
+    End Sub
+
     ''' <summary>"Create New Database" in the new-project dialog (MySQL) creates the named database on the server and selects it.</summary>
     <Fact>
     Public Sub NewDatabaseIsCreatedOnServer()
