@@ -104,6 +104,9 @@ Partial Public Class FormHome
             DataGridViewActionPages.Columns.Clear()
 
             DataGridViewActionPages.DataSource = Nothing
+            ' A fresh BindingContext, so under Mono the grid keeps no list position from a page
+            ' just removed; rebinding would move to it and throw.
+            DataGridViewActionPages.BindingContext = New BindingContext()
             DataGridViewActionPages.DataSource = ActTable.ActionPages
             DataGridViewActionPages.Columns(0).Width = 70
             DataGridViewActionPages.Columns(1).Width = 200

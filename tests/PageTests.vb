@@ -4,9 +4,9 @@ Imports System.Windows.Forms.Design
 
 <Collection("Program")>
 Public Class PageTests
-    ''' <summary>A new project (in dir, when given) on a fresh SQLite shop, copied into it as the program offers, with the products table chosen in the database tree.</summary>
+    ''' <summary>A new project (in dir, when given) on a fresh SQLite shop with the products table chosen in the database tree.</summary>
     Private Shared Function StartProducts(Optional dir As String = Nothing) As FormHome
-        Dim home = ProgramHost.NewProject("SQLITE", TestDatabases.CreateShop("SQLITE"), dir, copySqlite:=True)
+        Dim home = ProgramHost.NewProject("SQLITE", TestDatabases.CreateShop("SQLITE"), dir)
         ProgramHost.OnUi(Sub() home.DatabaseTreeView.SelectedNode = home.DatabaseTreeView.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "products"))
         ProgramHost.TakeShown()
         Return home
@@ -160,7 +160,7 @@ Public Class PageTests
         Assert.Equal(before, ProgramHost.OnUi(Function() home.ActTable.ActionPages.Count))
     End Sub
 
-    ''' <summary>A name with a space is stored sanitized, with its permissions, and the same name typed again is refused.</summary>
+    ''' <summary>A name with a space is stored sanitized, with its permissions, and the same name typed again is refused; removing the page, the last in the grid, takes its permissions.</summary>
     <Fact>
     Public Sub PageNameWithSpaceIsAddedOnce()
         Dim home = StartProducts()
@@ -171,6 +171,12 @@ Public Class PageTests
                              Assert.Single(home.ActTable.ActionPages, Function(p) p.Name = "book_card")
                              Assert.All(home.ProjectUsersRoles, Sub(r) Assert.Contains(r.Permissions, Function(p) p.PageAction = "book_card"))
                          End Sub)
+        SelectPage(home, "book_card")
+        ProgramHost.OnUi(Sub()
+                             home.ButtonRemoveDataView.PerformClick()
+                             Assert.All(home.ProjectUsersRoles, Sub(r) Assert.DoesNotContain(r.Permissions, Function(p) p.PageAction = "book_card"))
+                         End Sub)
+        Assert.Equal("Add", SelectPage(home, "Add").Name)
     End Sub
 
     ''' <summary>
