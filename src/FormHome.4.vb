@@ -96,6 +96,8 @@ Partial Public Class FormHome
                                     End If
                                     samefld.DataType = tblefld.DataType
                                     samefld.FieldType = tblefld.FieldType
+                                    samefld.KeyType = tblefld.KeyType
+                                    samefld.AutoIncrement = tblefld.AutoIncrement
                                     samefld.Null = tblefld.Null
                                     samefld.Size = tblefld.Size
 

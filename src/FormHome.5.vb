@@ -366,12 +366,10 @@ Partial Public Class FormHome
             End If
 
         End If
-        If fd.Null <> Nothing Then
-            If fd.Null = False Then
-                AlterSection &= " NOT NULL "
-            Else
-                AlterSection &= " NULL "
-            End If
+        If fd.Null = False Then
+            AlterSection &= " NOT NULL "
+        Else
+            AlterSection &= " NULL "
         End If
 
         If fd.AutoIncrement Then
@@ -460,12 +458,10 @@ Partial Public Class FormHome
             End If
 
         End If
-        If fd.Null <> Nothing Then
-            If fd.Null = False Then
-                AlterSection &= " NOT NULL "
-            Else
-                AlterSection &= " NULL "
-            End If
+        If fd.Null = False Then
+            AlterSection &= " NOT NULL "
+        Else
+            AlterSection &= " NULL "
         End If
 
         If fd.KeyType <> "" Then

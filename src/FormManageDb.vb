@@ -136,6 +136,7 @@ Public Class FormManageDb
                     ' Drops any pending rename entry with the same field name as the removed
                     ' field.
                     Renamefieldlist.RemoveAll(Function(a) a.FieldName = itm.FieldName)
+                    ActiveFieldsDataGridView.CancelEdit()
                     Acttable.Fields.Remove(itm)
                     UpdateActiveFieldsDatagridView()
                 End If

@@ -137,9 +137,10 @@ Public Module ProgramHost
     ''' Makes a new project through the new-project dialog, as a user fills it in: kind is MYSQL,
     ''' POSTGRE or SQLITE; database is the database name, or the SQLite file's path. The program's
     ''' questions are answered as a user would: a SQLite file outside the project folder is copied
-    ''' into it only when copySqlite is set, and a project already open is let go. Returns the main window.
+    ''' into it only when copySqlite is set, and a project already open is let go. On a database with no
+    ''' tables the schema editor it opens is filled with manageDb. Returns the main window.
     ''' </summary>
-    Public Function NewProject(kind As String, database As String, Optional projectDir As String = Nothing, Optional copySqlite As Boolean = False) As VueRad.FormHome
+    Public Function NewProject(kind As String, database As String, Optional projectDir As String = Nothing, Optional copySqlite As Boolean = False, Optional manageDb As Action(Of VueRad.FormManageDb) = Nothing) As VueRad.FormHome
         Dim main = Home()
         If kind = "SQLITE" Then Answers.Enqueue(If(copySqlite, DialogResult.Yes, DialogResult.No))
         If OnUi(Function() main.ActiveTables.Count) > 0 Then Answers.Enqueue(DialogResult.Yes)
@@ -165,8 +166,9 @@ Public Module ProgramHost
                      f.TxtDbPaasword.Text = If(parts.ContainsKey("pwd"), parts("pwd"), parts("password"))
                      f.TxtDatabaseName.Text = database
                  End If
-                 f.Button1.PerformClick()
+                 If manageDb Is Nothing Then f.Button1.PerformClick()
              End Sub)
+        If manageDb IsNot Nothing Then InDialog(Sub() VueRad.My.MyProject.Forms.FormNewProject.Button1.PerformClick(), manageDb)
         Return main
     End Function
 

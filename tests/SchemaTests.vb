@@ -97,7 +97,8 @@ Public Class SchemaTests
     ''' <summary>
     ''' products.title made the PRIMARY key in the grid, once id's AutoInc check box is clicked off:
     ''' id stays with its values, title becomes the table's key, and the save shows no message (its
-    ''' sync leaves the decimal(10,2) price as it is).
+    ''' sync leaves the decimal(10,2) price as it is). Opened again, the editor shows the new key,
+    ''' and a second save (a rename, which rebuilds a SQLite table) keeps it.
     ''' </summary>
     <Theory>
     <InlineData("MYSQL")>
@@ -115,7 +116,54 @@ Public Class SchemaTests
                                        End Sub))
         Assert.DoesNotContain(ProgramHost.TakeShown(), Function(s) s.StartsWith("MessageBoxForm"))
         Assert.Equal({"1", "2"}, TestDatabases.Query(kind, db, "SELECT id FROM products ORDER BY id"))
+        Assert.True(EditInDialog(home, Sub(dlg)
+                                           Dim grid = dlg.ActiveFieldsDataGridView
+                                           Pick(dlg, "products")
+                                           Assert.Equal({"", "PRIMARY"}, {grid.Rows(0).Cells("KeyType").Value, grid.Rows(1).Cells("KeyType").Value})
+                                           Assert.Equal(False, grid.Rows(0).Cells("AutoIncrement").Value)
+                                           TypeInto(grid, 2, "FieldName", "cost")
+                                           dlg.Button2.PerformClick()
+                                       End Sub))
         Assert.Equal({"title"}, ProgramHost.OnUi(Function() home.ActiveTables.First(Function(t) t.Name = "products").Fields.Where(Function(f) f.PrimaryKey).Select(Function(f) f.FieldName).ToArray()))
+    End Sub
+
+    ''' <summary>
+    ''' price dropped after a click on its name cell, which opens the cell's editor: the field
+    ''' below keeps its name and type, and no other field changes.
+    ''' </summary>
+    <Fact>
+    Public Sub DropAfterCellClickKeepsOtherFields()
+        Dim db = TestDatabases.CreateShop("MYSQL")
+        Dim home = Start("MYSQL", db)
+        EditInDialog(home, Sub(dlg)
+                               Pick(dlg, "products")
+                               dlg.ActiveFieldsDataGridView.CurrentCell = dlg.ActiveFieldsDataGridView.Rows(2).Cells("FieldName")
+                               ProgramHost.Answers.Enqueue(DialogResult.Yes)
+                               dlg.ToolStripButton4.PerformClick()
+                               dlg.Button2.PerformClick()
+                           End Sub)
+        Assert.Equal({"id int(11)", "title varchar(150)", "category_id int(11)"}, TestDatabases.Query("MYSQL", db, "SELECT CONCAT(column_name, ' ', column_type) FROM information_schema.columns WHERE table_schema = DATABASE() AND table_name = 'products' ORDER BY ordinal_position"))
+    End Sub
+
+    ''' <summary>
+    ''' A new project on a database with no tables opens the schema editor: a new table's name
+    ''' field, its Null check box clicked off, is NOT NULL in the database.
+    ''' </summary>
+    <Theory>
+    <InlineData("MYSQL")>
+    <InlineData("POSTGRE")>
+    Public Sub NewNotNullFieldIsNotNull(kind As String)
+        Dim db = TestDatabases.CreateShop(kind)
+        TestDatabases.Query(kind, db, "DROP VIEW product_list; DROP TABLE products; DROP TABLE categories")
+        ProgramHost.NewProject(kind, db, manageDb:=Sub(dlg)
+                                                       Dim grid = dlg.ActiveFieldsDataGridView
+                                                       dlg.ToolStripButton1.PerformClick()
+                                                       TypeInto(grid, 1, "FieldName", "name")
+                                                       grid.CurrentCell = grid.Rows(1).Cells("Null")
+                                                       GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, 1)})
+                                                       dlg.Button2.PerformClick()
+                                                   End Sub)
+        Assert.Contains("null", Assert.ThrowsAny(Of Exception)(Function() TestDatabases.Query(kind, db, "INSERT INTO Table1 (name) VALUES (NULL)")).Message.ToLower())
     End Sub
 
     ''' <summary>products.price, a decimal(10,2), renamed in the grid keeps its cents.</summary>
