@@ -447,6 +447,9 @@ Partial Public Class FormHome
     Public Sub SetActActionFieldsDataSource()
 
         Try
+            ' A fresh BindingContext, so under Mono the grid keeps no list position from a field
+            ' just deleted; rebinding would move to it and throw, leaving the grid broken.
+            ActiveActionFieldsDataGridView.BindingContext = New BindingContext()
             If ActActionPage.Type.ToLower = "list" Then
                 Dim actonlfields As List(Of ActionListField) = ActActionPage.ListFields
 

@@ -660,7 +660,6 @@ Partial Public Class FormQueryCreator
                     Next
                 End If
                 SelectedFieldsGridView.AutoGenerateColumns = False
-                SelectedFieldsGridView.AutoSize = True
                 SelectedFieldsGridView.Columns.Clear()
                 ' Clearing first makes the grid rebind to the same list instance and show the
                 ' added and removed rows.
@@ -733,7 +732,6 @@ Partial Public Class FormQueryCreator
             UpdateSelectedtableFieldsList()
             UpdateSelectedFields()
             WhereGridView.AutoGenerateColumns = False
-            WhereGridView.AutoSize = True
             WhereGridView.DataSource = Builder.WhereStatements
             WhereGridView.Columns.Clear()
             Dim operands As List(Of String) = New List(Of String) From {

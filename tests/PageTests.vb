@@ -122,6 +122,12 @@ Public Class PageTests
                                                  End Sub, Sub() home.ButtonAddActionField.PerformClick())
     End Sub
 
+    ''' <summary>A click on a grid's cell: it becomes the current cell, then CellClick.</summary>
+    Private Shared Sub ClickCell(g As DataGridView, row As Integer, col As Integer)
+        g.CurrentCell = g.Rows(row).Cells(col)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {New DataGridViewCellEventArgs(col, row)})
+    End Sub
+
     <Theory>
     <InlineData("list")>
     <InlineData("view")>
@@ -261,6 +267,63 @@ Public Class PageTests
         Using site As New PublishedSite(dir)
             Assert.Equal(13.5D, CDec(site.Json(site.Send("GET", "products/view/1"))("price")))
         End Using
+    End Sub
+
+    ''' <summary>After a custom list field is deleted the field grid shows the page's fields, and a field of another page is clicked and made a Select.</summary>
+    <Fact>
+    Public Sub FieldGridWorksAfterCustomFieldIsDeleted()
+        Dim home = StartProducts()
+        SelectPage(home, "List")
+        AddCustomField(home, "doubled", "price * 2")
+        ProgramHost.OnUi(Sub()
+                             ClickCell(home.ActiveActionFieldsDataGridView, 4, 1)
+                             home.ButtonDeleteActionField.PerformClick()
+                             Assert.Equal({"id", "title", "price", "category_id"}, home.ActiveActionFieldsDataGridView.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("FieldName").Value).ToArray())
+                         End Sub)
+        SelectPage(home, "Add")
+        ProgramHost.OnUi(Sub()
+                             ClickCell(home.ActiveActionFieldsDataGridView, 3, 2)
+                             home.RadioButtonSelectField.PerformClick()
+                             Assert.Same(home.ActActionPage.FormFields(3).SelectProperties, home.PropertyGridFormTextbox.SelectedObject)
+                         End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Two tables added in a custom page's query builder: once the UI has settled, its Designer grids
+    ''' are laid out no more while the program is idle. The builder is driven from the dialog closer's
+    ''' ticks: the tables are added at the first; the layout passes of the grids' containers are counted from the second to the third.
+    ''' </summary>
+    <Fact>
+    Public Sub QueryBuilderGridsRestAfterTwoTables()
+        Dim home = StartProducts()
+        AddPage(home, "mine", "custom")
+        Dim layouts = 0, rows = 0, ticks = 0
+        WithDialog(Of FormCreateActionView)(Sub(v)
+                                                ClickCell(v.DataGridViewViews, 0, 0)
+                                                ProgramHost.DialogHandler = Function(f)
+                                                                                Dim q = TryCast(f, FormQueryCreator)
+                                                                                If q Is Nothing Then Return TypeOf f Is FormCreateActionView
+                                                                                ticks += 1
+                                                                                If ticks = 1 Then
+                                                                                    For Each t In {"products", "categories"}
+                                                                                        q.ComboBox1.SelectedItem = t
+                                                                                        q.Button4.PerformClick()
+                                                                                    Next
+                                                                                    AddHandler q.SelectedFieldsGridView.Parent.Layout, Sub() layouts += 1
+                                                                                    AddHandler q.WhereGridView.Parent.Layout, Sub() layouts += 1
+                                                                                ElseIf ticks = 2 Then
+                                                                                    layouts = 0
+                                                                                Else
+                                                                                    rows = q.SelectedFieldsGridView.Rows.Count
+                                                                                    q.DialogResult = DialogResult.Cancel
+                                                                                End If
+                                                                                Return True
+                                                                            End Function
+                                                v.ToolStripButton2.PerformClick()
+                                                v.DialogResult = DialogResult.Cancel
+                                            End Sub, Sub() home.ButtonCreateViewPage.PerformClick())
+        Assert.Equal(4 + 3 + 2, rows)
+        Assert.Equal(0, layouts)
     End Sub
 
     <Fact>
