@@ -18,25 +18,16 @@ Public Class DesignerTests
         Return nodes.Cast(Of TreeNode)().Select(Function(n) n.Text).ToArray()
     End Function
 
-    Private Shared Iterator Function AllNodes(nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
-        For Each n As TreeNode In nodes
-            Yield n
-            For Each c In AllNodes(n.Nodes)
-                Yield c
-            Next
-        Next
-    End Function
-
     ''' <summary>The page tree's component nodes of the given kind.</summary>
     Private Shared Function CompNodes(home As VueRad.FormHome, compType As String) As List(Of TreeNode)
-        Return AllNodes(home.TreeViewPageComponents.Nodes).Where(Function(n) TypeOf n.Tag Is VueRad.DashboardComponents AndAlso CType(n.Tag, VueRad.DashboardComponents).CompType = compType).ToList()
+        Return ProgramHost.AllNodes(home.TreeViewPageComponents.Nodes).Where(Function(n) TypeOf n.Tag Is VueRad.DashboardComponents AndAlso CType(n.Tag, VueRad.DashboardComponents).CompType = compType).ToList()
     End Function
 
     ''' <summary>Chooses the page, picks the first column of its first row as the target, then double-clicks the palette node (a root's descendant by name or text).</summary>
     Private Shared Sub AddFromPalette(home As VueRad.FormHome, page As String, root As String, node As String)
         home.PageCombobox.SelectedItem = page
         home.TreeViewPageComponents.SelectedNode = home.TreeViewPageComponents.Nodes(0).Nodes(0)
-        home.TreeViewComponents.SelectedNode = AllNodes(home.TreeViewComponents.Nodes(root).Nodes).First(Function(n) n.Name = node OrElse n.Text = node)
+        home.TreeViewComponents.SelectedNode = ProgramHost.AllNodes(home.TreeViewComponents.Nodes(root).Nodes).First(Function(n) n.Name = node OrElse n.Text = node)
         GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(home.TreeViewComponents, {EventArgs.Empty})
     End Sub
 
@@ -123,10 +114,10 @@ Public Class DesignerTests
         Dim home = NewShopProject()
         Dim before = ProgramHost.OnUi(Function()
                                           home.PageCombobox.SelectedItem = page
-                                          Return AllNodes(home.TreeViewPageComponents.Nodes).Count()
+                                          Return ProgramHost.AllNodes(home.TreeViewPageComponents.Nodes).Count()
                                       End Function)
         ProgramHost.OnUi(Sub() AddFromPalette(home, page, root, node))
-        Assert.Equal(before, ProgramHost.OnUi(Function() AllNodes(home.TreeViewPageComponents.Nodes).Count()))
+        Assert.Equal(before, ProgramHost.OnUi(Function() ProgramHost.AllNodes(home.TreeViewPageComponents.Nodes).Count()))
         Assert.Contains(ProgramHost.TakeShown(), Function(s) s.StartsWith("MessageBoxForm: " & title))
     End Sub
 

@@ -86,21 +86,12 @@ Public Class FeatureTests
         End Using
     End Sub
 
-    Private Shared Iterator Function AllNodes(nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
-        For Each n As TreeNode In nodes
-            Yield n
-            For Each c In AllNodes(n.Nodes)
-                Yield c
-            Next
-        Next
-    End Function
-
     ''' <summary>Double-clicks the palette node (root's child of that text) with the chosen page's first column as target; returns the component added.</summary>
     Private Shared Function AddFromPalette(home As FormHome, root As String, node As String) As Object
         home.TreeViewPageComponents.SelectedNode = home.TreeViewPageComponents.Nodes(0).Nodes(0)
         home.TreeViewComponents.SelectedNode = home.TreeViewComponents.Nodes(root).Nodes.Cast(Of TreeNode)().First(Function(n) n.Text = node)
         GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(home.TreeViewComponents, {EventArgs.Empty})
-        Return AllNodes(home.TreeViewPageComponents.Nodes).Select(Function(n) TryCast(n.Tag, DashboardComponents)).Last(Function(c) c IsNot Nothing).Component
+        Return ProgramHost.AllNodes(home.TreeViewPageComponents.Nodes).Select(Function(n) TryCast(n.Tag, DashboardComponents)).Last(Function(c) c IsNot Nothing).Component
     End Function
 
     ''' <summary>

@@ -187,4 +187,13 @@ Public Module ProgramHost
                  GC.WaitForPendingFinalizers()
              End Sub)
     End Sub
+    ''' <summary>Every node of a tree, depth first.</summary>
+    Public Iterator Function AllNodes(nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        For Each n As TreeNode In nodes
+            Yield n
+            For Each c In AllNodes(n.Nodes)
+                Yield c
+            Next
+        Next
+    End Function
 End Module
