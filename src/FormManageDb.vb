@@ -14,6 +14,9 @@ Public Class FormManageDb
     End Sub
     Private Sub FormManageDb_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
+            ' Under Mono a ToolStripTextBox's hosted box is 1 px wide unless it has a minimum width;
+            ' it gets the designer's width of 200.
+            DBnameTextbox.TextBox.MinimumSize = New Size(200, 0)
             ' SQLite gets a shorter type list and no INDEX key type.
             If FormHome.SystemConfig.DatabaseType.ToUpper = "SQLITE" Then
                 DataType = New List(Of String) From {"VARCHAR", "INT", "TEXT", "REAL", "BLOB", "FLOAT", "DATE", "DATETIME", "TIME", "TIMESTAMP"}

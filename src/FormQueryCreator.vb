@@ -123,6 +123,18 @@ Partial Public Class FormQueryCreator
         End Try
     End Sub
 
+    Friend Sub GridCheckBox_CellContentClick(sender As Object, e As DataGridViewCellEventArgs) Handles SelectedFieldsGridView.CellContentClick
+        ' A clicked check box (Output, Group, a table box's Selected) is written to its field at
+        ' once and its edit ended. Under Mono nothing commits it, and the clicked cell need not be
+        ' the current one.
+        Dim grid As DataGridView = sender
+        Dim cell = TryCast(grid(e.ColumnIndex, e.RowIndex), DataGridViewCheckBoxCell)
+        If cell IsNot Nothing Then
+            cell.Value = cell.EditingCellFormattedValue
+            grid.CancelEdit()
+        End If
+    End Sub
+
     '-- Adding Custom Editing For the Selected Fields Gridview
     Private Sub SelectedFieldsGridView_EditingControlShowing(sender As Object, e As DataGridViewEditingControlShowingEventArgs) Handles SelectedFieldsGridView.EditingControlShowing
         If editablfields.Contains(SelectedFieldsGridView.CurrentCellAddress.X) Then

@@ -45,6 +45,9 @@ Public Class FormQueryTable
         Me.DataGridViewDragDrop2.DataSource = Me.Table.Fields
         ' Column 0 is narrowed to 25. Column 1 is the one DataGridViewDragDrop starts drags from.
         Me.DataGridViewDragDrop2.Columns(0).Width = 25
+        ' Under Mono the generated Selected column comes out read-only; a tick is committed at once.
+        Me.DataGridViewDragDrop2.Columns(0).ReadOnly = False
+        AddHandler Me.DataGridViewDragDrop2.CellContentClick, AddressOf FormQueryCreator.GridCheckBox_CellContentClick
     End Sub
 
     Sub New(qt As QueryTable)

@@ -295,35 +295,117 @@ Public Class PageTests
     ''' </summary>
     <Fact>
     Public Sub QueryBuilderGridsRestAfterTwoTables()
+        Dim layouts = 0, rows = 0, ticks = 0
+        InQueryBuilder(Sub(q)
+                           ticks += 1
+                           If ticks = 1 Then
+                               For Each t In {"products", "categories"}
+                                   q.ComboBox1.SelectedItem = t
+                                   q.Button4.PerformClick()
+                               Next
+                               AddHandler q.SelectedFieldsGridView.Parent.Layout, Sub() layouts += 1
+                               AddHandler q.WhereGridView.Parent.Layout, Sub() layouts += 1
+                           ElseIf ticks = 2 Then
+                               layouts = 0
+                           Else
+                               rows = q.SelectedFieldsGridView.Rows.Count
+                               q.DialogResult = DialogResult.Cancel
+                           End If
+                       End Sub)
+        Assert.Equal(4 + 3 + 2, rows)
+        Assert.Equal(0, layouts)
+    End Sub
+
+    ''' <summary>A mouse click on the middle of a grid cell: the grid's own mouse down, up and click.</summary>
+    Private Shared Sub MouseClickCell(g As DataGridView, row As Integer, col As Integer)
+        Dim r = g.GetCellDisplayRectangle(col, row, False)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each m In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g, {e})
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Opens the query builder of a new custom page on products from its view dialog; tick runs at
+    ''' each tick of the dialog closer while the builder is open, and closes it with its DialogResult.
+    ''' </summary>
+    Private Shared Sub InQueryBuilder(tick As Action(Of FormQueryCreator))
         Dim home = StartProducts()
         AddPage(home, "mine", "custom")
-        Dim layouts = 0, rows = 0, ticks = 0
         WithDialog(Of FormCreateActionView)(Sub(v)
                                                 ClickCell(v.DataGridViewViews, 0, 0)
                                                 ProgramHost.DialogHandler = Function(f)
                                                                                 Dim q = TryCast(f, FormQueryCreator)
                                                                                 If q Is Nothing Then Return TypeOf f Is FormCreateActionView
-                                                                                ticks += 1
-                                                                                If ticks = 1 Then
-                                                                                    For Each t In {"products", "categories"}
-                                                                                        q.ComboBox1.SelectedItem = t
-                                                                                        q.Button4.PerformClick()
-                                                                                    Next
-                                                                                    AddHandler q.SelectedFieldsGridView.Parent.Layout, Sub() layouts += 1
-                                                                                    AddHandler q.WhereGridView.Parent.Layout, Sub() layouts += 1
-                                                                                ElseIf ticks = 2 Then
-                                                                                    layouts = 0
-                                                                                Else
-                                                                                    rows = q.SelectedFieldsGridView.Rows.Count
-                                                                                    q.DialogResult = DialogResult.Cancel
-                                                                                End If
+                                                                                tick(q)
                                                                                 Return True
                                                                             End Function
                                                 v.ToolStripButton2.PerformClick()
                                                 v.DialogResult = DialogResult.Cancel
                                             End Sub, Sub() home.ButtonCreateViewPage.PerformClick())
-        Assert.Equal(4 + 3 + 2, rows)
-        Assert.Equal(0, layouts)
+    End Sub
+
+    ''' <summary>
+    ''' Adds products in the query builder and returns what use reads from it; use runs from the
+    ''' builder's own message loop, so the message boxes it brings up are answered.
+    ''' </summary>
+    Private Shared Function ReadQueryBuilder(Of T)(use As Func(Of FormQueryCreator, T)) As T
+        Dim result As T, failure As Exception = Nothing, started = False
+        InQueryBuilder(Sub(q)
+                           If started Then Return
+                           started = True
+                           q.BeginInvoke(Sub()
+                                             Try
+                                                 q.ComboBox1.SelectedItem = "products"
+                                                 q.Button4.PerformClick()
+                                                 result = use(q)
+                                             Catch ex As Exception
+                                                 failure = ex
+                                             End Try
+                                             q.DialogResult = DialogResult.Cancel
+                                         End Sub)
+                       End Sub)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+        Return result
+    End Function
+
+    ''' <summary>The SQL on the query builder's Code tab.</summary>
+    Private Shared Function CodeTab(q As FormQueryCreator) As String
+        q.TabControl1.SelectedIndex = 1
+        Dim sql = q.TabPage2.Controls.OfType(Of FastColoredTextBoxNS.FastColoredTextBox)().Single().Text
+        q.TabControl1.SelectedIndex = 0
+        Return sql
+    End Function
+
+    ''' <summary>A click on price's Output box in the query builder's field grid takes price out of the SQL.</summary>
+    <Fact>
+    Public Sub QueryBuilderOutputClickTakesFieldOutOfSql()
+        Dim sql = ReadQueryBuilder(Function(q)
+                                       MouseClickCell(q.SelectedFieldsGridView, 2, 0)
+                                       Return CodeTab(q)
+                                   End Function)
+        Assert.Contains("p.title", sql)
+        Assert.DoesNotContain("p.price", sql)
+    End Sub
+
+    ''' <summary>
+    ''' A click on price's tick in the products table box takes it out of the selected fields and the
+    ''' SQL; a second click brings it back.
+    ''' </summary>
+    <Fact>
+    Public Sub QueryBuilderTableBoxTickTakesFieldOutAndBack()
+        Dim seen = ReadQueryBuilder(Function(q)
+                                        Dim box = q.ContainerPanel.Controls.OfType(Of FormQueryTable)().Single().DataGridViewDragDrop2
+                                        Dim names = Function() String.Join(",", q.Builder.Fields.Select(Function(f) f.FieldName).Where(Function(n) n <> ""))
+                                        MouseClickCell(box, 2, 0)
+                                        Dim unticked = {names(), CodeTab(q)}
+                                        MouseClickCell(box, 2, 0)
+                                        Return unticked.Concat({names(), CodeTab(q)}).ToArray()
+                                    End Function)
+        Assert.Equal("p.id,p.title,p.category_id", seen(0))
+        Assert.DoesNotContain("p.price", seen(1))
+        Assert.Equal("p.id,p.title,p.category_id,p.price", seen(2))
+        Assert.Contains("p.price", seen(3))
     End Sub
 
     <Fact>

@@ -128,6 +128,27 @@ Public Class SchemaTests
     End Sub
 
     ''' <summary>
+    ''' The Table Name box on the editor's tool strip is as wide as the designer makes it and shows the
+    ''' picked table; categories typed over with goods there, left and saved, is renamed with its rows.
+    ''' </summary>
+    <Fact>
+    Public Sub TableNameBoxRenamesTable()
+        Dim db = TestDatabases.CreateShop("SQLITE")
+        Dim home = Start("SQLITE", db)
+        Assert.True(EditInDialog(home, Sub(dlg)
+                                           Pick(dlg, "categories")
+                                           Dim box = dlg.DBnameTextbox.TextBox
+                                           Assert.Equal(200, box.Width)
+                                           Assert.Equal("categories", box.Text)
+                                           box.Focus()
+                                           box.Text = "goods"
+                                           dlg.TreeViewComponents.Focus()
+                                           dlg.Button2.PerformClick()
+                                       End Sub))
+        Assert.Equal({"Books", "Games"}, TestDatabases.Query("SQLITE", db, "SELECT name FROM goods ORDER BY id"))
+    End Sub
+
+    ''' <summary>
     ''' price dropped after a click on its name cell, which opens the cell's editor: the field
     ''' below keeps its name and type, and no other field changes.
     ''' </summary>
