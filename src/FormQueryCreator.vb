@@ -145,6 +145,23 @@ Partial Public Class FormQueryCreator
                 combo.DropDownStyle = ComboBoxStyle.DropDown
             End If
         End If
+        Dim list = TryCast(e.Control, ComboBox)
+        If list IsNot Nothing Then
+            RemoveHandler list.DropDownClosed, AddressOf EndFieldListEdit
+            AddHandler list.DropDownClosed, AddressOf EndFieldListEdit
+        End If
+    End Sub
+
+    Private Sub EndFieldListEdit(sender As Object, e As EventArgs) Handles SelectedFieldsGridView.MouseDown
+        ' The edit of an Aggregate, Sort or SortOrder list is ended when the list closes, before the
+        ' grid ends it on a click, or when the grid is left, and only a changed value is written to
+        ' its field. Under Mono the grid writes back an unchanged value too, and a value written
+        ' while the edit is open rebuilds the columns under it.
+        Dim cell = SelectedFieldsGridView.CurrentCell
+        If Not SelectedFieldsGridView.IsCurrentCellInEditMode OrElse Not dropablesfields.Contains(cell.ColumnIndex) Then Return
+        Dim picked As String = SelectedFieldsGridView.EditingControl.Text
+        SelectedFieldsGridView.CancelEdit()
+        If picked <> cell.Value & "" Then cell.Value = picked
     End Sub
 
     Private Sub SelectedFieldsGridView_Validating(sender As Object, e As DataGridViewCellValidatingEventArgs) Handles SelectedFieldsGridView.CellValidating
@@ -167,6 +184,11 @@ Partial Public Class FormQueryCreator
                     dgv.CurrentCell.Value = newValue
                 End If
             End If
+        ElseIf dropablesfields.Contains(e.ColumnIndex) AndAlso SelectedFieldsGridView.IsCurrentCellInEditMode Then
+            ' A list left other than by a click in the grid is ended the same way; the grid writes
+            ' nothing.
+            EndFieldListEdit(sender, e)
+            e.Cancel = True
         End If
     End Sub
 
@@ -672,6 +694,9 @@ Partial Public Class FormQueryCreator
                     Next
                 End If
                 SelectedFieldsGridView.AutoGenerateColumns = False
+                ' An open edit is ended first, so a typed value reaches its field; under Mono an
+                ' open edit breaks the columns' clearing.
+                SelectedFieldsGridView.EndEdit()
                 SelectedFieldsGridView.Columns.Clear()
                 ' Clearing first makes the grid rebind to the same list instance and show the
                 ' added and removed rows.

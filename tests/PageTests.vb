@@ -408,6 +408,59 @@ Public Class PageTests
         Assert.Contains("p.price", seen(3))
     End Sub
 
+    ''' <summary>A click on a field grid cell that opens its list, and a pick of item in it, which closes it; Nothing leaves it open.</summary>
+    Private Shared Sub PickInCell(g As DataGridView, row As Integer, col As Integer, item As String)
+        MouseClickCell(g, row, col)
+        If item Is Nothing Then Return
+        Dim combo As ComboBox = g.EditingControl
+        combo.SelectedItem = item
+        combo.DroppedDown = False
+    End Sub
+
+    ''' <summary>
+    ''' In the query builder's field grid, after a first click there: a Sort and an Aggregate picked, then
+    ''' an Aggregate list opened and left by the click that opens another Sort, where DESC is picked. The
+    ''' grid keeps its seven columns, and the SQL sorts and counts with the one alias the count gives.
+    ''' </summary>
+    <Fact>
+    Public Sub QueryBuilderSortAndAggregatePicksReachSqlOnly()
+        Dim seen = ReadQueryBuilder(Function(q)
+                                        Dim g = q.SelectedFieldsGridView
+                                        MouseClickCell(g, 0, 2)
+                                        PickInCell(g, 1, 5, "ASC")
+                                        PickInCell(g, 0, 3, "COUNT")
+                                        PickInCell(g, 3, 3, Nothing)
+                                        PickInCell(g, 2, 5, "DESC")
+                                        Return {g.Columns.Count.ToString(), CodeTab(q)}
+                                    End Function)
+        Assert.Equal("7", seen(0))
+        Assert.Contains("COUNT(p.id) AS count_of_id", seen(1))
+        Assert.Contains("ORDER BY p.title ASC, p.price DESC", seen(1))
+        Assert.Single(Text.RegularExpressions.Regex.Matches(seen(1), "_of_"))
+    End Sub
+
+    ''' <summary>
+    ''' An alias typed in the field grid, then an Aggregate list opened, each followed with its cell still
+    ''' open by a click on price's tick in the products box: the alias stays on its field and the list
+    ''' adds none, the grid keeps its columns, and price goes and comes back.
+    ''' </summary>
+    <Fact>
+    Public Sub QueryBuilderOpenFieldCellThenTableBoxTick()
+        Dim seen = ReadQueryBuilder(Function(q)
+                                        Dim g = q.SelectedFieldsGridView
+                                        Dim box = q.ContainerPanel.Controls.OfType(Of FormQueryTable)().Single().DataGridViewDragDrop2
+                                        MouseClickCell(g, 0, 2)
+                                        MouseClickCell(g, 1, 2)
+                                        g.EditingControl.Text = "name"
+                                        MouseClickCell(box, 2, 0)
+                                        PickInCell(g, 0, 3, Nothing)
+                                        MouseClickCell(box, 2, 0)
+                                        Return {g.Columns.Count.ToString(), String.Join(",", q.Builder.Fields.Select(Function(f) f.FieldName & " " & f.FieldAlias))}
+                                    End Function)
+        Assert.Equal("7", seen(0))
+        Assert.Equal("p.id ,p.title name,p.category_id ,p.price , , ", seen(1))
+    End Sub
+
     <Fact>
     Public Sub IndentXmlIndentsByTagNesting()
         ' Blank lines go; each line is indented one tab per open tag, and a comment, a void and a self-closing tag open none.
