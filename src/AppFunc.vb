@@ -12,7 +12,7 @@ Public Class AppFunc
     Public user_type As String
     Public user_name As String
     Public Shared Function SetDBRecordValue(value) As Object
-        If value <> Nothing Then
+        If value IsNot Nothing Then
             Return value.ToString()
         Else
             Return ""
@@ -20,7 +20,7 @@ Public Class AppFunc
     End Function
     '-------return list for displaying
     Public Function list_by_val(comd As String, field As String) As List(Of String)
-        Dim conect As MySqlConnection = New MySqlConnection(constr)
+        Using conect As MySqlConnection = New MySqlConnection(constr)
         conect.Open()
         Dim cmd As MySqlCommand
         cmd = New MySqlCommand(comd, conect)
@@ -35,9 +35,10 @@ Public Class AppFunc
         Else
             Return Nothing
         End If
+        End Using
     End Function
     Public Function data_table(cmdt As String) As DataTable
-        Dim conect As MySqlConnection = New MySqlConnection(constr)
+        Using conect As MySqlConnection = New MySqlConnection(constr)
         conect.Open()
         Dim cmd As MySqlCommand
         cmd = New MySqlCommand(cmdt, conect)
@@ -46,14 +47,16 @@ Public Class AppFunc
         Dim dt As New DataTable()
         da.Fill(dt)
         Return dt
+        End Using
 
     End Function
     Public Sub exec_query(cmdt As String)
-        Dim conect As MySqlConnection = New MySqlConnection(constr)
+        Using conect As MySqlConnection = New MySqlConnection(constr)
         conect.Open()
         Dim cmd As MySqlCommand
         cmd = New MySqlCommand(cmdt, conect)
         cmd.ExecuteNonQuery()
+        End Using
     End Sub
     Public Function select_scalar(cmdtext As String) As String
         Try
@@ -68,7 +71,7 @@ Public Class AppFunc
         End Try
     End Function
     Public Sub update_scalar(table As String, field As String, val As String, id As Integer)
-        Dim conect As MySqlConnection = New MySqlConnection(constr)
+        Using conect As MySqlConnection = New MySqlConnection(constr)
         Dim cmd As MySqlCommand
         conect.Open()
         Dim sql As String = "UPDATE " & table & " SET " & field & "=@val WHERE id=@id"
@@ -76,6 +79,7 @@ Public Class AppFunc
         cmd.Parameters.AddWithValue("@val", val)
         cmd.Parameters.AddWithValue("@id", id.ToString())
         cmd.ExecuteNonQuery()
+        End Using
     End Sub
 
     Public Shared Function GetMacAddress()
@@ -86,7 +90,7 @@ Public Class AppFunc
     Public Function db_rows_to_list(cmdtext) As List(Of ArrayList)
 
         Try
-            Dim conect As MySqlConnection = New MySqlConnection(constr)
+            Using conect As MySqlConnection = New MySqlConnection(constr)
             conect.Open()
 
             Dim cmd As MySqlCommand
@@ -110,6 +114,7 @@ Public Class AppFunc
             Else
                 Return Nothing
             End If
+            End Using
 
         Catch ex As Exception
             MsgBox("Error retrieving data the database; reason: " & ex.Message)
@@ -120,7 +125,7 @@ Public Class AppFunc
     End Function
     Public Function list_row_field(cmdtext) As List(Of ArrayList)
         Try
-            Dim conect As MySqlConnection = New MySqlConnection(constr)
+            Using conect As MySqlConnection = New MySqlConnection(constr)
             conect.Open()
             Dim cmd As MySqlCommand
             cmd = New MySqlCommand(cmdtext, conect)
@@ -140,6 +145,7 @@ Public Class AppFunc
             Else
                 Return Nothing
             End If
+            End Using
         Catch ex As Exception
             MsgBox("Error retrieving data the database; reason: " & ex.Message)
         End Try
@@ -159,7 +165,7 @@ Public Class AppFunc
     Public Function validate_telephone(val As String) As Boolean
         Dim k_rgexpPhoneNumber As String
         Dim rgexp As Match
-        k_rgexpPhoneNumber = "\d+"
+        k_rgexpPhoneNumber = "^\+?\d+$"
         rgexp = Regex.Match(val, k_rgexpPhoneNumber)
         If rgexp.Success = False Then
             If val.Length < 10 Or val.Length > 13 Then
@@ -258,9 +264,11 @@ Public Class AppFunc
         Return res
     End Function
 
+    Private Shared ReadOnly rndColor As New Random
+
     Public Shared Function RandomColor(Optional ByVal MyAlpha As Integer = 255) As Color
-        Dim rnd As New Random
-        Return Color.FromArgb(rnd.Next(110, 256), rnd.Next(110, 256), rnd.Next(110, 256))
+        Return Color.FromArgb(MyAlpha, rndColor.Next(110, 256), rndColor.Next(110, 256), rndColor.Next(110, 256))
+
     End Function
 
     '-----aes encrypt----
@@ -311,7 +319,7 @@ Public Class AppFunc
     End Function
 
     Public Shared Function SanitizeStringVariable(str As String, Optional replacechrs As String = "_") As String
-        Return System.Text.RegularExpressions.Regex.Replace(str, "[^a-zA-z0-9_]", replacechrs)
+        Return System.Text.RegularExpressions.Regex.Replace(str, "[^a-zA-Z0-9_]", replacechrs)
     End Function
     Public Shared Function MakeTextReadable(str As String) As String
         Return StrConv(str.Replace("-", " ").Replace("_", " "), VbStrConv.ProperCase)
