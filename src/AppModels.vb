@@ -598,10 +598,10 @@ Public Class ActionPage
         Set(value As Boolean)
             ' When a list page is switched off, the first menu entry whose path begins with
             ' the table name is redirected to table/add; switching it on reverses this. The
-            ' match is a prefix test, so a table named "user" also matches a path "users".
+            ' path must equal the table name or continue with a slash after it.
             If Not value Then
                 If Type.ToLower = "list" Then
-                    Dim menuItem As ProjectMenu = My.Forms.FormHome.ProjectMenuList.FirstOrDefault(Function(k) k.path.ToLower.StartsWith(Table.Name.ToLower))
+                    Dim menuItem As ProjectMenu = My.Forms.FormHome.ProjectMenuList.FirstOrDefault(Function(k) k.path.ToLower = Table.Name.ToLower OrElse k.path.ToLower.StartsWith(Table.Name.ToLower & "/"))
                     If Not IsNothing(menuItem) Then
                         menuItem.path = Table.Name.ToLower & "/add"
                     End If
@@ -776,10 +776,9 @@ Public Class ActionPage
         End Get
         Set(value As Boolean)
             If value Then
-                ' Type is compared case-sensitively here, so only the exact "delete" is
-                ' refused, while the account and register names are compared in lower case.
+                ' Type, like the account and register names, is compared in lower case.
                 ' Refused pages show a message and stay non-custom.
-                If Type = "delete" Then
+                If Type.ToLower = "delete" Then
                     MsgBox("Delete pages cannot be edited manually.", MsgBoxStyle.Information, "PHPRad Auto Generated Pages")
                     _iscustom = False
                 ElseIf Name.ToLower = "accountview" Then
