@@ -32,7 +32,7 @@ Public Class ChartDataset
             ' the previous colour. A pick becomes rgba with alpha 0.5, for example 255, 0, 0 gives
             ' "rgba(255 , 0 , 0, 0.5)".
             If value = "ChooseColor..." Then
-                Dim cd As New ColorDialog
+                Using cd As New ColorDialog
                 If cd.ShowDialog() = DialogResult.OK Then
 
 
@@ -44,6 +44,7 @@ Public Class ChartDataset
                     Dim [cstr] As String = String.Format(cx, cor.R.ToString, cor.G.ToString, cor.B.ToString, "0.5").ToString
                     __backgroundcolor = [cstr]
                 End If
+                End Using
             Else
                 __backgroundcolor = value
             End If
@@ -58,7 +59,7 @@ Public Class ChartDataset
         Set(value As String)
             ' Same dialog rule as BackgroundColor, but with alpha 0.7.
             If value = "ChooseColor..." Then
-                Dim cd As New ColorDialog
+                Using cd As New ColorDialog
                 If cd.ShowDialog() = DialogResult.OK Then
 
 
@@ -68,6 +69,7 @@ Public Class ChartDataset
                     Dim [cstr] As String = String.Format(cx, cor.R.ToString, cor.G.ToString, cor.B.ToString, "0.7").ToString
                     __bordercolor = [cstr]
                 End If
+                End Using
             Else
                 __bordercolor = value
             End If
@@ -85,7 +87,7 @@ Public Class ChartDataset
         Set(value As String)
             ' Same dialog rule as BackgroundColor, but with alpha 0.6.
             If value = "ChooseColor..." Then
-                Dim cd As New ColorDialog
+                Using cd As New ColorDialog
                 If cd.ShowDialog() = DialogResult.OK Then
 
 
@@ -95,6 +97,7 @@ Public Class ChartDataset
                     Dim [cstr] As String = String.Format(cx, cor.R.ToString, cor.G.ToString, cor.B.ToString, "0.6").ToString
                     __pointbackgroundcolor = [cstr]
                 End If
+                End Using
             Else
                 __pointbackgroundcolor = value
             End If
