@@ -281,23 +281,23 @@ Public Class FormTagFileProperties
             ' Any exception raised while syncing the pages is swallowed. Pages already updated
             ' keep their new values, and the remaining pages are left as they were.
             Try
-                ' Only the list entry at index 1 is lowercased, not value, so a value with
-                ' capitals does not match. A match sets this field's column on every list and view
+                ' Both the list entry at index 1 and value are lowercased, so a value with
+                ' capitals still matches. A match sets this field's column on every list and view
                 ' page to display as "Image". Any other value resets the display type to the first
                 ' ViewTagList entry and the link to LinkActionTypeList(3).
-                If FormHome.FileUploadExtensionList.GetValue(1).ToString.ToLower.Contains(value) Then
+                If FormHome.FileUploadExtensionList.GetValue(1).ToString.ToLower.Contains(value.ToLower) Then
                     ' Each list or view page is matched to this field by FieldName. A page without
-                    ' such a field makes FirstOrDefault return Nothing, and the next line then
-                    ' throws.
+                    ' such a field makes FirstOrDefault return Nothing, and that page is
+                    ' skipped.
                     Parent.FieldTable.ActionPages.ForEach(Sub(p)
                                                               If p.Type = "list" Then
                                                                   Dim fld = (p.ListFields.FirstOrDefault(Function(f) f.FieldName = Parent.FieldName))
-                                                                  fld.ListTagProperty.DisplayType = "Image"
+                                                                  If fld IsNot Nothing Then fld.ListTagProperty.DisplayType = "Image"
                                                               End If
 
                                                               If p.Type = "view" Then
                                                                   Dim fld = (p.ViewFields.FirstOrDefault(Function(f) f.FieldName = Parent.FieldName))
-                                                                  fld.ViewTagProperty.DisplayType = "Image"
+                                                                  If fld IsNot Nothing Then fld.ViewTagProperty.DisplayType = "Image"
                                                               End If
 
                                                           End Sub)
@@ -305,12 +305,12 @@ Public Class FormTagFileProperties
                     Parent.FieldTable.ActionPages.ForEach(Sub(p)
                                                               If p.Type = "list" Then
                                                                   Dim fld = (p.ListFields.FirstOrDefault(Function(f) f.FieldName = Parent.FieldName))
-                                                                  fld.ListTagProperty.DisplayType = FormHome.ViewTagList(0)
+                                                                  If fld IsNot Nothing Then fld.ListTagProperty.DisplayType = FormHome.ViewTagList(0)
                                                               End If
 
                                                               If p.Type = "view" Then
                                                                   Dim fld = (p.ViewFields.FirstOrDefault(Function(f) f.FieldName = Parent.FieldName))
-                                                                  fld.ViewTagProperty.DisplayType = FormHome.ViewTagList(0)
+                                                                  If fld IsNot Nothing Then fld.ViewTagProperty.DisplayType = FormHome.ViewTagList(0)
                                                               End If
 
                                                           End Sub)
@@ -319,12 +319,12 @@ Public Class FormTagFileProperties
                     Parent.FieldTable.ActionPages.ForEach(Sub(p)
                                                               If p.Type = "list" Then
                                                                   Dim fld = (p.ListFields.FirstOrDefault(Function(f) f.FieldName = Parent.FieldName))
-                                                                  fld.ListTagProperty.PageLink = FormHome.LinkActionTypeList(3)
+                                                                  If fld IsNot Nothing Then fld.ListTagProperty.PageLink = FormHome.LinkActionTypeList(3)
                                                               End If
 
                                                               If p.Type = "view" Then
                                                                   Dim fld = (p.ViewFields.FirstOrDefault(Function(f) f.FieldName = Parent.FieldName))
-                                                                  fld.ViewTagProperty.PageLink = FormHome.LinkActionTypeList(3)
+                                                                  If fld IsNot Nothing Then fld.ViewTagProperty.PageLink = FormHome.LinkActionTypeList(3)
                                                               End If
                                                           End Sub)
                 End If
