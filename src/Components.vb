@@ -130,13 +130,15 @@ Public Class DynamicMenuComponent
             ' field and value. A second column named "num" keeps the first column as the label;
             ' any other second column's name becomes the label. For "SELECT category, num FROM
             ' products" the label is category and the link is /products/list/category.
+            Dim db As iDB = Nothing
+            Dim data As Object = Nothing
             Try
                 ' An empty value skips the query, so the constructor's Datasource = "" never
                 ' touches the database.
                 If value <> "" Then
-                    Dim db As iDB = FormHome.GetSelectedDatabase()
+                    db = FormHome.GetSelectedDatabase()
                     db.Connect()
-                    Dim data As Object = db.ExecuteReader(FormHome.ParseSqlQuery(value).GetQueryable())
+                    data = db.ExecuteReader(FormHome.ParseSqlQuery(value).GetQueryable())
                     Me.Fieldname = data.GetName(0)
                     TableName = getTablename(value)
                     MenuValue = Fieldname
@@ -149,10 +151,12 @@ Public Class DynamicMenuComponent
                         MenuLabel = btype
                     End If
                     MenuLinkPath = "/" & TableName & "/list/" & Fieldname
-                    db.Close()
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message)
+            Finally
+                If data IsNot Nothing Then data.Close()
+                If db IsNot Nothing Then db.Close()
             End Try
 
             _dsource = value
