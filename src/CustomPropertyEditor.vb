@@ -16,13 +16,14 @@ Public Class CustomPropertyEditor
             service = DirectCast(provider.GetService(GetType(IWindowsFormsEditorService)), IWindowsFormsEditorService)
             If (Not service Is Nothing) Then
                 ' Show dialog as a modal dialog box.
-                Dim myFrm As New FormFieldDatasource
+                Using myFrm As New FormFieldDatasource
                 myFrm.src = value ' set the starter value of the property
 
                 ' Only OK takes myFrm.src; any other result keeps the incoming value.
                 If service.ShowDialog(myFrm) = System.Windows.Forms.DialogResult.OK Then
                     value = myFrm.src ' set the new value of the property
                 End If
+                End Using
                 ' If service is null, return default value.
             Else
                 Return Nothing
