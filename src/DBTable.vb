@@ -69,10 +69,12 @@ Public Class DBTable
             If CustomSqlText <> "" Then
                 Dim db As iDB = FormHome.GetSelectedDatabase()
                 db.Connect()
+                Dim QueryResult As Object = Nothing
+                Try
                 ' QueryResult is declared as Object, so FieldCount, GetName and GetDataTypeName
                 ' are bound at run time. This lets it work with whatever reader the selected
                 ' database returns.
-                Dim QueryResult As Object = db.ExecuteReader(FormHome.ParseSqlQuery(CustomSqlText).GetQueryable)
+                QueryResult = db.ExecuteReader(FormHome.ParseSqlQuery(CustomSqlText).GetQueryable)
                 Dim fieldcount As Integer = QueryResult.FieldCount
                 ' Fields is replaced with a new list on every run, so an error part way through
                 ' leaves it partly built.
@@ -84,7 +86,10 @@ Public Class DBTable
                     Fields.Add(field)
                 Next
 
-                db.Close()
+                Finally
+                    If TypeOf QueryResult Is IDisposable Then DirectCast(QueryResult, IDisposable).Dispose()
+                    db.Close()
+                End Try
 
                 ' The Add and Delete pages get no fields from this loop.
                 For Each action In ActionPages
@@ -94,11 +99,11 @@ Public Class DBTable
                                 action.ListFields.Add(New ActionListField(field.FieldName, Me, action, False, ""))
                             End If
                         ElseIf action.Type.ToLower = "view" Then
-                            If action.ListFields.FindIndex(Function(f) f.FieldName = field.FieldName) < 0 Then
+                            If action.ViewFields.FindIndex(Function(f) f.FieldName = field.FieldName) < 0 Then
                                 action.ViewFields.Add(New ActionViewField(field.FieldName, Me, action, False))
                             End If
                         ElseIf action.Type.ToLower = "edit" Then
-                            If action.ListFields.FindIndex(Function(f) f.FieldName = field.FieldName) < 0 Then
+                            If action.FormFields.FindIndex(Function(f) f.FieldName = field.FieldName) < 0 Then
                                 action.FormFields.Add(New ActionFormField(field.FieldName, field.DataType, Me, field.DefaultValue, field.ExtraFieldInfo))
                             End If
                         End If
@@ -227,9 +232,8 @@ Public Class DBTable
             Return _type
         End Get
         Set(ByVal value As String)
-            ' Changing the type also overwrites the display label with the type text.
+            ' Changing the type leaves the display label as it is.
             _type = value
-            _displayname = value
         End Set
     End Property
 
@@ -298,11 +302,13 @@ Public Class DBTable
                 'remove the menu item
                 Dim menuitem = FormHome.ProjectMenuList.FirstOrDefault(Function(e) e.path.ToLower = SanitizeStringVariable(Name, "_").ToLower)
                 ' The project menu is changed before _include is stored, and it changes on every
-                ' assignment, even when the value is the same.
+                ' assignment, but a link is only added when no matching entry exists.
                 FormHome.ProjectMenuList.Remove(menuitem)
             Else
                 'add link
-                FormHome.ProjectMenuList.Add(New ProjectMenu(SanitizeStringVariable(Name, "_"), DisplayLabel))
+                If Not FormHome.ProjectMenuList.Any(Function(e) e.path.ToLower = SanitizeStringVariable(Name, "_").ToLower) Then
+                    FormHome.ProjectMenuList.Add(New ProjectMenu(SanitizeStringVariable(Name, "_"), DisplayLabel))
+                End If
             End If
 
             _include = value
