@@ -15,11 +15,12 @@ Public Class DbTableFieldEditor
             service = DirectCast(provider.GetService(GetType(IWindowsFormsEditorService)), IWindowsFormsEditorService)
             If (Not service Is Nothing) Then
                 ' Show dialog as a modal dialog box.
-                Dim myFrm As New FormFieldDatasource
+                Using myFrm As New FormFieldDatasource
                 ' Only OK takes myFrm.src; any other result keeps the incoming value.
                 If service.ShowDialog(myFrm) = System.Windows.Forms.DialogResult.OK Then
                     value = myFrm.src ' set the new value of the property
                 End If
+                End Using
                 ' If service is null, return default value.
             Else
                 Return Nothing
