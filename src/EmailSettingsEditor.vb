@@ -14,12 +14,13 @@ Public Class EmailSettingsEditor
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) AndAlso (Not provider Is Nothing) Then
             service = CType(provider.GetService(GetType(System.Windows.Forms.Design.IWindowsFormsEditorService)), System.Windows.Forms.Design.IWindowsFormsEditorService)
             If Not service Is Nothing Then
-                Dim form As New FormEmailEditor
+                Using form As New FormEmailEditor
                 form.EmailSettings = CType(value, EmailConfigurationSettings)
                 ' Only OK replaces the value; any other result keeps the original settings.
                 If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
                     value = form.EmailSettings
                 End If
+                End Using
             Else
                 ' Without an editor service this returns Nothing, not the incoming value.
                 Return Nothing
