@@ -120,6 +120,7 @@ Public Class FormCodeEditor
     End Sub
 
     Private Sub WebBrowser1_DocumentCompleted(sender As Object, e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
+        SetLanguage(CodeType)
         SetEditorText()
         If My.Settings.SelectedEditorTheme <> "" Then SetTheme(My.Settings.SelectedEditorTheme)
     End Sub
