@@ -18,7 +18,9 @@ Public Class FormConfigureRegistrationLogin
                 Exit Sub
             Else
                 FormHome.LoginRegistrationConfig.isConfigured = True
-                FormHome.PageCombobox.Items.Add("Index")
+                If Not FormHome.PageCombobox.Items.Contains("Index") Then
+                    FormHome.PageCombobox.Items.Add("Index")
+                End If
             End If
 
             ' ## Make Sure All The Needed Pages Are Created
@@ -127,9 +129,12 @@ Public Class FormConfigureRegistrationLogin
                 ' and any database error is swallowed so the later steps still run.
                 If TableFields.Contains(FormHome.LoginRegistrationConfig.LoginTable & "--login_session_key") = False Then
                     Dim db As iDB = FormHome.GetSelectedDatabase()
-                    db.Connect()
-                    db.AddColumn(CurrentTable.Name, "login_session_key", "VARCHAR(255) NULL")
-                    db.Close()
+                    Try
+                        db.Connect()
+                        db.AddColumn(CurrentTable.Name, "login_session_key", "VARCHAR(255) NULL")
+                    Finally
+                        db.Close()
+                    End Try
                 End If
             Catch ex As Exception
 
@@ -138,9 +143,12 @@ Public Class FormConfigureRegistrationLogin
             Try
                 If TableFields.Contains(FormHome.LoginRegistrationConfig.LoginTable & "--email_status") = False Then
                     Dim db As iDB = FormHome.GetSelectedDatabase()
-                    db.Connect()
-                    db.AddColumn(CurrentTable.Name, "email_status", "VARCHAR(20) NULL")
-                    db.Close()
+                    Try
+                        db.Connect()
+                        db.AddColumn(CurrentTable.Name, "email_status", "VARCHAR(20) NULL")
+                    Finally
+                        db.Close()
+                    End Try
                 End If
             Catch ex As Exception
 
@@ -151,10 +159,13 @@ Public Class FormConfigureRegistrationLogin
                 ' updated to match. A length of 59 becomes 255; 60 or more is left alone.
                 If PasswordFormField IsNot Nothing AndAlso PasswordFormField.MaxLength < 60 Then
                     Dim db As iDB = FormHome.GetSelectedDatabase()
-                    db.Connect()
-                    db.ModifyColumn(CurrentTable.Name, FormHome.LoginRegistrationConfig.PasswordField, "VARCHAR(255) NULL")
-                    PasswordFormField.MaxLength = 255
-                    db.Close()
+                    Try
+                        db.Connect()
+                        db.ModifyColumn(CurrentTable.Name, FormHome.LoginRegistrationConfig.PasswordField, "VARCHAR(255) NULL")
+                        PasswordFormField.MaxLength = 255
+                    Finally
+                        db.Close()
+                    End Try
                 End If
             Catch ex As Exception
 
@@ -163,9 +174,12 @@ Public Class FormConfigureRegistrationLogin
             Try
                 If TableFields.Contains(FormHome.LoginRegistrationConfig.LoginTable & "--password_reset_key") = False Then
                     Dim db As iDB = FormHome.GetSelectedDatabase()
-                    db.Connect()
-                    db.AddColumn(CurrentTable.Name, "password_reset_key", "VARCHAR(255) NULL")
-                    db.Close()
+                    Try
+                        db.Connect()
+                        db.AddColumn(CurrentTable.Name, "password_reset_key", "VARCHAR(255) NULL")
+                    Finally
+                        db.Close()
+                    End Try
                 End If
             Catch ex As Exception
 
@@ -215,7 +229,7 @@ Public Class FormConfigureRegistrationLogin
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
         ' Reached after every path except the missing-field message.
         Me.Close()
