@@ -26,7 +26,7 @@ Public Class FormCreateActionView
                 End With
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
     End Sub
@@ -36,7 +36,7 @@ Public Class FormCreateActionView
     Sub SetActionSqlText()
         ' The row index maps straight into Alist because the grid is bound to Alist in the same
         ' order. This needs a selected row.
-        Dim r As Integer = DataGridViewViews.SelectedRows(0).Index
+        Dim r As Integer = If(DataGridViewViews.SelectedRows.Count > 0, DataGridViewViews.SelectedRows(0).Index, -1)
         If r > -1 Then
             Dim action As ActionPage = Alist(r)
             With sqleditor_fctb
@@ -74,7 +74,7 @@ Public Class FormCreateActionView
 
                     ' The menu is matched by table name and its submenu entry by action name, both
                     ' case-insensitive. If nothing matches, the menu is left alone.
-                    Dim menu As ProjectMenu = FormHome.ProjectMenuList.Find(Function(p) p.path.ToLower() = action.Table.Name.ToLower)
+                    Dim menu As ProjectMenu = FormHome.ProjectMenuList.Find(Function(p) Not IsNothing(action.Table) AndAlso p.path.ToLower() = action.Table.Name.ToLower)
                     If Not IsNothing(menu) Then
                         menu.submenu.Remove(menu.submenu.Find(Function(o) o.path.ToLower() = action.Name.ToLower))
                     End If
@@ -86,7 +86,8 @@ Public Class FormCreateActionView
 
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
+            LoadActionPage()
         End Try
     End Sub
 
@@ -107,12 +108,18 @@ Public Class FormCreateActionView
 
                 Dim db As iDB = FormHome.GetSelectedDatabase
                 db.Connect()
-                Dim dtr = db.ExecuteReader(sqlcommand)
-                dt.Load(dtr)
+                Try
+                    Dim dtr = db.ExecuteReader(sqlcommand)
+                    Try
+                        dt.Load(dtr)
+                    Finally
+                        dtr.Close()
+                    End Try
 
-                DataGridView1.DataSource = dt
-
-                db.Close()
+                    DataGridView1.DataSource = dt
+                Finally
+                    db.Close()
+                End Try
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
