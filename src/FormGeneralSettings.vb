@@ -33,15 +33,25 @@ Public Class FormGeneralSettings
 
     ''' <summary>
     ''' Runs once per single property edit in the grid. Copying to pages happens only when the apply
-    ''' box is ticked and at least one table is active. With no active tables, nothing below runs.
+    ''' box is ticked and at least one table is active. Menu style and theme are applied regardless.
     ''' </summary>
     Private Sub PropertyGrid1_PropertyValueChanged(s As Object, e As PropertyValueChangedEventArgs) Handles PropertyGrid1.PropertyValueChanged
         ' Every table in this list has its pages overwritten. A table whose ActionPages list is
         ' empty is passed over by the inner ForEach.
         Dim TS As List(Of DBTable) = FormHome.ActiveTables
-        ' MenuStyle and DefaultAppTheme are also handled inside this check. With the box unticked
-        ' or no active tables, a new menu style or theme is stored in AppSettings but not applied
-        ' here.
+        ' MenuStyle and DefaultAppTheme are applied here, outside the page-copy check, so they take
+        ' effect whether or not the box is ticked or any table is active.
+        Select Case e.ChangedItem.Label
+            Case "MenuStyle"
+                ' The new style goes both to the stored system configuration and to the menu
+                ' configuration form, so the two stay in step.
+                FormHome.SystemConfig.SelectedMenuStyle.SetMenu(e.ChangedItem.Value)
+                FormMenuConfiguration.SetMenu(e.ChangedItem.Value)
+            Case "DefaultAppTheme"
+                ' Takes no argument. It relies on AppSettings already holding the new theme,
+                ' which the grid has written before this event fires.
+                FormHome.SetAppTheme()
+        End Select
         If TxtApply.Checked And TS.Count > 0 Then
             ' Read once so every page gets the same value. The value is an Object and is assigned
             ' by late binding to each target property. A value the target type cannot take throws
@@ -60,15 +70,6 @@ Public Class FormGeneralSettings
                                                              a.ListPageProperty.RecordLimit = NewValue
                                                          End Sub)
                                End Sub)
-                Case "MenuStyle"
-                    ' The new style goes both to the stored system configuration and to the menu
-                    ' configuration form, so the two stay in step.
-                    FormHome.SystemConfig.SelectedMenuStyle.SetMenu(NewValue)
-                    FormMenuConfiguration.SetMenu(NewValue)
-                Case "DefaultAppTheme"
-                    ' Takes no argument. It relies on AppSettings already holding the new theme,
-                    ' which the grid has written before this event fires.
-                    FormHome.SetAppTheme()
                 Case "ExportButton"
                     TS.ForEach(Sub(t)
                                    t.ActionPages.ForEach(Sub(a)
