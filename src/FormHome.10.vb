@@ -239,9 +239,9 @@ Partial Public Class FormHome
                         MainViewCode = MainViewCode.Replace(oldID, "accountView")
                         MainViewCode = MainViewCode.Replace(oldname, "AccountViewComponent")
                         MainViewCode = MainViewCode.Replace(oldpath, "account")
-                        ' This replaces every occurrence of the lower-cased table name, including
-                        ' inside longer words.
-                        MainViewCode = MainViewCode.Replace(ap.Table.Name.ToLower, "account")
+                        ' This replaces every whole-word occurrence of the lower-cased table name,
+                        ' leaving longer words untouched.
+                        MainViewCode = Regex.Replace(MainViewCode, "\b" & Regex.Escape(ap.Table.Name.ToLower) & "\b", "account")
                         MainViewCode = MainViewCode.Replace("/" & AppFunc.SanitizeStringVariable(ap.Table.Name, "_").ToLower(), "/account")
 
 
@@ -352,18 +352,22 @@ Partial Public Class FormHome
                 End If
             End If
         Catch ex As Exception
-
+            SetPublishLog(ex.StackTrace)
         End Try
         Try
             ' Label is the source path and Value the destination, overwritten if present. Missing
-            ' sources are skipped, and any error stops the remaining copies.
+            ' sources are skipped, and a failed copy is logged before the next one is tried.
             For Each fd As LabelValue In FilesToAdd
-                If My.Computer.FileSystem.FileExists(fd.Label) Then
-                    My.Computer.FileSystem.CopyFile(fd.Label, fd.Value, True)
-                End If
+                Try
+                    If My.Computer.FileSystem.FileExists(fd.Label) Then
+                        My.Computer.FileSystem.CopyFile(fd.Label, fd.Value, True)
+                    End If
+                Catch ex As Exception
+                    SetPublishLog(ex.StackTrace)
+                End Try
             Next
         Catch ex As Exception
-
+            SetPublishLog(ex.StackTrace)
         End Try
 
         AppHeaderTemplate = ReplacePseudoCode(AppHeaderTemplate, "allpagemenulist", AllPageMenuList, False, False)
