@@ -75,7 +75,6 @@ Partial Public Class FormHome
         ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "metakeywords", SystemConfig.MetaKeyWords, False, False)
         ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "maxrecordlimit", AppSettings.QueryLimit, False, False)
         ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "metaviewport", SystemConfig.MetaViewPort, False, False)
-        ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "dbhost", ProjectDatabaseServer, False, False)
         ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "dbuser", ProjectDatabaseUser, False, False)
         ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "dbpassword", ProjectDatabaseUserPassword, False, False)
         ProjectConfigCode = ReplacePseudoCode(ProjectConfigCode, "dbname", ProjectDatabaseName, False, False)
@@ -474,7 +473,7 @@ Partial Public Class FormHome
         End If
 
         ' Without multi-language, this returns the phrase text itself.
-        Return AllLangKeys.FirstOrDefault(Function(x As LabelValue) x.Value = phrasev).Value
+        Return phrasev
     End Function
 
 
@@ -501,7 +500,7 @@ Partial Public Class FormHome
         End If
 
         ' Returned in double quotes so it can be used directly as a code literal.
-        Return """" & AllLangKeys.FirstOrDefault(Function(x As LabelValue) x.Value = phrasev).Value & """"
+        Return """" & phrasev & """"
     End Function
 
 #End Region
