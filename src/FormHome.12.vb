@@ -498,7 +498,6 @@ Partial Public Class FormHome
                                         functionCode = ReplacePseudoCode(functionCode, "passwordhashstatement", passwordhashstatement)
 
                                     ElseIf formfield.TextboxType = "Range" Or formfield.TextboxType = "Number" Then
-                                        defaultcontrol = ReplacePseudoCode(defaultcontrol, "step", formfield.ValueStep, True)
                                         If formfield.ValueStep > 0 Then
                                             defaultcontrol = ReplacePseudoCode(defaultcontrol, "step", formfield.ValueStep, True)
                                         Else
@@ -773,8 +772,8 @@ selectoption:
                                             ' data.country_id. Only the first lookup_ match in the
                                             ' query is used.
                                             If optionSource.Contains("$lookup_") Then
-                                                If System.Text.RegularExpressions.Regex.IsMatch(optionSource, "lookup_([a-zA-z0-9_-]+)") Then
-                                                    lookupfield = System.Text.RegularExpressions.Regex.Match(optionSource, "lookup_([a-zA-z0-9_-]+)").Value.Replace("lookup_", "")
+                                                If System.Text.RegularExpressions.Regex.IsMatch(optionSource, "lookup_([a-zA-Z0-9_-]+)") Then
+                                                    lookupfield = System.Text.RegularExpressions.Regex.Match(optionSource, "lookup_([a-zA-Z0-9_-]+)").Value.Replace("lookup_", "")
                                                     searchpath = "'components/" & optionsModelName & "_option_list/' + data." & lookupfield
                                                     fucntionbodycode = "$lookup_" & lookupfield & " = null"
                                                 Else
@@ -1079,7 +1078,7 @@ nextactioncode:
                     ' the total row count can be read with FOUND_ROWS() after a limited query.
                     ' "SELECT id FROM t" becomes "SELECT SQL_CALC_FOUND_ROWS  id FROM t".
                     If Not sql.ToUpper.Contains("SQL_CALC_FOUND_ROWS") And SystemConfig.DatabaseType.ToLower = "mysql" Then
-                        Dim position = sql.Trim.ToLower.IndexOf("select") + 6
+                        Dim position = sql.ToLower.IndexOf("select") + 6
                         sql = sql.Insert(position, " SQL_CALC_FOUND_ROWS ")
                     End If
                     ' If the custom SQL already contains LIMIT, no limit statement is added.
@@ -1405,7 +1404,7 @@ nextactioncode:
                 jsliststatement = ""
                 groupbystatement = ""
                 limitcountstatment = ""
-                If Not page.ListPageProperty.OrderField = "" Or Not page.ListPageProperty.OrderField = "" And page.Table.Type = "customview" And Not page.Table.CustomSqlText.ToLower.Contains("order by") Then
+                If Not page.ListPageProperty.OrderField = "" And (page.Table.Type <> "customview" Or Not page.Table.CustomSqlText.ToLower.Contains("order by")) Then
                     ' Each comma-separated entry is split on spaces into a field and a direction.
                     ' "name ASC" orders by name, ascending.
                     Dim fieldList = page.ListPageProperty.OrderField.Trim.Split(",").ToList
@@ -1415,7 +1414,7 @@ nextactioncode:
                     For Each orderfield In fieldList
                         Dim fieldTypeValue As List(Of String) = orderfield.Trim.Split(" ").ToList
                         Dim orderoption = fieldTypeValue.First
-                        Dim ordertype = fieldTypeValue.Last
+                        Dim ordertype = If(fieldTypeValue.Count > 1, fieldTypeValue.Last, "")
                         If ordertype = "" Then
                             ordertype = "DESC"
                         End If
@@ -1771,7 +1770,7 @@ nextactioncode:
                 vuecomponentscript = ReplacePseudoCode(vuecomponentscript, "deletebutton", page.ViewPageProperty.DeleteButton.ToString.ToLower)
                 vuecomponentscript = ReplacePseudoCode(vuecomponentscript, "exportbutton", page.ViewPageProperty.ExportButton.ToString.ToLower)
 
-                If page.ViewPageProperty.TableTemplateProperty.TableResponsive Then
+                If page.ViewPageProperty.TableTemplateProperty.TableHoverable Then
                     pageviewactionmethods = ReplacePseudoCode(pageviewactionmethods, "tablehover", "table-hover")
                 End If
                 If page.ViewPageProperty.TableTemplateProperty.TableStriped Then
