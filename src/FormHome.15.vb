@@ -34,11 +34,11 @@ Partial Public Class FormHome
         RemovePrimaryKeyToolStripMenuItem.Visible = False
         ' Level 2 is a field node under a table or view, and its index is read as a position in
         ' ActTable.Fields. DbTreeviewSelectedLevel and the type come from the last AfterSelect,
-        ' not from the node under the right click.
+        ' which a right press on a node raises for that node.
         If (DbTreeviewSelectedTableType = "views" Or DbTreeviewSelectedTableType = "tables") AndAlso DbTreeviewSelectedLevel = 2 Then
             SetAsPrimaryKeyToolStripMenuItem.Visible = True
             RemovePrimaryKeyToolStripMenuItem.Visible = True
-            Dim fP As TableField = ActTable.Fields(ActActionFieldIndex)
+            Dim fP As TableField = ActTable.Fields(DatabaseTreeView.SelectedNode.Index)
             If fP.PrimaryKey Then
                 SetAsPrimaryKeyToolStripMenuItem.Enabled = False
                 RemovePrimaryKeyToolStripMenuItem.Enabled = True
@@ -127,8 +127,8 @@ Partial Public Class FormHome
             DataGridViewActionPages.Columns(DataGridViewActionPages.Columns.Count - 2).Width = 60
 
             ' An index from another table can be past the end, so it falls back to the first page;
-            ' with 3 pages an index of 5 becomes 0. ActionPages must still hold at least one page,
-            ' because row 0 is selected next.
+            ' with 3 pages an index of 5 becomes 0. A row is selected next only when ActionPages
+            ' holds at least one page.
             If ActActionPageIndex >= ActTable.ActionPages.Count Then
                 ActActionPageIndex = 0
             End If
@@ -136,8 +136,10 @@ Partial Public Class FormHome
             ' Selecting the row fires SelectionChanged, which also calls
             ' SetActiveActionProperties; the explicit call below runs it again in case the row was
             ' already selected.
-            DataGridViewActionPages.Rows(ActActionPageIndex).Selected = True
-            SetActiveActionProperties(True)
+            If ActTable.ActionPages.Count > 0 Then
+                DataGridViewActionPages.Rows(ActActionPageIndex).Selected = True
+                SetActiveActionProperties(True)
+            End If
 
 
             SetCurrentLabelActionLabel()
@@ -293,6 +295,9 @@ Partial Public Class FormHome
             If ActActionPage.Type.ToLower = "view" Then
                 ActActionPage.ViewFields.Remove(ActActionViewField)
                 ActActionFieldIndex = ActActionPage.ViewFields.Count
+            ElseIf ActActionPage.Type.ToLower = "add" Or ActActionPage.Type.ToLower = "edit" Then
+                ActActionPage.FormFields.RemoveAt(ActiveActionFieldsDataGridView.SelectedRows(0).Index)
+                ActActionFieldIndex = ActActionPage.FormFields.Count
             Else
                 ActActionPage.ListFields.Remove(ActActionListField)
                 ActActionFieldIndex = ActActionPage.ListFields.Count
@@ -638,9 +643,12 @@ Partial Public Class FormHome
     Private Sub SetAsPrimaryKeyToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SetAsPrimaryKeyToolStripMenuItem.Click
         Try
             ' The field comes from RightClickDBTreenode, which NodeMouseClick records for any
-            ' mouse button. The menu's Enabled state comes from ActActionFieldIndex, which
-            ' AfterSelect sets.
+            ' mouse button. A right press selects that node first (MouseDown), so the menu's
+            ' Enabled state and ActTable come from the same node.
             Dim tplRemove As TableField = ActTable.Fields.Item(RightClickDBTreenode.Index)
+            For Each oldKeyField As TableField In ActTable.Fields
+                oldKeyField.PrimaryKey = False
+            Next
             tplRemove.PrimaryKey = True
             ' The table holds one key name, so setting a field replaces whatever key name was
             ' stored before.
@@ -671,6 +679,16 @@ Partial Public Class FormHome
 
 
     End Sub
+
+    ''' <summary>
+    ''' A right press selects the node under it before the context menu opens, so the menu and
+    ''' its commands work on the node that was right-clicked.
+    ''' </summary>
+    Private Sub DatabaseTreeView_MouseDown(sender As Object, e As MouseEventArgs) Handles DatabaseTreeView.MouseDown
+        Dim pressedNode As TreeNode = DatabaseTreeView.GetNodeAt(e.Location)
+        If e.Button = MouseButtons.Right AndAlso pressedNode IsNot Nothing Then DatabaseTreeView.SelectedNode = pressedNode
+    End Sub
+
 
     Private Sub RemovePrimaryKeyToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RemovePrimaryKeyToolStripMenuItem.Click
         Try
