@@ -136,9 +136,10 @@ Partial Public Class FormHome
             TreeViewPageComponents.ExpandAll()
 
             If Not SelectedNode Is Nothing Then
-                ' Find searches every level. First throws when no node matches, and the Catch
-                ' below absorbs that.
-                TreeViewPageComponents.SelectedNode = TreeViewPageComponents.Nodes.Find(SelectedNode.Name, True).First
+                ' The search covers every level and matches the node built for the same object.
+                ' When no node matches, the first node is selected.
+                Dim foundNode = FindNodeByTag(TreeViewPageComponents.Nodes, SelectedNode.Tag)
+                TreeViewPageComponents.SelectedNode = If(foundNode, TreeViewPageComponents.Nodes(0))
             Else
                 TreeViewPageComponents.SelectedNode = TreeViewPageComponents.Nodes(0)
             End If
@@ -146,6 +147,14 @@ Partial Public Class FormHome
 
         End Try
     End Sub
+    Private Function FindNodeByTag(ByVal nodes As TreeNodeCollection, ByVal tag As Object) As TreeNode
+        For Each n As TreeNode In nodes
+            If n.Tag Is tag Then Return n
+            Dim found = FindNodeByTag(n.Nodes, tag)
+            If Not found Is Nothing Then Return found
+        Next
+        Return Nothing
+    End Function
     ''' <summary>
     ''' Adds one node for Comp under colnode and recurses into tab pages, columns and rows. CompType
     ''' is compared case-sensitively, and each value is expected to match one branch below.
