@@ -67,6 +67,7 @@ Partial Public Class FormHome
 
             ActiveDB = GetSelectedDatabase()
             ActiveDB.Connect()
+            Dim maindb = ActiveDB
 
             Dim dbtables = ActiveDB.ShowDataBaseTables()
             ConnectedDatabaseLabel.Text = ProjectDatabaseName
@@ -163,7 +164,8 @@ Partial Public Class FormHome
 
             End If
 
-            ActiveDB.Close()
+            dbtables.Close()
+            maindb.Close()
 
             Me.Text = "PHPRad Studio " & AppVersion & " - " & ProjectName & " [" & ProjectDir & "]"
 
@@ -577,7 +579,7 @@ Partial Public Class FormHome
                 ' This binds the FormFields of the first page of ActTable whose Type matches
                 ' exactly, with case counted, rather than those of ActActionPage itself. If no
                 ' page matches, FirstOrDefault gives Nothing, reading FormFields throws and the
-                ' outer Catch ends the method silently.
+                ' outer Catch ends the method with a message.
                 ActiveActionFieldsDataGridView.DataSource = ActTable.ActionPages.FirstOrDefault(Function(page) page.Type = ActActionPage.Type).FormFields
                 ActiveActionFieldsDataGridView.Columns.Clear()
 
@@ -615,7 +617,7 @@ Partial Public Class FormHome
             SetCurrentLabelActionLabel()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
