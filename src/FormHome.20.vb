@@ -201,7 +201,7 @@ Partial Public Class FormHome
                 LoadExplorerItems(DirectoryInfo2)
             End If
         Catch ex As Exception
-
+            MsgBox("Import failed: " + ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
 
