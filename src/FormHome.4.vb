@@ -61,6 +61,7 @@ Partial Public Class FormHome
                         ' the fields are read.
                         Dim ProjDBtb As iDB = GetSelectedDatabase()
                         ProjDBtb.Connect()
+                        Try
                         Dim ProjectDbTableFields = ProjDBtb.ExplainTablesFields(ProjChildTable)
 
 
@@ -189,7 +190,9 @@ Partial Public Class FormHome
 
                         End If
 
+                        Finally
                         ProjDBtb.Close()
+                        End Try
                     End While
                     'check for tables existing in project but not in database
                     Dim RemoveTableNames As New List(Of String)
@@ -236,6 +239,10 @@ Partial Public Class FormHome
             FlashFooterMsg("Database Syncing Completed Successfully !")
             UpdateDatabaseTreeView()
         Catch ex As Exception
+            Try
+                If ActiveDB IsNot Nothing Then ActiveDB.Close()
+            Catch
+            End Try
         End Try
         Me.Cursor = Cursors.Default
         Return Synced
@@ -334,7 +341,7 @@ Partial Public Class FormHome
                                     If ActiveTb.HasPrimaryKey = True And ActiveTb.PrimaryKey <> "" Then
                                         ' A table can hold only one primary key, so the existing
                                         ' key is dropped before the new one is added.
-                                        AllAlterCommand += "ALTER TABLE `" & ActiveTb.Name & "` DROP PRIMARY KEY; " & "ALTER TABLE `" & ActiveTb.Name & "` Add PRIMARY KEY (" & tbFd.FieldName & ");"
+                                        AllAlterCommand += "ALTER TABLE `" & ActiveTb.Name & "` DROP PRIMARY KEY; " & "ALTER TABLE `" & ActiveTb.Name & "` Add PRIMARY KEY (`" & tbFd.FieldName & "`);"
 
                                     Else
 
