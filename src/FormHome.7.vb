@@ -287,15 +287,19 @@ Partial Public Class FormHome
         Dim funcsql As String = recount.Sql
 
         ' Same name with the same SQL reuses the existing function. Same name with other SQL gets
-        ' a suffix of the stored count plus one, e.g. one "total" entry gives "total_2". A new
-        ' name has its pair recorded.
+        ' a suffix of the stored count plus one, raised past any suffix already taken, e.g. one
+        ' "total" entry gives "total_2". A new or suffixed name has its pair recorded.
         If (ComponentModelFunctionsList.Exists(Function(item) (item.Key = funcname AndAlso item.Value = funcsql))) Then
             recount.Name = funcname
 
         ElseIf (ComponentModelFunctionsList.Exists(Function(item) item.Key = funcname)) Then
             Dim count As Integer = ComponentModelFunctionsList.FindAll(Function(item) item.Key = funcname).Count()
             count += 1
+            Do While ComponentModelFunctionsList.Exists(Function(item) item.Key = funcname & "_" & count)
+                count += 1
+            Loop
             funcname = funcname & "_" & count
+            ComponentModelFunctionsList.Add(New KeyValuePair(Of String, String)(funcname, recount.Sql))
             recount.Name = funcname
 
             ' Contains is a substring test over all model code built so far. If the name already
@@ -310,7 +314,7 @@ Partial Public Class FormHome
         Else
             ComponentModelFunctionsList.Add(New KeyValuePair(Of String, String)(funcname, recount.Sql))
 
-            If Not HomeModelFunctions.Contains(funcname) Then
+            If Not Regex.IsMatch(HomeModelFunctions, "\b" & Regex.Escape(funcname) & "\b") Then
                 Dim code As String = CodeActions.Item("custom_class_function_custom_query_value")
                 code = ReplacePseudoCode(code, "funcname", funcname, False)
                 SetQueryParams(code, recount.Sql)
@@ -337,7 +341,11 @@ Partial Public Class FormHome
         ElseIf (ComponentModelFunctionsList.Exists(Function(item) item.Key = funcname)) Then
             count = ComponentModelFunctionsList.FindAll(Function(item) item.Key = funcname).Count()
             count += 1
+            Do While ComponentModelFunctionsList.Exists(Function(item) item.Key = funcname & "_" & count)
+                count += 1
+            Loop
             newfuncname = funcname & "_" & count
+            ComponentModelFunctionsList.Add(New KeyValuePair(Of String, String)(newfuncname, SqlQuery))
 
         Else
             ComponentModelFunctionsList.Add(New KeyValuePair(Of String, String)(newfuncname, SqlQuery))
