@@ -249,7 +249,6 @@ Partial Class FormHome
             account_php_class_code = ReplacePseudoCode(account_php_class_code, "tablename", LoginRegistrationConfig.LoginTable, False, False)
             account_php_class_code = ReplacePseudoCode(account_php_class_code, "defaultpage", ProjectDefaultPage, False, False)
             account_php_class_code = ReplacePseudoCode(account_php_class_code, "useridfield", LoginRegistrationConfig.UserIDField, False, False)
-            account_php_class_code = regReplacePseudoCode.Replace(account_php_class_code, "")
             ' This file gets only the login field values and language phrases. No other
             ' placeholder in it is filled.
             Dim password_php_class_code As String = My.Computer.FileSystem.ReadAllText(SystemSampleCodesDirectory + "passwordresetfunctions.php")
@@ -304,8 +303,8 @@ Partial Class FormHome
             End Try
         Next
 
-        index_result = regReplacePseudoCode.Replace(index_result, "")
         index_result = ReplacePseudoCode(index_result, "controllertype", controllerType, False, False)
+        index_result = regReplacePseudoCode.Replace(index_result, "")
         dashboard_php_class_code = ReplacePseudoCode(dashboard_php_class_code, "controllertype", controllerType, False, False)
         report_php_class_code = ReplacePseudoCode(report_php_class_code, "controllertype", controllerType, False, False)
         components_php_class_code = CodeActions("components_class_controller")
