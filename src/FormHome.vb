@@ -24,13 +24,15 @@ Partial Public Class FormHome
         Dim FOLDER_ROOT As String = Microsoft.Win32.Registry.CurrentUser.ToString
         Dim APP_NAME As String = My.Application.Info.AssemblyName & ".exe"
         Dim Wb As New System.Windows.Forms.WebBrowser
+        Dim WbMajor As Integer = Wb.Version.Major
+        Wb.Dispose()
         Dim IEVersion As Integer
 
         'The following code will bring the best version of browser that is located in the machine.
         'For example, if the machine has Internet Explorer 10 but the page only contains
         'HTML 4.0 code, the browser will still use Internet Explorer 10 for better 
         'performance. 
-        Select Case Wb.Version.Major
+        Select Case WbMajor
             Case 8 : If IgnoreIDocDirective = True Then IEVersion = 8888 Else IEVersion = 8000
             Case 9 : If IgnoreIDocDirective = True Then IEVersion = 9999 Else IEVersion = 9000
             Case 10 : If IgnoreIDocDirective = True Then IEVersion = 10001 Else IEVersion = 10000
@@ -43,9 +45,10 @@ Partial Public Class FormHome
     End Sub
 
     Private Sub RemoveBrowerKey()
-        Dim currentUserKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(BrowserKeyPath.Substring(1), True)
-        Dim AppName As String = Diagnostics.Process.GetCurrentProcess.ProcessName & ".exe"
-        currentUserKey.DeleteValue(AppName, False)
+        Using currentUserKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(BrowserKeyPath.Substring(1), True)
+            Dim AppName As String = Diagnostics.Process.GetCurrentProcess.ProcessName & ".exe"
+            currentUserKey.DeleteValue(AppName, False)
+        End Using
     End Sub
 
     Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs) Handles ToolStripButton4.Click, NewProjectToolStripMenuItem.Click
@@ -73,7 +76,7 @@ Partial Public Class FormHome
                 If action = DialogResult.Yes Then
                     If DailogSaveProject.ShowDialog = DialogResult.OK Then
                         If Not SaveProjectObject(DailogSaveProject.FileName) Then
-                            e.Cancel = False
+                            e.Cancel = True
                             Exit Sub
                         End If
                     End If
@@ -403,7 +406,7 @@ Partial Public Class FormHome
 
             DailogSaveProject.FileName = ProjectName & ".ppm"
         Catch ex As Exception
-
+            Writelog("ResetProjectObjects : " & ex.Message, True)
         End Try
     End Sub
 
