@@ -95,6 +95,7 @@ Partial Public Class FormHome
 
             rv = ReplacePseudoCode(rv, "rowclass", section.RowClass, False, False)
             rv = ReplacePseudoCode(rv, "sectioncontainer", section.ContainerClass, False, False)
+            rv = ReplacePseudoCode(rv, "sectionclass", section.SectionClass, False, False)
 
             If section.SectionHeaderTitle <> "" Then
                 Dim SectionTitleHtml As String = CodeViews("section_component_title")
@@ -197,6 +198,7 @@ Partial Public Class FormHome
                         SerializeDataList.Add(New LabelValue(option_value, option_label))
                         rv = ReplacePseudoCode(rv, "value", option_label, False, False)
                         rv = ReplacePseudoCode(rv, "optionlabel", option_value, False, False)
+
                         dataoutputh += rv
                     Else
                         SerializeDataList.Add(option_label)
@@ -212,12 +214,12 @@ Partial Public Class FormHome
                 ' gets the option markup built above. The list can mix plain strings and
                 ' LabelValue entries.
                 If IsChoicemultiple Then
-                    FieldControl = ReplacePseudoCode(FieldControl, "datasource", ":datasource='" & JsonSerial & "'", False, False)
+                    FieldControl = ReplacePseudoCode(FieldControl, "datasource", ":datasource='" & JsonSerial.Replace("'", "\u0027") & "'", False, False)
                 Else
                     FieldControl = ReplacePseudoCode(FieldControl, "datasource", dataoutputh, False, False)
                 End If
             Catch ex As Exception
-
+                SetPublishLog("BuildDataComponentTag" & ex.StackTrace)
             End Try
 
         ElseIf IsSqlQuery(CleanSqlQuery) Then
@@ -235,8 +237,8 @@ Partial Public Class FormHome
                 Dim datapath As String = ""
                 If CleanSqlQuery.Contains("$lookup_") Then
                     'on lookup datasource query
-                    If Regex.IsMatch(CleanSqlQuery, "lookup_([a-zA-z0-9_-]+)") Then
-                        Dim lookupfield = Regex.Match(CleanSqlQuery, "lookup_([a-zA-z0-9_-]+)").Value.Replace("lookup_", "")
+                    If Regex.IsMatch(CleanSqlQuery, "lookup_([a-zA-Z0-9_-]+)") Then
+                        Dim lookupfield = Regex.Match(CleanSqlQuery, "lookup_([a-zA-Z0-9_-]+)").Value.Replace("lookup_", "")
                         datapath = "'components/" & componentname & "/' + data." & lookupfield
                         lookupVar = "$lookup_" & lookupfield
                     Else
