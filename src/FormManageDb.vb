@@ -118,8 +118,10 @@ Public Class FormManageDb
         End Try
     End Sub
     Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton3.Click
-        Acttable.Fields.Add(New TableField("", "Varchar", Acttable, "", "", ""))
-        UpdateActiveFieldsDatagridView()
+        If Acttable IsNot Nothing Then
+            Acttable.Fields.Add(New TableField("", "Varchar", Acttable, "", "", ""))
+            UpdateActiveFieldsDatagridView()
+        End If
     End Sub
     Private Sub ToolStripButton4_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton4.Click
         Try
@@ -149,8 +151,13 @@ Public Class FormManageDb
     End Sub
     Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.Click
         Try
-            ' Named from the count, so with 3 tables the new one is "Table4".
-            Dim newname As String = "Table" & AllTables.Count + 1
+            ' Named from the count, so with 3 tables the new one is "Table4", moving past any name in use.
+            Dim newnum As Integer = AllTables.Count + 1
+            Dim newname As String = "Table" & newnum
+            While AllTables.Exists(Function(a) a.Name.ToLower = newname.ToLower)
+                newnum += 1
+                newname = "Table" & newnum
+            End While
             Dim newtable As DBTable = New DBTable(newname, "base table")
             AllTables.Add(newtable)
             SelectedTreeIndex = AllTables.Count - 1
@@ -197,12 +204,14 @@ Public Class FormManageDb
         Try
             Dim newtblname As String = DBnameTextbox.Text.Trim
             ' A change of case only is accepted without the duplicate check.
-            If newtblname.ToLower = Acttable.Name.ToLower Then
+            If newtblname = "" Then
+                DBnameTextbox.Text = Acttable.Name
+            ElseIf newtblname.ToLower = Acttable.Name.ToLower Then
                 Acttable.Name = newtblname
             Else
-                ' Checks names as loaded into FormHome.ActiveTables, not tables added or renamed
+                ' Checks names as loaded into FormHome.ActiveTables and the tables added or renamed
                 ' in this dialog.
-                Dim TableExist As Boolean = FormHome.ActiveTables.Exists(Function(a) a.Name.ToLower = newtblname.ToLower)
+                Dim TableExist As Boolean = FormHome.ActiveTables.Exists(Function(a) a.Name.ToLower = newtblname.ToLower) OrElse AllTables.Exists(Function(a) a.Name.ToLower = newtblname.ToLower)
                 If TableExist = True Then
                     MsgBox("The database already has a table or view with this name '" & newtblname & "'. Enter a different name", MsgBoxStyle.Exclamation, "Duplicate Database Table Name")
                     DBnameTextbox.Text = Acttable.Name
