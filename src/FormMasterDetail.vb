@@ -26,10 +26,9 @@ Public Class FormMasterDetail
             Next
             Dim masterTable = RecordDetail.MasterTable
             If masterTable <> "" Then
-                ' The stored name is lowercased before comparing, so only a master table name held
-                ' in lowercase finds a match. If none matches, mt is Nothing, the exception goes
+                ' Names are compared without regard to case. If none matches, mt is Nothing, the exception goes
                 ' to the handler below, and the bindings that follow are not added.
-                Dim mt As DBTable = FormHome.ActiveTables.FirstOrDefault(Function(t) t.Name.ToLower = masterTable)
+                Dim mt As DBTable = FormHome.ActiveTables.FirstOrDefault(Function(t) t.Name.ToLower = masterTable.ToLower)
                 TxtMasterField.Items.Clear()
                 TxtMasterField.Items.Add("")
 
@@ -68,7 +67,7 @@ Public Class FormMasterDetail
         'Select table fields
         Dim action = TxtDetailTable.Text
         If action <> "" Then
-            Dim dbTable As DBTable = FormHome.ActiveTables.FirstOrDefault(Function(t) t.Name.ToLower = TxtDetailTable.Text)
+            Dim dbTable As DBTable = FormHome.ActiveTables.FirstOrDefault(Function(t) t.Name.ToLower = TxtDetailTable.Text.ToLower)
             TxtDetailTableField.Items.Clear()
             TxtDetailTableField.Items.Add("")
             For Each tfield In dbTable.Fields
@@ -95,7 +94,7 @@ Public Class FormMasterDetail
 
     Private Sub SetSampleRelation()
 
-        If TxtMasterTable.Text <> "" And TxtMasterField.Text <> "" And TxtDetailTableField.Text <> "" And TxtDetailTableField.Text <> "" Then
+        If TxtMasterTable.Text <> "" And TxtMasterField.Text <> "" And TxtDetailTable.Text <> "" And TxtDetailTableField.Text <> "" Then
 
             LblSampleRelation.Text = TxtMasterTable.Text & " . " & TxtMasterField.Text & " = " & TxtDetailTable.Text & " . " & TxtDetailTableField.Text
         Else
@@ -163,8 +162,9 @@ Public Class FormMasterDetail
 
             End If
         Catch ex As Exception
-            ' Any error in saving shows this one message.
-            MsgBox("No Page Selected")
+            ' Any error in saving shows its message and the dialog does not return OK.
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
         Me.DialogResult = Windows.Forms.DialogResult.OK
     End Sub
