@@ -111,9 +111,10 @@ Public Class FormMenuConfiguration
             If SelectedIndex >= 0 Then
 
                 ActiveMenuList.Remove(ActiveMenu)
+                Dim neighbourNode As TreeNode = If(ActiveTreeNode.NextNode, If(ActiveTreeNode.PrevNode, ActiveTreeNode.Parent))
                 ActiveTreeNode.Remove()
-                If ActiveTreeNode.NextNode IsNot Nothing Then
-                    MenuTreeView.SelectedNode = ActiveTreeNode.PrevNode
+                If neighbourNode IsNot Nothing Then
+                    MenuTreeView.SelectedNode = neighbourNode
                 End If
             End If
         Catch ex As Exception
@@ -125,7 +126,7 @@ Public Class FormMenuConfiguration
 
     Private Sub moveupButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
         Try
-            If SelectedIndex > 0 Then
+            If SelectedIndex > 0 AndAlso ActiveTreeNode.Level > 0 Then
                 ' Inserting before removing shifts the original one place down, so it is removed
                 ' at index+1. With [A,B,C] and index 2: [A,C,B,C], then [A,C,B].
                 Dim item = ActiveMenuList.Item(SelectedIndex)
@@ -149,7 +150,8 @@ Public Class FormMenuConfiguration
         Try
 
 
-            If SelectedIndex >= 0 And SelectedIndex + 1 < ActiveMenuList.Count Then
+            If SelectedIndex >= 0 And SelectedIndex + 1 < ActiveMenuList.Count AndAlso ActiveTreeNode.Level > 0 Then
+
                 Dim i = SelectedIndex
                 ' Inserting at i+2 and then removing at i gives a swap with the next item. With
                 ' [A,B,C] and i=0: [A,B,A,C], then [B,A,C].
@@ -206,11 +208,14 @@ Public Class FormMenuConfiguration
 
             ' In dropdown sub-menu style, the first child added to an item is preceded by an entry
             ' for path/Index with the parent's label and icon, for example "users" gives
-            ' "users/Index". That entry gets no tree node until the tree is rebuilt.
-            If (FormHome.SystemConfig.SelectedMenuStyle.SubMenuStyle.ToLower = "dropdown" Or (TxtSubMenuStyle.SelectedItem.ToString.ToLower = "dropdown")) And ActiveMenu.submenu.Count = 0 Then
+            ' "users/Index". That entry gets its own tree node as well.
+            If (FormHome.SystemConfig.SelectedMenuStyle.SubMenuStyle.ToLower = "dropdown" OrElse (TxtSubMenuStyle.SelectedItem IsNot Nothing AndAlso TxtSubMenuStyle.SelectedItem.ToString.ToLower = "dropdown")) And ActiveMenu.submenu.Count = 0 Then
                 Dim defaulmenu As New ProjectMenu(ActiveMenu.path & "/Index", ActiveMenu.label)
                 defaulmenu.icon = ActiveMenu.icon
                 ActiveMenu.submenu.Add(defaulmenu)
+                Dim defaulnode As New TreeNode(defaulmenu.label)
+                ActiveTreeNode.Nodes.Add(defaulnode)
+                defaulnode.Tag = defaulmenu
 
             End If
 
@@ -294,7 +299,7 @@ Public Class FormMenuConfiguration
     ' An object containing the Item to be dragged is passed to DoDragDrop.
     Public Sub TreeView_ItemDrag(sender As Object, e As ItemDragEventArgs) Handles MenuTreeView.ItemDrag
         Try
-            If MenuTreeView.SelectedNode.Level > 0 Then
+            If CType(e.Item, TreeNode).Level > 0 Then
                 DoDragDrop((e.Item), DragDropEffects.Move)
             End If
         Catch ex As Exception
@@ -321,6 +326,11 @@ Public Class FormMenuConfiguration
                 Dim targetPoint As Point = thisTree.PointToClient(pt)
                 Dim targetNode As TreeNode = CType(sender, TreeView).GetNodeAt(targetPoint)
                 Dim draggedNode As TreeNode = CType(e.Data.GetData("System.Windows.Forms.TreeNode"), TreeNode)
+                Dim ancestorNode As TreeNode = targetNode
+                Do While ancestorNode IsNot Nothing
+                    If ancestorNode Is draggedNode Then Exit Sub
+                    ancestorNode = ancestorNode.Parent
+                Loop
 
                 ' GetNodeAt returns Nothing when the drop lands on empty space. The call then
                 ' throws, and the catch leaves both tree and data unchanged.
