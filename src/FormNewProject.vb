@@ -12,8 +12,8 @@ Public Class FormNewProject
     Dim ActiveDB As iDB
     Dim SelectedDatabase As String = FormHome.AppSettings.Database
     ''' <summary>
-    ''' Settings names are mapped to the short codes used for SelectedIcon. Load preselects only
-    ''' "fa" and "mi" and treats every other code as Simple Line.
+    ''' Settings names are mapped to the short codes used for SelectedIcon. Load preselects
+    ''' "fa", "mi" and "dp" and treats every other code as Simple Line.
     ''' </summary>
     Dim SelectedIcon As String = FormHome.AppSettings.DefaultIconPack.Replace("Material Icons", "mi").Replace("FontAwesome Icons", "fa").Replace("SimpleLine Icons", "sl").Replace("Dripicon Icons", "dp")
     Dim SelectedFramework As String = "Bootstrap-4"
@@ -142,6 +142,8 @@ Public Class FormNewProject
             OptionIconFA.Checked = True
         ElseIf SelectedIcon = "mi" Then
             OptionIconMI.Checked = True
+        ElseIf SelectedIcon = "dp" Then
+            OptionIconDrip.Checked = True
         Else
             OptionIconSL.Checked = True
         End If
@@ -228,24 +230,29 @@ Public Class FormNewProject
                 Me.Cursor = Cursors.AppStarting
                 ActiveDB = GetSelectedDatabase()
                 ActiveDB.Connect()
-                Dim rs As Object = ActiveDB.ShowDatabases()
-                If rs IsNot Nothing Then
-                    If rs.HasRows Then
-                        Do While rs.Read()
-                            If rs.GetString(0).ToLower <> "information_schema" Then
-                                TxtDatabaseName.Items.Add(rs.GetString(0))
-                            End If
-                        Loop
-                        hasloadedDB = True
-                        TxtDatabaseName.DroppedDown = True
-                    Else
-                        MsgBox("No Database Found")
+                Try
+                    Dim rs As Object = ActiveDB.ShowDatabases()
+                    If rs IsNot Nothing Then
+                        If rs.HasRows Then
+                            Do While rs.Read()
+                                If rs.GetString(0).ToLower <> "information_schema" Then
+                                    TxtDatabaseName.Items.Add(rs.GetString(0))
+                                End If
+                            Loop
+                            hasloadedDB = True
+                            TxtDatabaseName.DroppedDown = True
+                        Else
+                            MsgBox("No Database Found")
+                        End If
                     End If
-                End If
-                ActiveDB.Close()
+                Finally
+                    ActiveDB.Close()
+                End Try
                 Me.Cursor = Cursors.Default
             End If
         Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MsgBox("Error Message:" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Error Loading Databases")
         End Try
     End Sub
 
@@ -291,13 +298,17 @@ Public Class FormNewProject
                 Me.Cursor = Cursors.AppStarting
                 Dim db As iDB = GetSelectedDatabase()
                 db.Connect()
-                db.CreateDatabase(newdatabasename)
-                TxtDatabaseName.Items.Add(newdatabasename)
-                TxtDatabaseName.Text = newdatabasename
-                db.Close()
+                Try
+                    db.CreateDatabase(newdatabasename)
+                    TxtDatabaseName.Items.Add(newdatabasename)
+                    TxtDatabaseName.Text = newdatabasename
+                Finally
+                    db.Close()
+                End Try
                 Me.Cursor = Cursors.Default
                 MsgBox("New Database '" & newdatabasename & "' Created. Click on Create Project to Continue", MsgBoxStyle.Information)
             Catch ex As Exception
+                Me.Cursor = Cursors.Default
                 MsgBox("Error Message:" & vbCrLf & ex.Message, MsgBoxStyle.Exclamation, "Error Creating Database")
             End Try
         End If
@@ -352,8 +363,8 @@ Public Class FormNewProject
 
     ''' <summary>
     ''' Returns the final database path, or "" when the name is blank or the user declines to create
-    ''' the file. Button1 uses "" to stop project creation. When an inner step fails, the current
-    ''' text box value is still returned.
+    ''' the file, or when creating the new file fails. Button1 uses "" to stop project creation.
+    ''' When copying an outside file fails, the current text box value is still returned.
     ''' </summary>
     Private Function ConnectSqliteDB(ByVal dbpath As String) As String
         Try
@@ -383,7 +394,7 @@ Public Class FormNewProject
                 Dim projectLocation As String = TxtProjectLocation.Text.Replace("/", "\")
 
                 ' Check if the database is within the project directory
-                If Not dbpath.StartsWith(projectLocation) Then
+                If Not dbpath.StartsWith(projectLocation.TrimEnd("\"c) & "\") Then
                     ' A file outside the project folder is copied into "<location>\db\". If a file
                     ' of the same name is already there, that file is used and nothing is
                     ' overwritten.
@@ -433,6 +444,7 @@ Public Class FormNewProject
                         MsgBox("New Database created: [" & dbpath & "]", MsgBoxStyle.Information)
                     Catch ex As Exception
                         MsgBox(ex.Message)
+                        Return ""
                     End Try
                 Else
                     Return ""
