@@ -26,7 +26,7 @@ Public Class FormPageSelector
                 AllTableJoined.SelectedIndex = 0
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Joined Tables")
         End Try
     End Sub
 
@@ -135,14 +135,14 @@ Public Class FormPageSelector
                 removelist.Add(jt)
             End If
         Next
-        For Each rm As JoinTableModel In removelist
-            JoinList.Remove(rm)
-        Next
         If removelist.Count > 0 Then
             If MsgBox("Tables With No Left Field And Right Field Will Not Be Joined. Do You Want to Continue ? ", MsgBoxStyle.YesNo, "Incomplete Data") = MsgBoxResult.No Then
                 Exit Sub
             End If
         End If
+        For Each rm As JoinTableModel In removelist
+            JoinList.Remove(rm)
+        Next
 
         'add fields of join tables to list fields if ther not part of
         For Each jt As JoinTableModel In JoinList
