@@ -78,19 +78,20 @@ Partial Public Class FormQueryCreator
             End If
 
             If FormHome.IsSqlQuery(sql) Then
+                Dim db As iDB = Nothing
                 Try
-                    Dim db As iDB = FormHome.GetSelectedDatabase()
+                    db = FormHome.GetSelectedDatabase()
                     db.Connect()
                     Dim dr = db.ExecuteReader(sql)
                     Dim dt As DataTable = New DataTable
                     dt.Load(dr)
                     ResultDataGridView.DataSource = dt
-                    ' Close is skipped when the query throws. The catch only clears the grid and
-                    ' shows the message.
-                    db.Close()
                 Catch ex As Exception
                     ResultDataGridView.DataSource = Nothing
                     MsgBox(ex.Message)
+                Finally
+                    ' Close runs whether or not the query throws.
+                    If db IsNot Nothing Then db.Close()
                 End Try
             End If
         ElseIf (TabControl1.SelectedIndex = 1) Then
@@ -292,13 +293,13 @@ Partial Public Class FormQueryCreator
 
                     '-- Get Order By
                     If f.OrderBy <> "" Then '-- OH GOD Please forgive me for using the text to sort the field
-                        ' Sort keys are plain text "position-direction-field" and are ordered as
-                        ' strings. For example "10-ASC-a" sorts before "2-DESC-b".
+                        ' Sort keys are plain text "position-direction-field" and are ordered by
+                        ' the numeric position. For example "2-DESC-b" sorts before "10-ASC-a".
                         tableorder.Add(f.OrderPosition & "-" & f.OrderBy & "-" & f.FieldName)
                     End If
                 End If
             Next
-            For Each s In tableorder.OrderBy(Function(g) g)
+            For Each s In tableorder.OrderBy(Function(g) Val(g.Split("-")(0))).ThenBy(Function(g) g)
                 Dim items = s.Split("-")
                 ' The field name is taken as the third dash-separated part of the key.
                 ordery &= items(2) & " " & items(1) & ", "
@@ -414,7 +415,7 @@ Partial Public Class FormQueryCreator
                     For Each t In Builder.Tables
                         If Not addedtable.Contains(t.TableName) Then
                             ' A table that has no join still gets a JOIN line, with no ON clause.
-                            joins &= "JOIN " & SetTableAlias(t.TableName, t.TableAlias) & ", " & vbCrLf
+                            joins &= "JOIN " & SetTableAlias(t.TableName, t.TableAlias) & vbCrLf
                         End If
                     Next
                 Else
@@ -438,12 +439,12 @@ Partial Public Class FormQueryCreator
                     sqlcode += vbCrLf & wheres
                 End If
 
-                If havings <> "" Then
-                    sqlcode += vbCrLf & havings
-                End If
-
                 If groupby <> "" Then
                     sqlcode += vbCrLf & groupby
+                End If
+
+                If havings <> "" Then
+                    sqlcode += vbCrLf & havings
                 End If
 
                 If ordery <> "" Then
@@ -514,7 +515,7 @@ Partial Public Class FormQueryCreator
     '-- Deletes a Table Join Relation
     Public Sub DeleteJoinGraph(tablename As Object)
         Try
-            ' Together with the search below, this removes at most two joins that involve the
+            ' Together with the loop below, this removes every join that involves the
             ' table.
             Dim ext = JoinGraphList.FirstOrDefault(Function(m) ((m.FromTable.Name = FormHome.SanitizeString(tablename)) Or (m.JoinTable.Name = FormHome.SanitizeString(tablename))))
             If Not IsNothing(ext) Then
@@ -525,12 +526,13 @@ Partial Public Class FormQueryCreator
             End If
 
             Dim ext2 = JoinGraphList.FirstOrDefault(Function(m) ((m.JoinTable.Name = FormHome.SanitizeString(tablename)) Or (m.FromTable.Name) = FormHome.SanitizeString(tablename)))
-            If Not IsNothing(ext2) Then
+            Do While Not IsNothing(ext2)
                 ShapeCan.Shapes.Remove(ext2.GraphImg)
                 ext2.JoinTable.DataGridViewDragDrop2.Rows(ext2.JoinIndex).DefaultCellStyle.BackColor = Color.White
                 ext2.FromTable.DataGridViewDragDrop2.Rows(ext2.FromIndex).DefaultCellStyle.BackColor = Color.White
                 JoinGraphList.Remove(ext2)
-            End If
+                ext2 = JoinGraphList.FirstOrDefault(Function(m) ((m.JoinTable.Name = FormHome.SanitizeString(tablename)) Or (m.FromTable.Name) = FormHome.SanitizeString(tablename)))
+            Loop
 
             UpdateLineDraw()
             ' Refreshes the field lists and grids after the join change.
@@ -972,10 +974,13 @@ Partial Public Class FormQueryCreator
 
             '-- Rare Case
             Dim found = Builder.Tables.FindAll(Function(l) l.TableAlias = talias).Count
-            ' When the alias is taken, the match count plus one is appended. One existing "oi"
-            ' gives "oi2".
+            ' When the alias is taken, the lowest free number from 2 up is appended. One existing
+            ' "oi" gives "oi2".
             If found > 0 Then
                 found += 1 '-- Increase the Count
+                While Builder.Tables.Exists(Function(l) l.TableAlias = talias & found)
+                    found += 1
+                End While
                 talias &= found
             End If
         Catch ex As Exception
@@ -1034,7 +1039,7 @@ Partial Public Class FormQueryCreator
                     tableContainer.Show()
 
                     '-- Make sure the table is dectivated and future use
-                    TableList.Remove(mtable)
+                    TableList.Remove(dbb.Name)
                     UpdateTableList()
 
                     SetStatement()
