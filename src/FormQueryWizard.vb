@@ -75,9 +75,17 @@ Public Class FormQueryWizard
                 Next
 
                 If sortControl = "" Then
+                    Dim oldPosition As String = expr.OrderPosition
                     expr.OrderPosition = ""
-                Else
-                    ' A sorted row takes the current count of sorted rows, which puts it last in
+                    If Not oldPosition = "" Then
+                        For Each cp As QueryFieldExpression In SelectedFields
+                            If Not cp.OrderPosition = "" AndAlso CInt(cp.OrderPosition) > CInt(oldPosition) Then
+                                cp.OrderPosition = CInt(cp.OrderPosition) - 1
+                            End If
+                        Next
+                    End If
+                ElseIf expr.OrderPosition = "" Then
+                    ' A newly sorted row takes the current count of sorted rows, which puts it last in
                     ' the order.
                     expr.OrderPosition = SortedNumb
                 End If
@@ -89,7 +97,7 @@ Public Class FormQueryWizard
                 For i = 1 To SortedNumb
                     SortOrdercounter.Add(i)
                 Next
-                UpdateSelectedFields()
+                Me.BeginInvoke(New MethodInvoker(AddressOf UpdateSelectedFields))
             ElseIf e.ColumnIndex = 5 Then
             End If
 
