@@ -15,13 +15,14 @@ Public Class GroupByFieldEditor
             service = DirectCast(provider.GetService(GetType(IWindowsFormsEditorService)), IWindowsFormsEditorService)
             If (Not service Is Nothing) Then
                 ' Show dialog as a modal dialog box.
-                Dim myFrm As New FormEditGroupByQuery
+                Using myFrm As New FormEditGroupByQuery
                 myFrm.SelecteFields = value ' set the starter value of the property
 
                 ' Only OK takes myFrm.SelecteFields; any other result keeps the incoming value.
                 If service.ShowDialog(myFrm) = System.Windows.Forms.DialogResult.OK Then
                     value = myFrm.SelecteFields ' set the new value of the property
                 End If
+                End Using
                 ' If service is null, return default value.
             Else
                 Return Nothing
