@@ -14,12 +14,13 @@ Public Class HavingFieldEditor
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) AndAlso (Not provider Is Nothing) Then
             service = CType(provider.GetService(GetType(System.Windows.Forms.Design.IWindowsFormsEditorService)), System.Windows.Forms.Design.IWindowsFormsEditorService)
             If Not service Is Nothing Then
-                Dim form As New FormEditHavingFields
+                Using form As New FormEditHavingFields
                 form.SelecteFields = CType(value, [String])
                 ' Only OK replaces the value; any other result keeps the original.
                 If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
                     value = form.SelecteFields
                 End If
+                End Using
             Else
                 ' Without an editor service this returns Nothing, not the incoming value.
                 Return Nothing
