@@ -16,7 +16,7 @@ Public Class ImportCSVDataSettingsEditor
             service = DirectCast(provider.GetService(GetType(IWindowsFormsEditorService)), IWindowsFormsEditorService)
             If (Not service Is Nothing) Then
                 ' Show dialog as a modal dialog box.
-                Dim myFrm As New FormImportDataSettings
+                Using myFrm As New FormImportDataSettings
                 myFrm.ImportDataSetting = value ' set the starter value of the property
 
                 ' Only OK takes myFrm.ImportDataSetting; any other result keeps the incoming
@@ -24,6 +24,7 @@ Public Class ImportCSVDataSettingsEditor
                 If service.ShowDialog(myFrm) = System.Windows.Forms.DialogResult.OK Then
                     value = myFrm.ImportDataSetting ' set the new value of the property
                 End If
+                End Using
                 ' If service is null, return default value.
             Else
                 Return Nothing
