@@ -15,12 +15,13 @@ Public Class MenuItemsEditor
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) AndAlso (Not provider Is Nothing) Then
             service = CType(provider.GetService(GetType(System.Windows.Forms.Design.IWindowsFormsEditorService)), System.Windows.Forms.Design.IWindowsFormsEditorService)
             If Not service Is Nothing Then
-                Dim form As New FormEditMenuItems
+                Using form As New FormEditMenuItems
                 form.MenuList = CType(value, List(Of ProjectMenu))
                 ' Only OK replaces the value; any other result returns the incoming list.
                 If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
                     value = form.MenuList
                 End If
+                End Using
             Else
                 ' Returns Nothing, not the incoming list, when no editor service exists.
                 Return Nothing
