@@ -76,12 +76,15 @@ Public Class MySqlDB
     Public Function CreateDBViewQuery(Viewname As String, sql As String) Implements iDB.CreateDBViewQuery
         Dim Connection As New MySqlConnection(ConnectionString)
         Connection.Open()
-        ' CREATE OR REPLACE lets one call both create a new view and overwrite an existing one.
-        Dim qr As String = "CREATE  OR REPLACE VIEW " & Viewname & " AS " & sql
-        Dim xc As New MySqlCommand(qr, Connection)
-        Dim result As Integer = xc.ExecuteNonQuery()
-        Connection.Close()
-        Return result
+        Try
+            ' CREATE OR REPLACE lets one call both create a new view and overwrite an existing one.
+            Dim qr As String = "CREATE  OR REPLACE VIEW " & Viewname & " AS " & sql
+            Dim xc As New MySqlCommand(qr, Connection)
+            Dim result As Integer = xc.ExecuteNonQuery()
+            Return result
+        Finally
+            Connection.Close()
+        End Try
     End Function
 
 
@@ -105,6 +108,7 @@ Public Class MySqlDB
                 End If
             End While
         End If
+        Data.Close()
         Return ResultField
     End Function
 
@@ -119,20 +123,26 @@ Public Class MySqlDB
     Public Function DropDatabseView(ViewName As String) Implements iDB.DropDatabseView
         Dim c As New MySqlConnection(ConnectionString)
         c.Open()
-        Dim cm As String = "Drop View " & ViewName
-        Dim x As New MySqlCommand(cm, c)
-        Dim z As Integer = x.ExecuteNonQuery
-        c.Close()
-        Return z
+        Try
+            Dim cm As String = "Drop View " & ViewName
+            Dim x As New MySqlCommand(cm, c)
+            Dim z As Integer = x.ExecuteNonQuery
+            Return z
+        Finally
+            c.Close()
+        End Try
     End Function
 
     Public Function ExecuteNonReader(ByVal CommandText As String) Implements iDB.ExecuteNonReader
         Dim dc As New MySqlConnection(ConnectionString)
         dc.Open()
-        Dim xc As New MySqlCommand(CommandText, dc)
-        Dim val As Integer = xc.ExecuteNonQuery
-        dc.Close()
-        Return val
+        Try
+            Dim xc As New MySqlCommand(CommandText, dc)
+            Dim val As Integer = xc.ExecuteNonQuery
+            Return val
+        Finally
+            dc.Close()
+        End Try
     End Function
     Public Function ListTableFieldValue(comd As String, field As String) As List(Of String) Implements iDB.ListTableFieldValue
         Dim ds As New MySqlConnection(ConnectionString)
