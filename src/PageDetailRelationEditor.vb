@@ -15,12 +15,13 @@ Public Class PageDetailRelationEditor
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) AndAlso (Not provider Is Nothing) Then
             service = CType(provider.GetService(GetType(System.Windows.Forms.Design.IWindowsFormsEditorService)), System.Windows.Forms.Design.IWindowsFormsEditorService)
             If Not service Is Nothing Then
-                Dim form As New FormMasterDetail
+                Using form As New FormMasterDetail
                 form.RecordDetail = CType(value, RecordDetailRelation)
                 ' Only OK replaces the value; any other result keeps the original.
                 If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
                     value = form.RecordDetail
                 End If
+                End Using
             Else
                 ' Without an editor service this returns Nothing, not the incoming value.
                 Return Nothing
