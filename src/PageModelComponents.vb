@@ -22,6 +22,7 @@ Public Class PaginationSettingEditor
                 If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
                     value = form.SetValue
                 End If
+                form.Dispose()
             Else
                 ' Without an editor service this returns Nothing, not the incoming value.
                 Return Nothing
@@ -54,6 +55,7 @@ Public Class RecordDeleteSettingEditor
                 If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
                     value = form.DelSettings
                 End If
+                form.Dispose()
             Else
                 Return Nothing
             End If
@@ -84,6 +86,7 @@ Public Class SendMailActionEditor
                 If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
                     value = form.MailSettings
                 End If
+                form.Dispose()
             Else
                 Return Nothing
             End If
