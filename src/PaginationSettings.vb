@@ -179,7 +179,7 @@ Public Class PaginationSettings
     ''' <summary>
     ''' Text that is accompanied by the laoder
     ''' </summary>
-    <TypeConverter(GetType(LoadIndicatorPositionList)) _
+    <TypeConverter(GetType(StringConverter)) _
     , Description("Indicator text while loading") _
     , DisplayName("IndicatorText") _
     > Property LoadIndicatorText() As String
