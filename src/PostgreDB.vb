@@ -26,14 +26,16 @@ Public Class PostgreDB
         Return xc.ExecuteReader()
     End Function
     Public Function DropDatabseView(ViewName As String) Implements iDB.DropDatabseView
-        Dim c As New NpgsqlConnection(ConnectionString)
+        Using c As New NpgsqlConnection(ConnectionString)
         c.Open()
         Dim cm As String = "Drop View " & ViewName
         Dim x As New NpgsqlCommand(cm, c)
         Dim z As Integer = x.ExecuteNonQuery
         c.Close()
         Return z
+        End Using
     End Function
+
 
     Public Sub Close() Implements iDB.Close
         Try
@@ -81,7 +83,7 @@ Public Class PostgreDB
             Dim sql As String = "select column_name, data_type,column_default, numeric_precision, numeric_scale from INFORMATION_SCHEMA.COLUMNS where table_name = @tablename and table_schema = 'public' order by ordinal_position"
             Dim gxc As New NpgsqlCommand(sql, DBConnection)
             gxc.Parameters.AddWithValue("tablename", Table.Name)
-            Dim Data As NpgsqlDataReader = gxc.ExecuteReader()
+            Using Data As NpgsqlDataReader = gxc.ExecuteReader()
             If Data.HasRows Then
                 While Data.Read
                     Dim key As String = ""
@@ -126,6 +128,7 @@ Public Class PostgreDB
 
                 End While
             End If
+            End Using
 
         Catch ex As Exception
             ' On error the message is shown and the fields read so far are still returned.
@@ -135,7 +138,7 @@ Public Class PostgreDB
     End Function
 
     Public Function CreateDBViewQuery(Viewname As String, sql As String) Implements iDB.CreateDBViewQuery
-        Dim Connection As New NpgsqlConnection(ConnectionString)
+        Using Connection As New NpgsqlConnection(ConnectionString)
         Connection.Open()
         ' The old view is dropped first because PostgreSQL will not replace a view whose columns
         ' are removed or changed. Both statements are sent as one command text.
@@ -144,6 +147,7 @@ Public Class PostgreDB
         Dim result As Integer = xc.ExecuteNonQuery()
         Connection.Close()
         Return result
+        End Using
     End Function
 
     Public Function ExecuteReader(ByVal CommandText As String) Implements iDB.ExecuteReader
@@ -152,12 +156,13 @@ Public Class PostgreDB
     End Function
 
     Public Function ExecuteNonReader(ByVal CommandText As String) Implements iDB.ExecuteNonReader
-        Dim dc As New NpgsqlConnection(ConnectionString)
+        Using dc As New NpgsqlConnection(ConnectionString)
         dc.Open()
         Dim xc As New NpgsqlCommand(CommandText, dc)
         Dim val As Integer = xc.ExecuteNonQuery
         dc.Close()
         Return val
+        End Using
     End Function
     Public Function ListTableFieldValue(comd As String, field As String) As List(Of String) Implements iDB.ListTableFieldValue
         Dim ds As New NpgsqlConnection(ConnectionString)
