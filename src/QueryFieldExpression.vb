@@ -58,11 +58,11 @@ Public Class QueryFieldExpression
             Return m_aggre
         End Get
         Set(value As String)
-            ' Setting Aggregate overwrites any FieldAlias already given. For example, " Count " on
+            ' Setting a non-blank Aggregate overwrites any FieldAlias already given. For example, " Count " on
             ' a field gives "count_of_" followed by CompareField(FieldName). Set FieldName first;
             ' a Nothing value throws on Trim.
             m_aggre = value
-            Me.FieldAlias = value.Trim.ToLower & "_of_" & FormQueryCreator.CompareField(Me.FieldName)
+            If value.Trim <> "" Then Me.FieldAlias = value.Trim.ToLower & "_of_" & FormQueryCreator.CompareField(Me.FieldName)
         End Set
     End Property
 
