@@ -22,6 +22,7 @@ Public Class SqlEditor
                 If service.ShowDialog(myFrm) = System.Windows.Forms.DialogResult.OK Then
                     value = myFrm.SqlQuery ' set the new value of the property
                 End If
+                myFrm.Dispose()
                 ' If service is null, return default value.
             Else
                 Return Nothing
