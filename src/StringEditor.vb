@@ -25,11 +25,14 @@ Public Class StringEditor
 
             Dim txtEditor As New TextBox
             Dim btnSave As New Button
+            myForm.Controls.Clear()
+            strPassedFromForm = Nothing
             ' btnSaveClick finds the box by this name, so the two must match.
             txtEditor.Name = "txtHtmlMessage"
             txtEditor.Location = New Point(10, 20)
             txtEditor.Size = New Point(150, 50)
             txtEditor.TabIndex = 1
+            txtEditor.Text = Convert.ToString(value)
             myForm.Controls.Add(txtEditor)
 
             btnSave.Text = "Save & Exit"
@@ -40,9 +43,11 @@ Public Class StringEditor
             edSvc.ShowDialog(myForm)
         End If
 
-        ' The result always comes from strPassedFromForm, which only the Save click sets; closing
-        ' the form another way returns whatever it last held.
-        value = strPassedFromForm
+        ' The result comes from strPassedFromForm, which only the Save click sets; closing
+        ' the form another way returns the original value.
+        If strPassedFromForm IsNot Nothing Then
+            value = strPassedFromForm
+        End If
         Return value
     End Function
 
