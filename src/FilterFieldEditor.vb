@@ -15,13 +15,14 @@ Public Class JoinTableEditor
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) AndAlso (Not provider Is Nothing) Then
             service = CType(provider.GetService(GetType(System.Windows.Forms.Design.IWindowsFormsEditorService)), System.Windows.Forms.Design.IWindowsFormsEditorService)
             If Not service Is Nothing Then
-                Dim form As New FormPageSelector
+                Using form As New FormPageSelector
                 ' A value of any other type throws InvalidCastException here.
                 form.JoinList = CType(value, List(Of JoinTableModel))
                 ' Only OK replaces the value.
                 If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
                     value = form.JoinList
                 End If
+                End Using
             Else
                 ' With no editor service this yields Nothing, not the incoming value.
                 Return Nothing
@@ -47,13 +48,14 @@ Public Class FilterFieldEditor
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) AndAlso (Not provider Is Nothing) Then
             service = CType(provider.GetService(GetType(System.Windows.Forms.Design.IWindowsFormsEditorService)), System.Windows.Forms.Design.IWindowsFormsEditorService)
             If Not service Is Nothing Then
-                Dim form As New FormEditFilterFields
+                Using form As New FormEditFilterFields
                 ' Nothing passes this cast; a non-string value throws.
                 form.SelecteFields = CType(value, [String])
                 ' Any result other than OK keeps the original string.
                 If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
                     value = form.SelecteFields
                 End If
+                End Using
             Else
                 Return Nothing
             End If
@@ -78,12 +80,13 @@ Public Class SelectedFieldEditor
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) AndAlso (Not provider Is Nothing) Then
             service = CType(provider.GetService(GetType(System.Windows.Forms.Design.IWindowsFormsEditorService)), System.Windows.Forms.Design.IWindowsFormsEditorService)
             If Not service Is Nothing Then
-                Dim form As New FormQueryWizard
+                Using form As New FormQueryWizard
                 form.SelectedFields = CType(value, List(Of QueryFieldExpression))
                 ' Only OK replaces the value; otherwise the incoming list is returned.
                 If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
                     value = form.SelectedFields
                 End If
+                End Using
             Else
                 ' Returns Nothing when the grid supplies no editor service.
                 Return Nothing

@@ -14,13 +14,14 @@ Public Class MenuDataSourceEditor
         If (Not context Is Nothing) AndAlso (Not context.Instance Is Nothing) AndAlso (Not provider Is Nothing) Then
             service = CType(provider.GetService(GetType(System.Windows.Forms.Design.IWindowsFormsEditorService)), System.Windows.Forms.Design.IWindowsFormsEditorService)
             If Not service Is Nothing Then
-                Dim form As New FormQueryEditor
+                Using form As New FormQueryEditor
                 ' A non-string value throws on this cast; Nothing passes through.
                 form.SqlQuery = CType(value, [String])
                 ' Only OK replaces the value; any other result keeps the original text.
                 If service.ShowDialog(form) = System.Windows.Forms.DialogResult.OK Then
                     value = form.SqlQuery
                 End If
+                End Using
             Else
                 ' Without an editor service this returns Nothing, not the incoming value.
                 Return Nothing

@@ -16,13 +16,14 @@ Public Class OrderByFieldEditor
             service = DirectCast(provider.GetService(GetType(IWindowsFormsEditorService)), IWindowsFormsEditorService)
             If (Not service Is Nothing) Then
                 ' Show dialog as a modal dialog box.
-                Dim myFrm As New FormEditOrderByFields
+                Using myFrm As New FormEditOrderByFields
                 myFrm.SelecteFields = value ' set the starter value of the property
 
                 ' Only OK takes myFrm.SelecteFields; any other result keeps the incoming value.
                 If service.ShowDialog(myFrm) = System.Windows.Forms.DialogResult.OK Then
                     value = myFrm.SelecteFields ' set the new value of the property
                 End If
+                End Using
                 ' If service is null, return default value.
             Else
                 Return Nothing
