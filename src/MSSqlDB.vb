@@ -81,11 +81,14 @@ Public Class MSSqlDB
     Public Function CreateDBViewQuery(ByVal Viewname As String, ByVal sql As String) As Object Implements iDB.CreateDBViewQuery
         Dim cnx As SqlConnection = New SqlConnection(ConnectionString)
         cnx.Open()
-        Dim sqlstr As String = "CREATE  OR REPLACE VIEW " & Viewname & " AS " & sql
-        Dim comd As SqlCommand = New SqlCommand(sqlstr, cnx)
-        Dim results As Integer = comd.ExecuteNonQuery()
-        cnx.Close()
-        Return results
+        Try
+            Dim sqlstr As String = "CREATE  OR REPLACE VIEW " & Viewname & " AS " & sql
+            Dim comd As SqlCommand = New SqlCommand(sqlstr, cnx)
+            Dim results As Integer = comd.ExecuteNonQuery()
+            Return results
+        Finally
+            cnx.Close()
+        End Try
     End Function
 
     Public Function ExplainTablesFields(Table As DBTable) As System.Collections.Generic.List(Of TableField) Implements iDB.ExplainTablesFields
@@ -134,6 +137,7 @@ Public Class MSSqlDB
                     End If
                 End While
             End If
+            Sqlreader.Close()
         Catch ex As Exception
             ' After an error, the fields read so far are still returned.
             MsgBox(ex.Message)
@@ -154,11 +158,14 @@ Public Class MSSqlDB
     Public Function DropDatabseView(ViewName As String) As Object Implements iDB.DropDatabseView
         Dim cnx As SqlConnection = New SqlConnection(ConnectionString)
         cnx.Open()
-        Dim sqlstr As String = "Drop View " & ViewName
-        Dim comd As SqlCommand = New SqlCommand(sqlstr, cnx)
-        Dim results As Integer = comd.ExecuteNonQuery()
-        cnx.Close()
-        Return results
+        Try
+            Dim sqlstr As String = "Drop View " & ViewName
+            Dim comd As SqlCommand = New SqlCommand(sqlstr, cnx)
+            Dim results As Integer = comd.ExecuteNonQuery()
+            Return results
+        Finally
+            cnx.Close()
+        End Try
     End Function
 
     Public Function ExecuteNonReader(ByVal CommandText As String) As Object Implements iDB.ExecuteNonReader
@@ -166,10 +173,14 @@ Public Class MSSqlDB
         ' the affected row count.
         Dim cnx As SqlConnection = New SqlConnection(ConnectionString)
         cnx.Open()
-        Dim comd As New SqlCommand(CommandText, cnx)
-        Dim results As Integer = comd.ExecuteNonQuery()
-        cnx.Close()
-        Return results
+        Try
+            Dim comd As New SqlCommand(CommandText, cnx)
+            Dim results As Integer = comd.ExecuteNonQuery()
+            Return results
+        Finally
+            cnx.Close()
+        End Try
+
     End Function
 
     ''' <summary>
