@@ -202,21 +202,18 @@ Public Class SqliteDB
     End Function
 
     Public Function DropDatabseView(ViewName As String) As Object Implements iDB.DropDatabseView
-        Dim c As SQLiteConnection = NewConnection()
-        c.Open()
-        Dim x As New SQLiteCommand("DROP VIEW `" & ViewName.Replace("`", "``") & "`", c)
-        Dim z As Integer = x.ExecuteNonQuery
-        c.Close()
-        Return z
+        Using c As SQLiteConnection = NewConnection(), x As New SQLiteCommand("DROP VIEW `" & ViewName.Replace("`", "``") & "`", c)
+            c.Open()
+            Return x.ExecuteNonQuery
+        End Using
     End Function
 
     Public Function ExecuteNonReader(ByVal CommandText As String) As Object Implements iDB.ExecuteNonReader
-        Dim dc As SQLiteConnection = NewConnection()
-        dc.Open()
-        Dim xc As New SQLiteCommand(CommandText, dc)
-        Dim val As Integer = xc.ExecuteNonQuery
-        dc.Close()
-        Return val
+        Using dc As SQLiteConnection = NewConnection(), xc As New SQLiteCommand(CommandText, dc)
+            dc.Open()
+            Return xc.ExecuteNonQuery
+        End Using
+
     End Function
 
     ''' <summary>
