@@ -232,7 +232,7 @@ Partial Public Class FormHome
     End Sub
 
     Public Function SanitizeString(str As String) As String
-        str = Regex.Replace(str, "[^a-zA-z0-9_]", "")
+        str = Regex.Replace(str, "[^a-zA-Z0-9_]", "")
         Return str
     End Function
 

@@ -37,7 +37,7 @@ Public Class TableField
     Public Sub New(ByVal fieldname As String, ByVal datatype As String, ByVal fieldtb As DBTable, Optional ByVal defaultvalue As String = "", Optional ByVal FieldInfo As String = "", Optional ByVal key As String = "")
 
         ' Only warns. The name is still sanitized below and construction goes on.
-        If System.Text.RegularExpressions.Regex.IsMatch(fieldname, "[^a-zA-z0-9_]") Then
+        If System.Text.RegularExpressions.Regex.IsMatch(fieldname, "[^a-zA-Z0-9_]") Then
             MsgBox("The table field [" & fieldname & "] contains invalid character. Only alphanumeric and underscore characters are allowed." & vbNewLine & vbNewLine & "You should rename the table field as this might cause the application to fail when loading", vbExclamation, "Unsupported Database Table Field Name")
         End If
         Me._field = SanitizeStringVariable(fieldname, "_")
