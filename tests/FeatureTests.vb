@@ -220,7 +220,7 @@ Public Class FeatureTests
 
     ''' <summary>
     ''' Two menu items selected in turn in FormMenuConfiguration and the second relabelled there:
-    ''' only the second takes the new label.
+    ''' only the second takes the new label. The first, dropped onto itself before, stays as it was.
     ''' </summary>
     <Fact>
     Public Sub MenuLabelEditReachesOnlyTheChosenItem()
@@ -230,7 +230,11 @@ Public Class FeatureTests
         InDialog(Of FormMenuConfiguration)(Sub() home.ToolStripButton10.PerformClick(),
                                            Sub(d)
                                                Dim items = d.MenuTreeView.Nodes(0).Nodes.Cast(Of TreeNode)()
+                                               Dim categories = items.First(Function(n) n.Text = "Categories")
+                                               Dim onto = d.MenuTreeView.PointToScreen(New Drawing.Point(categories.Bounds.X + 2, categories.Bounds.Y + 2))
+                                               GetType(Control).GetMethod("OnDragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(d.MenuTreeView, {New DragEventArgs(New DataObject(categories), 0, onto.X, onto.Y, DragDropEffects.Move, DragDropEffects.Move)})
                                                d.MenuTreeView.SelectedNode = items.First(Function(n) n.Text = "Categories")
+
                                                d.MenuTreeView.SelectedNode = items.First(Function(n) n.Text = "Products")
                                                d.Txtlabel.Text = "Goods"
                                                d.Button1.PerformClick()

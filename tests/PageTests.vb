@@ -326,14 +326,17 @@ Public Class PageTests
     End Sub
 
     ''' <summary>
-    ''' Opens the query builder of a new custom page on products from its view dialog; tick runs at
-    ''' each tick of the dialog closer while the builder is open, and closes it with its DialogResult.
+    ''' Opens the query builder of a new custom page on products from its view dialog, where the column
+    ''' header is clicked before a row; tick runs at each tick of the dialog closer while the builder is
+    ''' open, and closes it with its DialogResult.
     ''' </summary>
     Private Shared Sub InQueryBuilder(tick As Action(Of FormQueryCreator))
         Dim home = StartProducts()
         AddPage(home, "mine", "custom")
         WithDialog(Of FormCreateActionView)(Sub(v)
+                                                MouseClickCell(v.DataGridViewViews, -1, 0)
                                                 ClickCell(v.DataGridViewViews, 0, 0)
+
                                                 ProgramHost.DialogHandler = Function(f)
                                                                                 Dim q = TryCast(f, FormQueryCreator)
                                                                                 If q Is Nothing Then Return TypeOf f Is FormCreateActionView

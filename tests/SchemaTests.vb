@@ -178,6 +178,7 @@ Public Class SchemaTests
         TestDatabases.Query(kind, db, "DROP VIEW product_list; DROP TABLE products; DROP TABLE categories")
         ProgramHost.NewProject(kind, db, manageDb:=Sub(dlg)
                                                        Dim grid = dlg.ActiveFieldsDataGridView
+                                                       dlg.ToolStripButton3.PerformClick()
                                                        dlg.ToolStripButton1.PerformClick()
                                                        TypeInto(grid, 1, "FieldName", "name")
                                                        grid.CurrentCell = grid.Rows(1).Cells("Null")
@@ -187,7 +188,31 @@ Public Class SchemaTests
         Assert.Contains("null", Assert.ThrowsAny(Of Exception)(Function() TestDatabases.Query(kind, db, "INSERT INTO Table1 (name) VALUES (NULL)")).Message.ToLower())
     End Sub
 
+    ''' <summary>
+    ''' In the database tree, with products.title selected, products.price right-clicked and Set As
+    ''' Primary Key chosen in the menu that opens: price is then the table's one key field.
+    ''' </summary>
+    <Fact>
+    Public Sub SetAsPrimaryKeyMarksTheRightClickedFieldOnly()
+        Dim home = Start("SQLITE", TestDatabases.CreateShop("SQLITE"))
+        Dim keys = ProgramHost.OnUi(Function()
+                                        Dim tree = home.DatabaseTreeView
+                                        Dim products = tree.Nodes("tables").Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "products")
+                                        products.Expand()
+                                        tree.SelectedNode = products.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "title")
+                                        Dim price = products.Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "price")
+                                        Dim press As New MouseEventArgs(MouseButtons.Right, 1, price.Bounds.X + 2, price.Bounds.Y + 2, 0)
+                                        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(tree, {press})
+                                        GetType(ToolStripDropDown).GetMethod("OnOpening", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(home.DBTreeViewContextMenu, {New ComponentModel.CancelEventArgs()})
+                                        GetType(TreeView).GetMethod("OnNodeMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(tree, {New TreeNodeMouseClickEventArgs(price, MouseButtons.Right, 1, press.X, press.Y)})
+                                        home.SetAsPrimaryKeyToolStripMenuItem.PerformClick()
+                                        Return home.ActiveTables.First(Function(t) t.Name = "products").Fields.Where(Function(f) f.PrimaryKey).Select(Function(f) f.FieldName).ToArray()
+                                    End Function)
+        Assert.Equal({"price"}, keys)
+    End Sub
+
     ''' <summary>products.price, a decimal(10,2), renamed in the grid keeps its cents.</summary>
+
     <Fact>
     Public Sub DecimalRenameKeepsScale()
         Dim db = TestDatabases.CreateShop("MYSQL")
