@@ -10,7 +10,7 @@ Public Class FormManageDashboards
         ComboBoxName.Items.Clear()
         CheckedListBoxRoles.Items.Clear()
         ' The role names are offered as page names too: the generated layout receives only the
-        ' lower-cased page names (FormHome.14.vb), presumably to match them to the user's role.
+        ' lower-cased page names (FormHome.Publish.vb), presumably to match them to the user's role.
         For Each rl As Role In FormHome.ProjectUsersRoles
             ComboBoxName.Items.Add(rl.RoleID)
             CheckedListBoxRoles.Items.Add(rl.RoleID, ActivePage IsNot Nothing AndAlso ActivePage.PageUserRoles.Contains(rl.RoleID))

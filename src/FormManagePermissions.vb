@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Edits the user roles with their page permissions (FormHome.ProjectUsersRoles) and the login's
-''' role field. Everything is changed in place. SetProjectAccessLevel (FormHome.11.vb) writes the
+''' role field. Everything is changed in place. SetProjectAccessLevel (FormHome.ProjectConfig.vb) writes the
 ''' granted pages of each role into PageAccessManager.php, but only while a role field is set.
 ''' </summary>
 Public Class FormManagePermissions
@@ -51,7 +51,7 @@ Public Class FormManagePermissions
         If ListBoxRoles.SelectedIndex < 0 Then Return
         Dim rl As Role = FormHome.ProjectUsersRoles(ListBoxRoles.SelectedIndex)
         ' A role only has entries for the pages that existed when it was made (AppendNewUserRoles)
-        ' or that were created later (FormHome.19.vb). The other table pages are added here as not
+        ' or that were created later (FormHome.DragDropAndNewPages.vb). The other table pages are added here as not
         ' allowed, so every page can be set. As in TablePermissions' use everywhere, PageName holds
         ' the table name and PageAction the page name.
         For Each table As DBTable In FormHome.ActiveTables

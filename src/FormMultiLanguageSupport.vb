@@ -38,7 +38,7 @@ Public Class FormMultiLanguageSupport
             MsgBox("This language already exists")
             Return
         End If
-        ' The id names the validation locale file in the generated layout (FormHome.14.vb).
+        ' The id names the validation locale file in the generated layout (FormHome.Publish.vb).
         Dim langid As String = InputBox("Language ID, e.g. fr", "Add Language").Trim
 
         ' The new language starts with a copy of the phrases of the language selected in the list,
@@ -66,7 +66,7 @@ Public Class FormMultiLanguageSupport
 
     ''' <summary>
     ''' Writes every language and its phrase texts into Locale.xml. SetProjectLanguageStructure
-    ''' (FormHome.6.vb) builds each language's phrases from the phrase elements in file order, so
+    ''' (FormHome.ProjectStructures.vb) builds each language's phrases from the phrase elements in file order, so
     ''' the n-th phrase of a language is written to the n-th phrase element.
     ''' </summary>
     Private Sub SaveLanguages()

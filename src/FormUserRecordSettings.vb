@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Edits, per table, the user-record settings that BuildUserRecordManagement and
-''' BuildActionBtnGroupVisibility (FormHome.6.vb) read: the field holding the owner's id or name,
+''' BuildActionBtnGroupVisibility (FormHome.ProjectStructures.vb) read: the field holding the owner's id or name,
 ''' the field holding the assigned user, whether lists show only the user's own records, and, when
 ''' a role field is set, the roles allowed per page type. Changes are made on the table in place.
 ''' </summary>
@@ -42,7 +42,7 @@ Public Class FormUserRecordSettings
         ComboBoxUserIDField.SelectedItem = ActTable.UserIDRecordField
         ComboBoxAssignField.SelectedItem = ActTable.UserIDRecordAssignField
         ' USER_ID compares the field with the logged-in user's id; any other value makes the
-        ' generated code use the username field (FormHome.6.vb).
+        ' generated code use the username field (FormHome.ProjectStructures.vb).
         ComboBoxUserIDType.SelectedItem = ActTable.UserIDRecordFieldUserRecType
         ComboBoxAssignType.SelectedItem = ActTable.UserIDRecordFieldAssignUserRecType
         CheckBoxListUserRecordsOnly.Checked = ActTable.ListUserRecordsOnly
