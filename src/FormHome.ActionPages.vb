@@ -430,7 +430,7 @@ Partial Public Class FormHome
                 db.DropDatabseView(ActTable.Name)
                 ActiveTables.Remove(ActTable)
                 ' The menu entry is removed only when Find returns one.
-                Dim frmenu As ProjectMenu = ProjectMenuList.Find(AddressOf fm)
+                Dim frmenu As ProjectMenu = ProjectMenuList.Find(AddressOf IsActTableMenu)
                 If Not IsNothing(frmenu) Then
                     ProjectMenuList.Remove(frmenu)
                 End If

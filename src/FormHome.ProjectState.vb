@@ -115,7 +115,7 @@ Partial Public Class FormHome
     Public AppSettingPath As String = ""
     Public Const BrowserKeyPath As String = "\Software\Microsoft\Internet Explorer\Main\FeatureControl\FEATURE_BROWSER_EMULATION"
     Public CustomViewList As New List(Of LabelValue)
-    Private Function fm(p As ProjectMenu) As Boolean
+    Private Function IsActTableMenu(p As ProjectMenu) As Boolean
         Return p.DataTable = ActTable.Name
     End Function
     Public MenuStylesList As New List(Of String)
