@@ -689,7 +689,6 @@ Partial Public Class FormHome
         If e.Button = MouseButtons.Right AndAlso pressedNode IsNot Nothing Then DatabaseTreeView.SelectedNode = pressedNode
     End Sub
 
-
     Private Sub RemovePrimaryKeyToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RemovePrimaryKeyToolStripMenuItem.Click
         Try
             Dim tplRemove As TableField = ActTable.Fields.Item(RightClickDBTreenode.Index)

@@ -151,7 +151,6 @@ Public Class FormMenuConfiguration
 
 
             If SelectedIndex >= 0 And SelectedIndex + 1 < ActiveMenuList.Count AndAlso ActiveTreeNode.Level > 0 Then
-
                 Dim i = SelectedIndex
                 ' Inserting at i+2 and then removing at i gives a swap with the next item. With
                 ' [A,B,C] and i=0: [A,B,A,C], then [B,A,C].
