@@ -268,7 +268,6 @@ Public Class AppFunc
 
     Public Shared Function RandomColor(Optional ByVal MyAlpha As Integer = 255) As Color
         Return Color.FromArgb(MyAlpha, rndColor.Next(110, 256), rndColor.Next(110, 256), rndColor.Next(110, 256))
-
     End Function
 
     '-----aes encrypt----

@@ -198,7 +198,6 @@ Partial Public Class FormHome
                         SerializeDataList.Add(New LabelValue(option_value, option_label))
                         rv = ReplacePseudoCode(rv, "value", option_label, False, False)
                         rv = ReplacePseudoCode(rv, "optionlabel", option_value, False, False)
-
                         dataoutputh += rv
                     Else
                         SerializeDataList.Add(option_label)

@@ -180,7 +180,6 @@ Public Class MSSqlDB
         Finally
             cnx.Close()
         End Try
-
     End Function
 
     ''' <summary>

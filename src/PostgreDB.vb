@@ -36,7 +36,6 @@ Public Class PostgreDB
         End Using
     End Function
 
-
     Public Sub Close() Implements iDB.Close
         Try
             DBConnection.Close()

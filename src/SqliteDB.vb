@@ -213,7 +213,6 @@ Public Class SqliteDB
             dc.Open()
             Return xc.ExecuteNonQuery
         End Using
-
     End Function
 
     ''' <summary>

@@ -234,7 +234,6 @@ Public Class FeatureTests
                                                Dim onto = d.MenuTreeView.PointToScreen(New Drawing.Point(categories.Bounds.X + 2, categories.Bounds.Y + 2))
                                                GetType(Control).GetMethod("OnDragDrop", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(d.MenuTreeView, {New DragEventArgs(New DataObject(categories), 0, onto.X, onto.Y, DragDropEffects.Move, DragDropEffects.Move)})
                                                d.MenuTreeView.SelectedNode = items.First(Function(n) n.Text = "Categories")
-
                                                d.MenuTreeView.SelectedNode = items.First(Function(n) n.Text = "Products")
                                                d.Txtlabel.Text = "Goods"
                                                d.Button1.PerformClick()

@@ -336,7 +336,6 @@ Public Class PageTests
         WithDialog(Of FormCreateActionView)(Sub(v)
                                                 MouseClickCell(v.DataGridViewViews, -1, 0)
                                                 ClickCell(v.DataGridViewViews, 0, 0)
-
                                                 ProgramHost.DialogHandler = Function(f)
                                                                                 Dim q = TryCast(f, FormQueryCreator)
                                                                                 If q Is Nothing Then Return TypeOf f Is FormCreateActionView

@@ -212,7 +212,6 @@ Public Class SchemaTests
     End Sub
 
     ''' <summary>products.price, a decimal(10,2), renamed in the grid keeps its cents.</summary>
-
     <Fact>
     Public Sub DecimalRenameKeepsScale()
         Dim db = TestDatabases.CreateShop("MYSQL")
