@@ -45,9 +45,10 @@ Partial Public Class FormHome
                 sql = sql & fd.FieldName & " " & CreateDbTableFieldSqlite(fd) & ","
 
                 'https://stackoverflow.com/a/12409951
-                postqueries = postqueries & "DROP INDEX IF EXISTS `" & fd.FieldName & "_unique`;"
+                ' Index names are shared by the whole database file, so they carry the table name.
+                postqueries = postqueries & "DROP INDEX IF EXISTS `" & tb.Name & "_" & fd.FieldName & "_unique`;"
                 If fd.KeyType = "UNIQUE" Then
-                    postqueries = postqueries & "CREATE UNIQUE INDEX `" & fd.FieldName & "_unique` " &
+                    postqueries = postqueries & "CREATE UNIQUE INDEX `" & tb.Name & "_" & fd.FieldName & "_unique` " &
                             "ON " & tb.Name & "  (`" & fd.FieldName & "`);"
                 End If
             Next
@@ -391,6 +392,7 @@ Partial Public Class FormHome
             Using stream As FileStream = New FileStream(filepath, FileMode.Open)
 
                 Dim formatter As New Runtime.Serialization.Formatters.Binary.BinaryFormatter()
+                formatter.Binder = New KnownTypesBinder()
                 ProjectObject = formatter.Deserialize(stream)
                 stream.Close()
 

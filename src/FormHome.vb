@@ -99,6 +99,7 @@ Partial Public Class FormHome
         If File.Exists(AppSettingPath) Then
             Using stream As Stream = New FileStream(AppSettingPath, FileMode.Open)
                 Dim formatter As New BinaryFormatter()
+                formatter.Binder = New KnownTypesBinder()
                 AppSettings = CType(formatter.Deserialize(stream), SystemDefaultSettings)
                 stream.Close()
             End Using
