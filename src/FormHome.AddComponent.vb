@@ -463,9 +463,9 @@ Partial Class FormHome
     Public Sub TreeViewComponents_ItemDrag(sender As Object, e As System.Windows.Forms.ItemDragEventArgs) Handles TreeViewComponents.ItemDrag
 
         Try
-            ' Only items can be dragged, not categories. Any exception, such as having no selected
-            ' node, cancels the drag without a message.
-            If TreeViewComponents.SelectedNode.Level > 0 Then
+            ' Only items can be dragged, not categories. Any exception cancels the drag without a
+            ' message.
+            If CType(e.Item, TreeNode).Level > 0 Then
                 DoDragDrop(e.Item, DragDropEffects.Move)
             End If
 

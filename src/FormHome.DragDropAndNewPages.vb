@@ -72,15 +72,16 @@ Partial Public Class FormHome
                         Dim TempTargetDragComponent As PageSectionsComponents
                         TempTargetDragComponent = NewNode.Tag
                         ' After the clone is inserted at the drop index, the drop node moves down
-                        ' by one, so Index - 1 is the clone's position again. For example, a drop
-                        ' on the node at index 2 puts the clone at 2, the target moves to 3, and
-                        ' the model entry goes in at 3 - 1 = 2.
-                        AllSectionComponents.Insert(SelectedDropNode.Index - 1, TempTargetDragComponent)
+                        ' by one, so Index - 1 is the clone's position again. A dragged section
+                        ' above the target has already left the model, so there the entry goes in
+                        ' at Index - 2. For example, a drop on the node at index 2 puts the clone
+                        ' at 2, the target moves to 3, and the model entry goes in at 3 - 1 = 2,
+                        ' or at 1 when the dragged section was at 0 or 1.
+                        AllSectionComponents.Insert(SelectedDropNode.Index - If(SelectedDragNode.Index < SelectedDropNode.Index, 2, 1), TempTargetDragComponent)
 
+                        'reomove dragged node
+                        SelectedDragNode.Remove()
                     End If
-
-                    'reomove dragged node
-                    SelectedDragNode.Remove()
                 ElseIf DraggedTagObectType = GetType(SectionsColumnsComponents).ToString Then
                     If DroppedComObjectType = GetType(PageSectionsComponents).ToString Then
 
@@ -127,7 +128,9 @@ Partial Public Class FormHome
                         Dim SectionDropDraggedParentComponent As SectionsColumnsComponents
                         SectionDropDraggedParentComponent = CType(NewCSNode.Tag, SectionsColumnsComponents)
 
-                        SectionDropParentComponent.Components.Insert(SelectedDropNode.Index, SectionDropDraggedParentComponent)
+                        ' A column dragged from above the target in the same section has left
+                        ' the Components already, so the target sits one place higher there.
+                        SectionDropParentComponent.Components.Insert(SelectedDropNode.Index - If(SelectedDragNode.Parent Is SelectedDropNode.Parent AndAlso SelectedDragNode.Index < SelectedDropNode.Index, 1, 0), SectionDropDraggedParentComponent)
                         SelectedDropNode.Parent.Nodes.Insert(SelectedDropNode.Index, NewCSNode)
 
 
@@ -149,10 +152,11 @@ Partial Public Class FormHome
                             Dim DroppedDashBoardPageComp As DashboardComponents = CType(SelectedDropNode.Parent.Tag, DashboardComponents)
                             Dim TempTabGraggingReplacedObject As TabPage = CType(SelectedDragNode.Tag, TabPage)
                             Dim DroppedDashBoardTabPageComp As TabPageComponent = CType(DroppedDashBoardPageComp.Component, TabPageComponent)
-                            ' The tab goes into the target dashboard's Pages at the drop node's
-                            ' index, ahead of the tab it was dropped on. The same index is used
-                            ' for the tree node below.
-                            DroppedDashBoardTabPageComp.Pages.Insert(SelectedDropNode.Index, TempTabGraggingReplacedObject)
+                            ' The tab goes into the target dashboard's Pages ahead of the tab it
+                            ' was dropped on: at the drop node's index, one less when the tab came
+                            ' from above it in the same Pages. The tree node goes in at the drop
+                            ' node's index, before the dragged node is removed.
+                            DroppedDashBoardTabPageComp.Pages.Insert(SelectedDropNode.Index - If(SelectedDragNode.Parent Is SelectedDropNode.Parent AndAlso SelectedDragNode.Index < SelectedDropNode.Index, 1, 0), TempTabGraggingReplacedObject)
 
                             SelectedDropNode.Parent.Nodes.Insert(SelectedDropNode.Index, SelectedDragNode.Clone)
                             SelectedDragNode.Remove()
@@ -212,8 +216,10 @@ Partial Public Class FormHome
                             TempCurrentDragDashboardParentObject = CType(SelectedDropNode.Parent.Tag, Object)
                             Dim CloneCurrentDropNode As TreeNode = CType(SelectedDragNode.Clone, TreeNode)
                             ' The dashboard is inserted in front of the dashboard it was dropped
-                            ' on, in both the parent's Components and the parent node.
-                            TempCurrentDragDashboardParentObject.Components.Insert(SelectedDropNode.Index, CloneCurrentDropNode.Tag)
+                            ' on, in both the parent's Components and the parent node. One that
+                            ' came from above it in the same parent has left the Components
+                            ' already, so there it goes in one place higher.
+                            TempCurrentDragDashboardParentObject.Components.Insert(SelectedDropNode.Index - If(SelectedDragNode.Parent Is SelectedDropNode.Parent AndAlso SelectedDragNode.Index < SelectedDropNode.Index, 1, 0), CloneCurrentDropNode.Tag)
                             SelectedDropNode.Parent.Nodes.Insert(SelectedDropNode.Index, CloneCurrentDropNode)
 
                         ElseIf DroppedComObjectType = GetType(TabPage).ToString Then
@@ -304,10 +310,15 @@ Partial Public Class FormHome
         'If selectednode is at level 1 to depth 1 component bring parent node up to depth 0 for all sections and column el
         Dim CurrentDraggedParentNode As TreeNode
         ' Walks up to the level 0 section node. Level 2 is something inside a column and level 1
-        ' is a column. Deeper nodes are used as they are, and the cast below then needs a
-        ' PageSectionsComponents Tag.
+        ' is a column. Deeper nodes, such as a tab or a dashboard in a tab, walk up to their
+        ' section as well.
         If SelectedNode.Level = 2 Then
             CurrentDraggedParentNode = SelectedNode.Parent.Parent
+        ElseIf SelectedNode.Level > 2 Then
+            CurrentDraggedParentNode = SelectedNode.Parent.Parent
+            Do While CurrentDraggedParentNode.Parent IsNot Nothing
+                CurrentDraggedParentNode = CurrentDraggedParentNode.Parent
+            Loop
 
         ElseIf SelectedNode.Level = 1 Then
             CurrentDraggedParentNode = SelectedNode.Parent
