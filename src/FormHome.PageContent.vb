@@ -202,10 +202,8 @@ Partial Public Class FormHome
 						If _t.SubmitOnNext Then
 							pagecontainer = ReplacePseudoCode(pagecontainer, "submit-action", "submitandmovenext", False, False)
 						End If
-						' Every page gets the same name, because the count always compares against
-						' the first page's ButtonText. For ButtonTexts "A", "A", "B", each panel
-						' is named Modal2.
-						Dim modalname = "Modal" & CStr(tabcontainer.Pages.FindAll(Function(c) c.ButtonText = tabcontainer.Pages(0).ButtonText).Count)
+						' Each page gets its own name from its place: Modal1, Modal2 and so on.
+						Dim modalname = "Modal" & CStr(pagecount)
 						pagecontainer = ReplacePseudoCode(pagecontainer, "modalname", modalname, False, False)
 
 						' Each panel goes through regReplacePseudoCode before being joined. The
@@ -902,8 +900,7 @@ Partial Public Class FormHome
 						cprops &= " informwizard" & additionalprops
 					End If
 
-					' This edit branch reads ShowHeader from ViewComponent.
-					cprops &= vbNewLine & vbTab & ":showheader=""" & subcomp.ViewComponent.ShowHeader.ToString.ToLower & """"
+					cprops &= vbNewLine & vbTab & ":showheader=""" & subcomp.EditComponent.ShowHeader.ToString.ToLower & """"
 
 					Dim matchmodel = ""
 					For Each ff As FieldValueBind In subcomp.EditComponent.FieldDataBind
