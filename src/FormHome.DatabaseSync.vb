@@ -20,8 +20,8 @@ Partial Public Class FormHome
         Dim Synced As Boolean = False
         Me.Cursor = Cursors.WaitCursor
         Try
-            ' Every exception inside the Try is swallowed, so the False return value is the only
-            ' sign that something failed, and the cursor is still reset below.
+            ' An exception inside the Try is shown in a message and gives False, and the cursor is
+            ' still reset below.
             FlashFooterMsg("Syncing Database ...")
             If ProjectDatabaseConnectionString <> "" Then
                 ActiveDB = GetSelectedDatabase()
@@ -239,6 +239,7 @@ Partial Public Class FormHome
             FlashFooterMsg("Database Syncing Completed Successfully !")
             UpdateDatabaseTreeView()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Database Sync Error")
             Try
                 If ActiveDB IsNot Nothing Then ActiveDB.Close()
             Catch

@@ -502,6 +502,13 @@ Partial Public Class FormHome
     End Sub
 
     Private Sub BackgroundWorkerPublish_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BackgroundWorkerPublish.RunWorkerCompleted
+        ' A publish that threw shows its error instead, and is not counted as completed.
+        If e.Error IsNot Nothing Then
+            MsgBox("Project Publish Failed" & vbNewLine & vbNewLine & "Error message:" & e.Error.Message, MsgBoxStyle.Critical, "Publish Error")
+            PublishCurrentFilePath.Text = ""
+            ToolStripProgressBar1.Value = 0
+            Return
+        End If
         ' The completion dialog appears only for a full publish, not for a preview refresh. Logs
         ' collected during the run are written once here.
         If Not Me.PreviewProject Then
