@@ -65,12 +65,13 @@ Partial Public Class FormHome
                             'if key added or changed
                             If Not SyncField.KeyType = fd.KeyType Then
                                 If fd.KeyType = "INDEX" Then
-                                    AllAlterCommand &= "ALTER TABLE `" & ActiveTBTable.Name & "` ADD  INDEX (`" & fd.FieldName & "`);"
+                                    AllAlterCommand &= "CREATE INDEX ON `" & ActiveTBTable.Name & "` (`" & fd.FieldName & "`);"
                                 ElseIf fd.KeyType = "PRIMARY" Then
                                     ' A table can have only one primary key, so an existing one is
-                                    ' dropped before the new one is added.
+                                    ' dropped before the new one is added, by the name PostgreSQL
+                                    ' gives it, table_pkey.
                                     If ActiveTBTable.HasPrimaryKey And (Not ActiveTBTable.PrimaryKey = "") Then
-                                        AllAlterCommand &= "ALTER TABLE `" & ActiveTBTable.Name & "` DROP PRIMARY KEY; ALTER TABLE `" & ActiveTBTable.Name & "` Add PRIMARY KEY (" & fd.FieldName & ");"
+                                        AllAlterCommand &= "ALTER TABLE `" & ActiveTBTable.Name & "` DROP CONSTRAINT `" & ActiveTBTable.Name & "_pkey`; ALTER TABLE `" & ActiveTBTable.Name & "` Add PRIMARY KEY (" & fd.FieldName & ");"
                                     Else
                                         AllAlterCommand &= "ALTER TABLE `" & ActiveTBTable.Name & "` Add PRIMARY KEY (`" & fd.FieldName & "`);"
                                     End If
@@ -92,6 +93,7 @@ Partial Public Class FormHome
                                 Dim AddFieldExist = ActiveTBTable.Fields.Exists(Function(x) x.FieldName = fd.FieldName)
                                 If Not AddFieldExist Then
                                     AllAlterCommand &= "ALTER TABLE `" & ActiveTBTable.Name & "` ADD COLUMN  `" & fd.FieldName & "` " & CreateDbTableFieldPostgre(fd) & ";"
+                                    If fd.KeyType = "INDEX" Then AllAlterCommand &= "CREATE INDEX ON `" & ActiveTBTable.Name & "` (`" & fd.FieldName & "`);"
                                 End If
                             Else
                                 Dim renamefd = ActiveTBTable.Fields.FirstOrDefault(Function(x) x.FieldName = fd.oldFieldName)
@@ -431,6 +433,9 @@ Partial Public Class FormHome
                 crete_command &= fd.FieldName & " " & CreateDbTableFieldPostgre(fd) & ","
             Next
             crete_command = crete_command.Trim(",".ToCharArray) & ");"
+            For Each fd In exfd.FindAll(Function(x) x.KeyType = "INDEX")
+                crete_command &= "CREATE INDEX ON " & tb.Name & " (" & fd.FieldName & ");"
+            Next
         End If
         Return crete_command
     End Function
@@ -464,13 +469,13 @@ Partial Public Class FormHome
             AlterSection &= " NULL "
         End If
 
+        ' PostgreSQL has no index clause in a column; the CREATE TABLE and ADD COLUMN statements
+        ' are followed by a CREATE INDEX for an INDEX key instead.
         If fd.KeyType <> "" Then
-            If fd.KeyType = "INDEX" Then
-                AlterSection &= " , INDEX (`" & fd.FieldName & "`) "
-            ElseIf fd.KeyType = "PRIMARY" Then
+            If fd.KeyType = "PRIMARY" Then
                 AlterSection &= " PRIMARY KEY "
             ElseIf fd.KeyType = "UNIQUE" Then
-                AlterSection &= " , UNIQUE (`" & fd.FieldName & "`) "
+                AlterSection &= " UNIQUE "
             End If
         End If
         Return AlterSection

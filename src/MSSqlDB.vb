@@ -82,7 +82,7 @@ Public Class MSSqlDB
         Dim cnx As SqlConnection = New SqlConnection(ConnectionString)
         cnx.Open()
         Try
-            Dim sqlstr As String = "CREATE  OR REPLACE VIEW " & Viewname & " AS " & sql
+            Dim sqlstr As String = "CREATE OR ALTER VIEW " & Viewname & " AS " & sql
             Dim comd As SqlCommand = New SqlCommand(sqlstr, cnx)
             Dim results As Integer = comd.ExecuteNonQuery()
             Return results
@@ -151,7 +151,8 @@ Public Class MSSqlDB
     End Function
 
     Public Function ShowDBViewQuery(Viewname As String) As Object Implements iDB.ShowDBViewQuery
-        Dim cmd As New SqlCommand("SHOW CREATE VIEW " & Viewname, DBConnection)
+        Dim cmd As New SqlCommand("SELECT OBJECT_DEFINITION(OBJECT_ID(@viewname))", DBConnection)
+        cmd.Parameters.AddWithValue("@viewname", Viewname)
         Return cmd.ExecuteReader
     End Function
 

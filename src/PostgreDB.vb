@@ -22,7 +22,8 @@ Public Class PostgreDB
         End Try
     End Sub
     Public Function ShowDBViewQuery(Viewname As String) Implements iDB.ShowDBViewQuery
-        Dim xc As New NpgsqlCommand("SHOW CREATE VIEW " & Viewname, DBConnection)
+        Dim xc As New NpgsqlCommand("SELECT 'CREATE VIEW ' || viewname || ' AS ' || definition FROM pg_views WHERE viewname = @viewname", DBConnection)
+        xc.Parameters.AddWithValue("@viewname", Viewname)
         Return xc.ExecuteReader()
     End Function
     Public Function DropDatabseView(ViewName As String) Implements iDB.DropDatabseView
