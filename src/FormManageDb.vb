@@ -218,8 +218,12 @@ Public Class FormManageDb
                 Else
 
                     ' A rename is recorded only for a table that already exists there. It is keyed
-                    ' by the current name, and any earlier entry for that name is replaced.
-                    If FormHome.ActiveTables.Exists(Function(a) a.Name.ToLower = Acttable.Name.ToLower) Then
+                    ' by the current name, and any earlier entry for that name is replaced. A table
+                    ' renamed again before saving keeps its entry, which takes the newest name.
+                    Dim earlierRename As LabelValue = Renametablelist.Find(Function(a) a.Value = Acttable.Name)
+                    If earlierRename IsNot Nothing Then
+                        earlierRename.Value = newtblname
+                    ElseIf FormHome.ActiveTables.Exists(Function(a) a.Name.ToLower = Acttable.Name.ToLower) Then
                         Renametablelist.RemoveAll(Function(a) a.Label = Acttable.Name)
                         Renametablelist.Add(New LabelValue(Acttable.Name, newtblname))
                     End If

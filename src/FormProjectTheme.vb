@@ -25,8 +25,9 @@ Public Class FormProjectTheme
 
     Private Sub updatepreview()
         ' The preview page must already contain an element with id "selectedtheme". Without a
-        ' browser engine (as under Mono) no page is loaded and there is nothing to preview.
-        If WebBrowser1.Document Is Nothing Then Return
+        ' browser engine (as under Mono) no page is loaded and there is nothing to preview; until
+        ' the page has loaded, DocumentCompleted shows the preview once it has.
+        If Not CompletedLoad OrElse WebBrowser1.Document Is Nothing Then Return
         WebBrowser1.Document.GetElementById("selectedtheme").SetAttribute("href", seltheme.CssPath)
     End Sub
 
@@ -56,6 +57,14 @@ Public Class FormProjectTheme
     End Sub
     Dim CompletedLoad As Boolean = False
 
+    Private Sub WebBrowser1_DocumentCompleted(ByVal sender As System.Object, ByVal e As WebBrowserDocumentCompletedEventArgs) Handles WebBrowser1.DocumentCompleted
+        CompletedLoad = True
+        If Visible Then
+            updatepreview()
+            SetNavClass()
+        End If
+    End Sub
+
     Private Sub CheckBoxTextColor_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxTextColor.CheckedChanged
         SetNavClass()
     End Sub
@@ -68,7 +77,7 @@ Public Class FormProjectTheme
         ' For example, Primary with light text gives "navbar navbar-expand-lg  fixed-top
         ' bg-primary navbar-dark".
         NavbarClass = "navbar navbar-expand-lg  fixed-top " + NavbarClass
-        If WebBrowser1.Document Is Nothing Then Return
+        If Not CompletedLoad OrElse WebBrowser1.Document Is Nothing Then Return
         WebBrowser1.Document.GetElementById("navbar").SetAttribute("classname", NavbarClass)
 
     End Sub

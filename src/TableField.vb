@@ -329,7 +329,8 @@ Public Class TableField
 
 
     ''' <summary>
-    ''' A False request always takes effect. An auto-increment column never becomes nullable.
+    ''' A False request always takes effect. An auto-increment or keyed column never becomes
+    ''' nullable.
     ''' </summary>
     Public Property Null() As Boolean
         Get
@@ -345,9 +346,6 @@ Public Class TableField
                 End If
                 If AutoIncrement = True Then
                     _null = False
-                Else
-                    Me._null = value
-
                 End If
 
             Else
@@ -361,7 +359,7 @@ Public Class TableField
             ' Reading Size also normalizes the stored value. INT types are capped at "11" (for
             ' example, "20" reads as "11"), and date, time and text types read as "".
             If FieldType.ToUpper().Contains("INT") Then
-                If IsNumeric(_size) Then
+                If Integer.TryParse(_size, 0) Then
                     If Int32.Parse(_size) > 11 Then
                         _size = "11"
                     End If
@@ -373,9 +371,10 @@ Public Class TableField
         End Get
 
         Set(ByVal value As String)
-            ' For INT types, a non-numeric value is ignored and the previous size is kept.
+            ' For INT types, a value that is not a whole number is ignored and the previous size
+            ' is kept.
             If FieldType.ToUpper().Contains("INT") Then
-                If IsNumeric(value) Then
+                If Integer.TryParse(value, 0) Then
                     If Int32.Parse(value) > 11 Then
                         _size = "11"
                     Else
