@@ -180,4 +180,55 @@ Public Class DesignerTests
                          End Sub)
         Assert.Empty(ProgramHost.TakeShown())
     End Sub
+
+    ''' <summary>Drags a page-tree node and drops it on another, at the target's place on screen.</summary>
+    Private Shared Sub Drop(tree As TreeView, dragged As TreeNode, target As TreeNode)
+        target.EnsureVisible()
+        Dim p = tree.PointToScreen(New Drawing.Point(target.Bounds.X + 2, target.Bounds.Y + 2))
+        GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(tree, {New DragEventArgs(New DataObject("System.Windows.Forms.TreeNode", dragged), 0, p.X, p.Y, DragDropEffects.Move, DragDropEffects.Move)})
+    End Sub
+
+    Private Shared Function Tags(nodes As TreeNodeCollection) As Object()
+        Return nodes.Cast(Of TreeNode)().Select(Function(n) n.Tag).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' In the page tree, a section dropped on a later section, a column on a later column and a
+    ''' tab on a later tab keep the page's order the tree shows; a section dropped on a column
+    ''' stays; and a new column is added while a tab is selected.
+    ''' </summary>
+    <Fact>
+    Public Sub DraggedNodesKeepTheTreeOrderInThePage()
+        Dim home = NewShopProject()
+        ProgramHost.OnUi(Sub()
+                             AddFromPalette(home, "products/View", "customview", "tabpage")
+                             Dim tree = home.TreeViewPageComponents
+                             ' The designer's tab is brought to the front, so the tree shows its nodes.
+                             Dim shown As Control = tree
+                             Do While shown.Parent IsNot Nothing
+                                 If TypeOf shown.Parent Is TabControl Then CType(shown.Parent, TabControl).SelectedIndex = shown.Parent.Controls.IndexOf(shown)
+                                 shown = shown.Parent
+                             Loop
+                             Dim sections = home.GetCurrentDesignPage().ViewComponents
+                             home.ButtonNewSectionComponent.PerformClick()
+                             tree.ExpandAll()
+                             tree.SelectedNode = ProgramHost.AllNodes(tree.Nodes).First(Function(n) TypeOf n.Tag Is VueRad.TabPage)
+                             home.ButtonNewColumnComponent.PerformClick()
+                             home.ButtonNewColumnComponent.PerformClick()
+                             tree.ExpandAll()
+                             Assert.Equal(3, sections(0).Components.Count)
+
+                             Drop(tree, tree.Nodes(0), tree.Nodes(2))
+                             Assert.Equal(Tags(tree.Nodes), sections.Cast(Of Object)().ToArray())
+                             Dim section = tree.Nodes.Cast(Of TreeNode)().First(Function(n) n.Nodes.Count = 3)
+                             Drop(tree, section.Nodes(0), section.Nodes(2))
+                             Assert.Equal(Tags(section.Nodes), CType(section.Tag, VueRad.PageSectionsComponents).Components.Cast(Of Object)().ToArray())
+                             Dim tabs = ProgramHost.AllNodes(tree.Nodes).First(Function(n) TypeOf n.Tag Is VueRad.TabPage).Parent
+                             Drop(tree, tabs.Nodes(0), tabs.Nodes(tabs.Nodes.Count - 1))
+                             Assert.Equal(Tags(tabs.Nodes), CType(CType(tabs.Tag, VueRad.DashboardComponents).Component, VueRad.TabPageComponent).Pages.Cast(Of Object)().ToArray())
+                             Drop(tree, tree.Nodes(1), section.Nodes(0))
+                             Assert.Equal(Tags(tree.Nodes), sections.Cast(Of Object)().ToArray())
+                         End Sub)
+        Assert.Empty(ProgramHost.TakeShown())
+    End Sub
 End Class

@@ -129,7 +129,8 @@ Public Class SchemaTests
 
     ''' <summary>
     ''' The Table Name box on the editor's tool strip is as wide as the designer makes it and shows the
-    ''' picked table; categories typed over with goods there, left and saved, is renamed with its rows.
+    ''' picked table; categories typed over with goods there, left, typed over with wares, left and
+    ''' saved, is renamed to wares with its rows.
     ''' </summary>
     <Fact>
     Public Sub TableNameBoxRenamesTable()
@@ -143,9 +144,12 @@ Public Class SchemaTests
                                            box.Focus()
                                            box.Text = "goods"
                                            dlg.TreeViewComponents.Focus()
+                                           box.Focus()
+                                           box.Text = "wares"
+                                           dlg.TreeViewComponents.Focus()
                                            dlg.Button2.PerformClick()
                                        End Sub))
-        Assert.Equal({"Books", "Games"}, TestDatabases.Query("SQLITE", db, "SELECT name FROM goods ORDER BY id"))
+        Assert.Equal({"Books", "Games"}, TestDatabases.Query("SQLITE", db, "SELECT name FROM wares ORDER BY id"))
     End Sub
 
     ''' <summary>
@@ -168,7 +172,8 @@ Public Class SchemaTests
 
     ''' <summary>
     ''' A new project on a database with no tables opens the schema editor: a new table's name
-    ''' field, its Null check box clicked off, is NOT NULL in the database.
+    ''' field, its Null check box clicked off, is NOT NULL in the database, and so is an INDEX
+    ''' field whose Null check box is clicked on.
     ''' </summary>
     <Theory>
     <InlineData("MYSQL")>
@@ -183,9 +188,15 @@ Public Class SchemaTests
                                                        TypeInto(grid, 1, "FieldName", "name")
                                                        grid.CurrentCell = grid.Rows(1).Cells("Null")
                                                        GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, 1)})
+                                                       dlg.ToolStripButton3.PerformClick()
+                                                       TypeInto(grid, 2, "FieldName", "code")
+                                                       TypeInto(grid, 2, "KeyType", "INDEX")
+                                                       grid.CurrentCell = grid.Rows(2).Cells("Null")
+                                                       GetType(DataGridView).GetMethod("OnCellContentClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, 2)})
                                                        dlg.Button2.PerformClick()
                                                    End Sub)
-        Assert.Contains("null", Assert.ThrowsAny(Of Exception)(Function() TestDatabases.Query(kind, db, "INSERT INTO Table1 (name) VALUES (NULL)")).Message.ToLower())
+        Assert.Contains("null", Assert.ThrowsAny(Of Exception)(Function() TestDatabases.Query(kind, db, "INSERT INTO Table1 (name, code) VALUES (NULL, 'a')")).Message.ToLower())
+        Assert.Contains("null", Assert.ThrowsAny(Of Exception)(Function() TestDatabases.Query(kind, db, "INSERT INTO Table1 (name, code) VALUES ('a', NULL)")).Message.ToLower())
     End Sub
 
     ''' <summary>
@@ -211,7 +222,7 @@ Public Class SchemaTests
         Assert.Equal({"price"}, keys)
     End Sub
 
-    ''' <summary>products.price, a decimal(10,2), renamed in the grid keeps its cents.</summary>
+    ''' <summary>products.price, a decimal(10,2), renamed in the grid keeps its cents; its type then set to INT gives an int(11).</summary>
     <Fact>
     Public Sub DecimalRenameKeepsScale()
         Dim db = TestDatabases.CreateShop("MYSQL")
@@ -222,6 +233,12 @@ Public Class SchemaTests
                                            dlg.Button2.PerformClick()
                                        End Sub))
         Assert.Equal({"12.50", "20.00"}, TestDatabases.Query("MYSQL", db, "SELECT cost FROM products ORDER BY id"))
+        Assert.True(EditInDialog(home, Sub(dlg)
+                                           Pick(dlg, "products")
+                                           TypeInto(dlg.ActiveFieldsDataGridView, dlg.Acttable.Fields.FindIndex(Function(f) f.FieldName = "cost"), "FieldType", "INT")
+                                           dlg.Button2.PerformClick()
+                                       End Sub))
+        Assert.Equal({"int(11)"}, TestDatabases.Query("MYSQL", db, "SELECT column_type FROM information_schema.columns WHERE table_schema = DATABASE() AND table_name = 'products' AND column_name = 'cost'"))
     End Sub
 
     ''' <summary>
