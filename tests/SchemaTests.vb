@@ -200,6 +200,28 @@ Public Class SchemaTests
     End Sub
 
     ''' <summary>
+    ''' On SQLite, two new tables in the schema editor of a new project, each with a UNIQUE code
+    ''' field: each table keeps its own unique index.
+    ''' </summary>
+    <Fact>
+    Public Sub UniqueFieldsOfTwoSqliteTablesStayUnique()
+        Dim db = TestDatabases.CreateShop("SQLITE")
+        TestDatabases.Query("SQLITE", db, "DROP VIEW product_list; DROP TABLE products; DROP TABLE categories")
+        ProgramHost.NewProject("SQLITE", db, manageDb:=Sub(dlg)
+                                                           For Each t In {1, 2}
+                                                               dlg.ToolStripButton1.PerformClick()
+                                                               TypeInto(dlg.ActiveFieldsDataGridView, 1, "FieldName", "code")
+                                                               TypeInto(dlg.ActiveFieldsDataGridView, 1, "KeyType", "UNIQUE")
+                                                           Next
+                                                           dlg.Button2.PerformClick()
+                                                       End Sub)
+        For Each t In {"Table1", "Table2"}
+            TestDatabases.Query("SQLITE", db, "INSERT INTO " & t & " (code) VALUES ('a')")
+            Assert.ThrowsAny(Of Exception)(Function() TestDatabases.Query("SQLITE", db, "INSERT INTO " & t & " (code) VALUES ('a')"))
+        Next
+    End Sub
+
+    ''' <summary>
     ''' In the database tree, with products.title selected, products.price right-clicked and Set As
     ''' Primary Key chosen in the menu that opens: price is then the table's one key field.
     ''' </summary>
